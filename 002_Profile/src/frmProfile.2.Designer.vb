@@ -1,0 +1,51 @@
+Partial Class frmProfile
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents PrintPreviewDialog1 As PrintPreviewDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeleteRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents tabProf As TabControl
+    Friend WithEvents Database As TabPage
+    Friend WithEvents Welded As TabPage
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents lbl206 As Label
+    Friend WithEvents lbl205 As Label
+    Friend WithEvents lbl204 As Label
+    Friend WithEvents lbl203 As Label
+    Friend WithEvents lbl202 As Label
+    Friend WithEvents txt206 As TextBox
+    Friend WithEvents txt205 As TextBox
+    Friend WithEvents txt204 As TextBox
+    Friend WithEvents txt203 As TextBox
+    Friend WithEvents txt202 As TextBox
+    Friend WithEvents txt201 As TextBox
+    Friend WithEvents lbl201 As Label
+    Friend WithEvents StiffPl As TabPage
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents lbl404 As Label
+    Friend WithEvents lbl403 As Label
+    Friend WithEvents lbl402 As Label
+    Friend WithEvents lbl401 As Label
+    Friend WithEvents lblPl2 As Label
+    Friend WithEvents txt404 As TextBox
+    Friend WithEvents txt403 As TextBox
+    Friend WithEvents lblPl1 As Label
+    Friend WithEvents BuiltUp As TabPage
+    Friend WithEvents Other As TabPage
+    Friend WithEvents ImageListTimber As ImageList
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents btnUp As Button
+    Friend WithEvents btnDown As Button
+    Friend WithEvents btnDelete As Button
+    Friend WithEvents lvwProf100Dim As ListView
+    Friend WithEvents SplitContainer3 As SplitContainer
+    Friend WithEvents lvwWelded As ListView
+    Friend WithEvents ImageListWelded As ImageList
+    Friend WithEvents ColumnHeader9 As ColumnHeader
+End Class

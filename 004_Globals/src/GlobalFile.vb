@@ -1,0 +1,92 @@
+Public Module GlobalFile
+
+
+    Public Sub Savefile(ByVal Filename As String)
+
+
+        SaveFileWeld(Filename)
+
+    End Sub
+    Public Sub Openfile(ByVal Filename As String)
+
+        OpenFileWeld(Filename)
+
+    End Sub
+
+    Public Sub SaveFileStipla(ByVal Filename As String)
+
+        Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+
+        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
+
+        bformatter.Serialize(fstream, Main)
+        bformatter.Serialize(fstream, SetupWeld)
+        bformatter.Serialize(fstream, MatSteel)
+
+        bformatter.Serialize(fstream, weldD1)
+        bformatter.Serialize(fstream, weldD2)
+        bformatter.Serialize(fstream, weldC1)
+        bformatter.Serialize(fstream, weldC2)
+        bformatter.Serialize(fstream, weldJoint)
+
+
+        fstream.Close()
+
+    End Sub
+    Public Sub SaveFileWeld(ByVal Filename As String)
+
+        Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+
+        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
+        Main.FileName = Filename
+
+        bformatter.Serialize(fstream, Main)
+        bformatter.Serialize(fstream, SetupWeld)
+        bformatter.Serialize(fstream, MatSteel)
+
+        bformatter.Serialize(fstream, weldC1)
+        bformatter.Serialize(fstream, weldC2)
+        bformatter.Serialize(fstream, weldD1)
+        bformatter.Serialize(fstream, weldD2)
+        bformatter.Serialize(fstream, weldDF)
+        bformatter.Serialize(fstream, weldJoint)
+        bformatter.Serialize(fstream, weldJ1)
+        bformatter.Serialize(fstream, weldJ2)
+        bformatter.Serialize(fstream, ProfWeld)
+        bformatter.Serialize(fstream, ProfListSteel)
+
+        fstream.Close()
+
+    End Sub
+    Public Sub OpenFileWeld(ByVal Filename As String)
+
+
+        Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+
+        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
+
+        Main = CType(bformatter.Deserialize(fstream), sMain)
+        SetupWeld = CType(bformatter.Deserialize(fstream), sSetupSteel)
+        MatSteel = CType(bformatter.Deserialize(fstream), sMat)
+
+        weldC1 = CType(bformatter.Deserialize(fstream), sWeld)
+        weldC2 = CType(bformatter.Deserialize(fstream), sWeld)
+        weldD1 = CType(bformatter.Deserialize(fstream), sWeld)
+        weldD2 = CType(bformatter.Deserialize(fstream), sWeld)
+        weldDF = CType(bformatter.Deserialize(fstream), sWeld)
+        weldJoint = CType(bformatter.Deserialize(fstream), sWeldJoint)
+
+        weldJ1 = CType(bformatter.Deserialize(fstream), sWeld)
+        weldJ2 = CType(bformatter.Deserialize(fstream), sWeld)
+
+        ProfWeld = CType(bformatter.Deserialize(fstream), sProf)
+        ProfListSteel = CType(bformatter.Deserialize(fstream), List(Of sProf))
+
+        fstream.Close()
+
+        Main.FileName = Filename
+
+
+    End Sub
+
+End Module
