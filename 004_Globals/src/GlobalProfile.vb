@@ -10,6 +10,16 @@ Imports System.IO
 Public Module GlobalProfile
 
     ''' <summary>
+    ''' Section class of a part under load; the class fields hold 1 to 4.
+    ''' </summary>
+    Public Enum ENumScN
+        Class_1 = 1
+        Class_2 = 2
+        Class_3 = 3
+        Class_4 = 4
+    End Enum
+
+    ''' <summary>
     ''' Not filled by any routine in this module.
     ''' </summary>
     Public ProfData As New Dictionary(Of String, sProf)

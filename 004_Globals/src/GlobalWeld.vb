@@ -174,12 +174,12 @@ Public Module GlobalWeld
         Dim DWeldS50 As New GlobalWeld.sWeldFat
 
         ' Worked example: with 3 lines of 4 fields, DataCount is 3 and the width is 4, so j runs 1
-        ' to 2 and i runs 1 to 2; curve j then gets the points x = mValues(1,j), y = mValues(1,0)
+        ' to 3 and i runs 1 to 2; curve j then gets the points x = mValues(1,j), y = mValues(1,0)
         ' and x = mValues(2,j), y = mValues(2,0), keyed by mValues(0,j).
-        For j = 1 To DataCount - 1
+        For j = 1 To NumberCurves - 1
 
             Dim c As New List(Of GlobalWeld.sWeldFat)
-            For i = 1 To mValues.GetLength(1) - 2
+            For i = 1 To DataCount - 1
                 DWeldS50.y = mValues(i, 0)
                 DWeldS50.x = mValues(i, j)
                 c.Add(DWeldS50)

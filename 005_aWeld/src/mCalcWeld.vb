@@ -49,7 +49,7 @@ Public Module mCalcWeld
         convDtoR = (180 / System.Math.PI)
         ' CalcMaterialWeld returns the structure, so it must be assigned back before fuk and
         ' betaweld are read below.
-        weld = Material.mMaterial.CalcMaterialWeld(weld)
+        weld = mMaterial.CalcMaterialWeld(weld)
         Select Case weld.type
             Case 1
                 ' calcFW sets aa and betaFW, which the force formulas below use; its gap argument
@@ -268,7 +268,7 @@ Public Module mCalcWeld
     Public Sub calcWeldDetail()
         Dim markD1 As String = weldD1.Mat.MatData.Name
         ProfWeld = CalcMaterialProf1(ProfWeld)
-        weldD1 = Material.mMaterial.CalcMaterialWeld(weldD1)
+        weldD1 = mMaterial.CalcMaterialWeld(weldD1)
         ' The groove angle must be set before calcPP, which reads it.
         weldD1.grooveangle = SetupWeld.weldA_Grooveangle
         Select Case weldD1.type
@@ -307,7 +307,7 @@ Public Module mCalcWeld
                 calcWeldDetailCapacity2(weldD1)
         End Select
 
-        weldD2 = Material.mMaterial.CalcMaterialWeld(weldD2)
+        weldD2 = mMaterial.CalcMaterialWeld(weldD2)
         weldD2.grooveangle = SetupWeld.weldB_Grooveangle
         Select Case weldD2.type
             Case 0 'FW both side
@@ -346,7 +346,7 @@ Public Module mCalcWeld
     ''' </summary>
     Public Sub calcWeldDetailFatigue()
         Dim markD1 As String = weldDF.Mat.MatData.Name
-        weldDF = Material.mMaterial.CalcMaterialWeld(weldDF)
+        weldDF = mMaterial.CalcMaterialWeld(weldDF)
         weldDF.grooveangle = SetupWeld.weldA_Grooveangle
         calcPP(weldDF)
         calcWeldDetailCapacity(weldDF)
