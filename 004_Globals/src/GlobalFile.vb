@@ -89,4 +89,33 @@ Public Module GlobalFile
 
     End Sub
 
+    ''' <summary>
+    ''' A section file is the section list ProfListSteel at a path the user picks; the paths last
+    ''' used, newest first, fill the recent-files items of the section dialog.
+    ''' </summary>
+    Public FileNamePathSection As String
+    Public RecentFilesSection As New List(Of String)
+
+    Public Sub SaveFileSection(ByVal Filename As String)
+        Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Create)
+            bformatter.Serialize(fstream, ProfListSteel)
+        End Using
+        AddRecentFileSection(Filename)
+    End Sub
+
+    Public Sub OpenFileSection(ByVal Filename As String)
+        Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
+            ProfListSteel = CType(bformatter.Deserialize(fstream), List(Of sProf))
+        End Using
+        AddRecentFileSection(Filename)
+    End Sub
+
+    Private Sub AddRecentFileSection(ByVal Filename As String)
+        FileNamePathSection = Filename
+        RecentFilesSection.Remove(Filename)
+        RecentFilesSection.Insert(0, Filename)
+    End Sub
+
 End Module
