@@ -65,7 +65,11 @@ Public Module GlobalFile
 
         Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
 
+        ' The data folder and the trial switch are this run's own, not the saving machine's.
+        Dim running As sMain = Main
         Main = CType(bformatter.Deserialize(fstream), sMain)
+        Main.ProgramDatafolder = running.ProgramDatafolder
+        Main.Demo = running.Demo
         SetupWeld = CType(bformatter.Deserialize(fstream), sSetupSteel)
         MatSteel = CType(bformatter.Deserialize(fstream), sMat)
 

@@ -1,0 +1,89 @@
+Imports Globals
+Imports Material
+Imports Profile
+Imports Setting
+
+''' <summary>
+''' The start: the globals in the order their modules imply, then the window that the first
+''' argument names (frmMainWeld without one); a second argument names a project file to open.
+''' </summary>
+Public Module Program
+
+    Public Sub Main(args As String())
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+        Start()
+        If args.Length > 1 Then GlobalFile.Openfile(args(1))
+        Application.Run(CreateWindow(If(args.Length > 0, args(0), "")))
+    End Sub
+
+    Public Sub Start()
+        GlobalMain.Main.ProgramDatafolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data") & IO.Path.DirectorySeparatorChar
+        GlobalMain.DatafolderMain = GlobalMain.Main.ProgramDatafolder
+        GlobalMain.Main.ProgName = "Weld"
+        GlobalMain.Main.respProgram = 500
+        GlobalMain.Main.Demo = True
+
+        GlobalMaterial.ReadMaterialSteelData()
+        GlobalMaterial.StartMaterialSteel()
+        If IO.File.Exists(GlobalMain.Main.ProgramDatafolder & "MaterialSteel.dat") Then
+            GlobalMaterial.ReadMaterialSteel()
+            If GlobalMain.Main.Demo Then GlobalMaterial.MatSteel.MatData = GlobalMaterial.MatSteelData.Values(0)
+        End If
+
+        GlobalSetupSteelWeld.StartSetupWeld()
+        GlobalSetupSteelWeld.ReadSetupWeld()
+
+        GlobalProfile.StartProfiles()
+        GlobalProfile.StartProfSteel()
+        GlobalProfile.ReadProfilesSteel()
+        GlobalProfile.ReadProfLship_ISO()
+        GlobalProfile.ReadProfLship_JIS()
+        GlobalProfile.ReadProfBF()
+        If IO.File.Exists(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat") Then
+            GlobalProfile.ReadProfListSteel()
+        Else
+            GlobalProfile.StartProfListSteel()
+        End If
+        GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(0)
+        GlobalProfile.Prof100 = GlobalProfile.Prof110
+
+        GlobalWeld.StartWeld()
+        GlobalWeld.ReadWeldDataFatigue()
+    End Sub
+
+    Public Function CreateWindow(name As String) As Form
+        Select Case name.ToLowerInvariant()
+            Case "detail" : Return Host(New frmWeldDetail, New frmWeldDetailPic)
+            Case "capacity" : Return Host(New frmWeldCapacity, New frmWeldCapacityPic)
+            Case "fatigue" : Return Host(New frmWeldFatigue, New frmWeldFatiguePic)
+            Case "joint" : Return Host(New frmWeldJoint, New frmWeldJointPic)
+            Case "setup" : Return New frmSetupWeld
+            Case "material" : Return New frmMaterial
+            Case "concrete"
+                Dim concrete As New frmConcrete
+                concrete.WriteMatCon()
+                Return concrete
+            Case "profile" : Return New frmProfile
+            Case Else : Return New frmMainWeld
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' The weld windows are borderless forms made to sit side by side: the input form on the left,
+    ''' its picture on the right.
+    ''' </summary>
+    Private Function Host(input As Form, picture As Form) As Form
+        Dim window As New Form With {.Text = input.Text, .Width = input.Width + picture.Width + 20, .Height = Math.Max(input.Height, picture.Height) + 40}
+        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = input.Width}
+        window.Controls.Add(split)
+        For Each pair In {New With {.f = input, .p = split.Panel1}, New With {.f = picture, .p = split.Panel2}}
+            pair.f.TopLevel = False
+            pair.f.Dock = DockStyle.Fill
+            pair.p.Controls.Add(pair.f)
+            pair.f.Show()
+        Next
+        Return window
+    End Function
+
+End Module
