@@ -495,7 +495,7 @@ Partial Public Class frmProfile
     Private Sub BtnGp2_LostFocus(sender As System.Object, e As System.EventArgs)
     End Sub
 
-    Private Sub Button6_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub Button6_Click_1(sender As System.Object, e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         ' The dialog previews whatever document is assigned, so the document must be set before
         ' ShowDialog.
         PrintPreviewDialog1.Document = PrintDocument1
@@ -527,7 +527,7 @@ Partial Public Class frmProfile
         e.HasMorePages = False
     End Sub
 
-    Private Sub printdialog1_PrintClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub printdialog1_PrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintToolStripMenuItem.Click
         Try
             ' The dialog edits the settings of the document it is given. The chosen settings are
             ' then copied back before Print, and any failure is shown with the form's ToString as

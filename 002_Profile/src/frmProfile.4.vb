@@ -254,7 +254,7 @@ Partial Public Class frmProfile
     ''' Owner-drawn header for the dimensions list: a steel-blue band with the column text in white
     ''' bold Arial 9, vertically centred in the header bounds.
     ''' </summary>
-    Private Sub lvwProfDim_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs) Handles lvwProf100Dim.DrawColumnHeader
+    Private Sub lvwProfDim_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs) Handles lvwProf100Dim.DrawColumnHeader, lvwProf400Dim.DrawColumnHeader
         Dim stSF As StringFormat = New StringFormat()
         stSF.LineAlignment = StringAlignment.Center
 
@@ -269,7 +269,7 @@ Partial Public Class frmProfile
     ''' Rows use the default drawing. Every odd row gets a gainsboro background, which gives
     ''' alternating stripes; the sub-items share the row's style so the whole row is shaded.
     ''' </summary>
-    Private Sub lvwProfDim_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles lvwProf100Dim.DrawItem
+    Private Sub lvwProfDim_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles lvwProf100Dim.DrawItem, lvwProf400Dim.DrawItem
         e.DrawDefault = True
         If e.ItemIndex Mod 2 = 1 Then
             e.Item.BackColor = Color.Gainsboro
@@ -277,7 +277,7 @@ Partial Public Class frmProfile
         End If
     End Sub
 
-    Private Sub lvwDim_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvwProf100Dim.SelectedIndexChanged
+    Private Sub lvwDim_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvwProf100Dim.SelectedIndexChanged, lvwProf400Dim.SelectedIndexChanged
 
     End Sub
 
@@ -633,7 +633,7 @@ Partial Public Class frmProfile
         UpdateProf(GlobalProfile.Prof)
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Writes the ordered steel profile list through GlobalProfile.SaveProfListSteel.
         GlobalProfile.SaveProfListSteel()
     End Sub

@@ -108,7 +108,7 @@ Partial Public Class frmProfile
     ''' <summary>
     ''' The diagram is redrawn at the new size unless the form is still initializing.
     ''' </summary>
-    Private Sub Pic2_Resize(sender As Object, e As EventArgs)
+    Private Sub Pic2_Resize(sender As Object, e As EventArgs) Handles Pic1.Resize
         If Initializing Then Exit Sub
         DrawProfilePic(Prof)
     End Sub
@@ -133,7 +133,7 @@ Partial Public Class frmProfile
         DrawProfilePic(Prof)
     End Sub
 
-    Private Sub Pic1_Click(sender As Object, e As EventArgs)
+    Private Sub Pic1_Click(sender As Object, e As EventArgs) Handles Pic1.Click
 
     End Sub
 
@@ -522,6 +522,7 @@ Partial Public Class frmProfile
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         OpenProfListSteel()
+        writelboxProfList()
     End Sub
 
     Private Sub GroupBox1_Enter(sender As Object, e As EventArgs) Handles GroupBox1.Enter
@@ -571,7 +572,7 @@ Partial Public Class frmProfile
 
     End Sub
 
-    Private Sub treeStiffPlate_AfterSelect(sender As Object, e As TreeViewEventArgs)
+    Private Sub treeStiffPlate_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles treeStPlate.AfterSelect
 
     End Sub
 

@@ -17,7 +17,7 @@ Partial Public Class frmProfile
         ' section file path. A text shorter than three characters raises an error, which jumps to
         ' L0 like any failure in OpenFileSection.
         FileNamePathSection = mnuRec1.Text.Substring(3)
-        OpenFileSection(FileNamePathSection)
+        OpenSection(FileNamePathSection)
 ' L0 is also reached after a successful open, with Err.Number 0, which matches no branch. Only 53
 ' shows a message. Other error numbers, 62 included, end the sub without any message.
 L0:
@@ -113,7 +113,7 @@ L0:
         End Select
     End Sub
 
-    Private Sub txt502y_Validated(sender As Object, e As EventArgs)
+    Private Sub txt502y_Validated(sender As Object, e As EventArgs) Handles txt502y.Validated
 
     End Sub
 

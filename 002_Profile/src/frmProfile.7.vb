@@ -1,3 +1,5 @@
+Imports Globals.GlobalProfile
+
 Partial Public Class frmProfile
 
     ''' <summary>
@@ -10,6 +12,48 @@ Partial Public Class frmProfile
             items(i).Visible = i < RecentFilesSection.Count
             If items(i).Visible Then items(i).Text = "&" & (i + 1) & " " & RecentFilesSection(i)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Reads the section list from the file and shows it in the list box and the recent files.
+    ''' </summary>
+    Private Sub OpenSection(ByVal path As String)
+        OpenFileSection(path)
+        writelboxProfList()
+        GetRecentFilesSection()
+    End Sub
+
+    Private Sub SaveSection(ByVal path As String)
+        SaveFileSection(path)
+        GetRecentFilesSection()
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then OpenSection(OpenFileDialog1.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Saves to the section file last opened or saved; without one, asks for a path as Save As.
+    ''' </summary>
+    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
+        If String.IsNullOrEmpty(FileNamePathSection) Then
+            SaveAsToolStripMenuItem_Click(sender, e)
+        Else
+            SaveSection(FileNamePathSection)
+        End If
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
+        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then SaveSection(SaveFileDialog1.FileName)
+    End Sub
+
+    ''' <summary>
+    ''' Like tabProf_Click for the catalogue tabs: restores the section last picked in the chosen
+    ''' tree (H/I, U, hollow, tube, angle) and refreshes the form.
+    ''' </summary>
+    Private Sub tabDatab_Click(sender As Object, e As EventArgs) Handles tabDatab.Click
+        Prof = {Prof110, Prof130, Prof140, Prof150, Prof160}(tabDatab.SelectedIndex)
+        UpdateProf(Prof)
     End Sub
 
 End Class
