@@ -267,11 +267,12 @@ Partial Public Class frmProfile
 
     ''' <summary>
     ''' Rows use the default drawing. Every odd row gets a gainsboro background, which gives
-    ''' alternating stripes; the sub-items share the row's style so the whole row is shaded.
+    ''' alternating stripes; the sub-items share the row's style so the whole row is shaded. The
+    ''' colour is set only once: setting it repaints the row, which would draw it again endlessly.
     ''' </summary>
     Private Sub lvwProfDim_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles lvwProf100Dim.DrawItem, lvwProf400Dim.DrawItem
         e.DrawDefault = True
-        If e.ItemIndex Mod 2 = 1 Then
+        If e.ItemIndex Mod 2 = 1 AndAlso e.Item.BackColor <> Color.Gainsboro Then
             e.Item.BackColor = Color.Gainsboro
             e.Item.UseItemStyleForSubItems = True
         End If
@@ -351,7 +352,7 @@ Partial Public Class frmProfile
     ''' </summary>
     Private Sub lvwProfProp_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles lvwProfProp.DrawItem
         e.DrawDefault = True
-        If e.ItemIndex Mod 2 = 1 Then
+        If e.ItemIndex Mod 2 = 1 AndAlso e.Item.BackColor <> Color.Gainsboro Then
             e.Item.BackColor = Color.Gainsboro
             e.Item.UseItemStyleForSubItems = True
         End If
@@ -662,7 +663,7 @@ Partial Public Class frmProfile
     Private Sub lvwProfCap_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles lvwProfCap.DrawItem
 
         e.DrawDefault = True
-        If e.ItemIndex Mod 2 = 1 Then
+        If e.ItemIndex Mod 2 = 1 AndAlso e.Item.BackColor <> Color.Gainsboro Then
             e.Item.BackColor = Color.Gainsboro
             e.Item.UseItemStyleForSubItems = True
         End If

@@ -9,8 +9,9 @@ Partial Public Class frmProfile
     Private Sub GetRecentFilesSection()
         Dim items() As ToolStripMenuItem = {mnuRec1, mnuRec2, mnuRec3, mnuRec4}
         For i = 0 To items.Length - 1
-            items(i).Visible = i < RecentFilesSection.Count
-            If items(i).Visible Then items(i).Text = "&" & (i + 1) & " " & RecentFilesSection(i)
+            ' Available, not Visible: Visible reads False while the File menu is closed.
+            items(i).Available = i < RecentFilesSection.Count
+            If items(i).Available Then items(i).Text = "&" & (i + 1) & " " & RecentFilesSection(i)
         Next
     End Sub
 
@@ -55,5 +56,13 @@ Partial Public Class frmProfile
         Prof = {Prof110, Prof130, Prof140, Prof150, Prof160}(tabDatab.SelectedIndex)
         UpdateProf(Prof)
     End Sub
+
+    ''' <summary>
+    ''' Closing validates as on Windows, the active box only: Mono's closing validates every box,
+    ''' the hidden, empty ones of the other section types too, and shows a refusal for each.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Validate(True)
+    End Function
 
 End Class

@@ -1,0 +1,170 @@
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports Globals
+
+''' <summary>
+''' The section dialog as the start builds it: a section picked or typed, the section file, the
+''' printed page and OK.
+''' </summary>
+Public Class ProfileTests
+
+    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Shared Started As Boolean
+
+    ''' <summary>The start runs once a process: it adds the data files' rows to dictionaries.</summary>
+    Private Shared Function OpenDialog() As Form
+        If Not Started Then aWeld.Program.Start()
+        Started = True
+        Dim f = aWeld.Program.CreateWindow("profile")
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Member(Of T)(f As Form, name As String) As T
+        Return CType(f.GetType().GetProperty(name, Flags).GetValue(f), T)
+    End Function
+
+    Private Shared Sub Fire(f As Form, handler As String, sender As Object)
+        f.GetType().GetMethod(handler, Flags).Invoke(f, {sender, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>What CalcProfile gives for a copy of the section, with lists of its own.</summary>
+    Private Shared Function Calculated(p As GlobalProfile.sProf) As GlobalProfile.sProf
+        p.dimRecord = New List(Of GlobalVariables.sProfRecord)(p.dimRecord)
+        p.propRecord = New List(Of GlobalVariables.sProfRecord)
+        Profile.mCalcProfile.CalcProfile(p)
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub CatalogueSection_PickedInTree_ShowsWhatCalcProfileComputes()
+        Dim f = OpenDialog()
+        Assert.False(Member(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
+        Assert.False(Member(Of Button)(f, "btnDelete").Enabled)
+        Dim tree = Member(Of TreeView)(f, "treeHprof")
+        Dim node = tree.Nodes("HEB").Nodes(3)
+
+        tree.SelectedNode = node
+
+        Dim expected = Calculated(GlobalProfile.ProfData102(node.Text))
+        Assert.Equal(node.Text, GlobalProfile.Prof.Name)
+        Assert.Equal(expected.Iy, GlobalProfile.Prof.Iy)
+        Assert.Equal(expected.Wply, GlobalProfile.Prof.Wply)
+        Assert.Equal(GlobalProfile.Prof.propRecord.Count, Member(Of ListView)(f, "lvwProfProp").Items.Count)
+        Assert.Equal(node.Text, Member(Of TextBox)(f, "txtProfName").Text)
+        Assert.NotNull(Member(Of PictureBox)(f, "Pic1").Image)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WeldedSection_TypedHeight_IsRecalculated()
+        Dim f = OpenDialog()
+        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        welded.Items(0).Focused = True
+        Fire(f, "lvwWelded_Click", welded)
+        Dim txt = Member(Of TextBox)(f, "txt201")
+
+        txt.Text = "500"
+        Fire(f, "txt201_Validated", txt)
+
+        Dim p = GlobalProfile.Prof
+        Assert.Equal(201, p.Id)
+        Assert.Equal(500.0F, p.h)
+        Assert.StartsWith("IGA 500x", p.Name)
+        Assert.Equal(Calculated(p).Iy, p.Iy)
+        f.Close()
+    End Sub
+
+    <Theory>
+    <InlineData("0.5")>
+    <InlineData("abc")>
+    Public Sub WeldedSection_BadHeight_IsRefused(typed As String)
+        Dim f = OpenDialog()
+        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        welded.Items(0).Focused = True
+        Fire(f, "lvwWelded_Click", welded)
+        Dim before = GlobalProfile.Prof.h
+        Dim txt = Member(Of TextBox)(f, "txt201")
+
+        Using closer As New ModalCloser
+            txt.Text = typed
+            Fire(f, "txt201_Validated", txt)
+            Assert.True(closer.Count > 0)
+        End Using
+
+        Assert.Equal(before, GlobalProfile.Prof.h)
+        Assert.Equal(before, GlobalProfile.Prof.dimRecord(0).inp)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SectionFile_SavedThenOpenedFromRecentFiles_GivesBackTheList()
+        Dim f = OpenDialog()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "aWeld-sections-test.sec")
+        GlobalFile.FileNamePathSection = path
+        Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
+
+        Fire(f, "SaveToolStripMenuItem_Click", Nothing)
+        GlobalProfile.ProfListSteel.RemoveAt(0)
+        Using closer As New ModalCloser
+            Fire(f, "mnuRec1_Click", Nothing)
+            Assert.Equal(0, closer.Count)
+        End Using
+
+        Assert.Equal(names, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
+        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        Assert.Equal("&1 " & path, Member(Of ToolStripMenuItem)(f, "mnuRec1").Text)
+        IO.File.Delete(path)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DefaultList_SavedThenOpened_MeetInOneFolder()
+        Dim f = OpenDialog()
+        Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
+
+        Member(Of Button)(f, "Button1").PerformClick()
+        GlobalProfile.ProfListSteel.RemoveAt(0)
+        Member(Of Button)(f, "Button4").PerformClick()
+
+        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        IO.File.Delete(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat")
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's PrintDocument.Print wants an installed printer even for a preview, so the page is
+    ''' drawn as the document hands it to its PrintPage handler, on a bitmap.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintPage_RendersOnePage()
+        Dim f = OpenDialog()
+        Dim doc = Member(Of PrintDocument)(f, "PrintDocument1")
+        Dim page As New Bitmap(827, 1169)
+        Dim e As New PrintPageEventArgs(Graphics.FromImage(page), New Rectangle(50, 50, 727, 1069), New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings)
+        e.HasMorePages = True
+
+        f.GetType().GetMethod("PrintDocument1_PrintPage", Flags).Invoke(f, {doc, e})
+
+        Assert.False(e.HasMorePages)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OkButton_HandsTheListBack()
+        OpenDialog().Close()
+        Dim f = aWeld.Program.CreateWindow("profile")
+        Dim ok = Member(Of Button)(f, "btmOk")
+        Dim clock As New Timer With {.Interval = 300}
+        AddHandler clock.Tick, Sub()
+                                   clock.Stop()
+                                   ok.PerformClick()
+                               End Sub
+        clock.Start()
+
+        Assert.Equal(DialogResult.OK, f.ShowDialog())
+    End Sub
+
+End Class
