@@ -611,6 +611,8 @@ Public Class frmSetupWeld
     ''' Stores the weld B groove angle and redraws both sketches.
     ''' </summary>
     Private Sub nudalfaB_ValueChanged(sender As Object, e As EventArgs) Handles nudalfaB.ValueChanged
+        If Initializing = True Then Exit Sub
+
         Dim d As Single = CSng(nudalfaB.Value)
         SetupWeld.weldB_Grooveangle = d
         DrawWeld()
