@@ -33,7 +33,7 @@ Public Class cDrawProfWeld
             Next
         End If
         If bb.Width <= 0 Or bb.Height <= 0 Then Exit Sub
-        Dim area As New RectangleF(3 * lh, y + 2 * lh, bmp.Width - 6 * lh, bmp.Height - y - 4 * lh)
+        Dim area As New RectangleF(2 * lh, y + 2 * lh, bmp.Width * 0.6! - 3 * lh, bmp.Height - y - 4 * lh)
         Dim sc As New cScale(area, bb.Left, bb.Right, bb.Top, bb.Bottom)
         ShapeFill(g, path, sc, ProfColor(prof))
         If prof.RectWeld IsNot Nothing Then
@@ -61,11 +61,11 @@ Public Class cDrawProfWeld
             g.FillEllipse(If(uf <= 1, Greenbrush, Redbrush), p.X - 4, p.Y - 4, 8, 8)
             g.DrawEllipse(Pens.Black, p.X - 4, p.Y - 4, 8, 8)
             Txt(g, CStr(i + 1), p.X + 5, p.Y - lh, fSize, Blackbrush, 0, True)
-            Dim x As Single = bmp.Width * 0.55!
-            Txt(g, "Point " & (i + 1), x, yy, fSize, Blackbrush, 0, True)
-            yy = UFLine(g, "UF 4.1a", w.UF_EC41a, x + 50, yy, fSize)
-            yy = UFLine(g, "UF 4.1b", w.UF_EC41b, x + 50, yy, fSize)
-            yy = UFLine(g, "UF 4.2", w.UF_EC42, x + 50, yy, fSize)
+            Dim x As Single = bmp.Width * 0.62!
+            yy = Txt(g, "Point " & (i + 1), x, yy + lh / 2, fSize, Blackbrush, 0, True).Bottom
+            yy = UFLine(g, "UF 4.1a", w.UF_EC41a, x, yy, fSize)
+            yy = UFLine(g, "UF 4.1b", w.UF_EC41b, x, yy, fSize)
+            yy = UFLine(g, "UF 4.2", w.UF_EC42, x, yy, fSize)
         Next
     End Sub
 

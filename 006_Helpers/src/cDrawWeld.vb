@@ -99,7 +99,9 @@ Public Class cDrawWeld
         DrawSide(sc, t, sL, -1, zb, tb, showAngle)
         DimLine(g, sc.P(-t / 2, -H), sc.P(t / 2, -H), -10, "t = " & Fmt(t) & mm, fSize)
         If gap > 0 Then
-            DimLine(g, sc.P(-t / 2, 0), sc.P(-t / 2, zb), 6, "gap = " & Fmt(gap) & mm, fSize)
+            Dim gp As PointF = sc.P(0, zb / 2)
+            g.DrawLine(Pens.Blue, gp.X, gp.Y, gp.X, sc.P(0, tb).Y + 4)
+            Txt(g, "gap = " & Fmt(gap) & mm, gp.X, sc.P(0, tb).Y + 4, fSize, Brushes.Blue, 1)
         End If
         If sL.kind = 2 And sR.kind = 2 AndAlso t - sL.s - sR.s > 0 Then
             Txt(g, "root = " & Fmt(t - sL.s - sR.s) & mm, sc.P(0, zb).X, sc.P(0, -H / 2).Y, fSize, Blackbrush, 1)
@@ -127,16 +129,14 @@ Public Class cDrawWeld
                 g.FillPolygon(WeldHatch01, sc.Pts(dir * f, 0, dir * (f + leg), 0, dir * f, -leg))
                 Dim a0 As PointF = sc.P(dir * f, 0), a1 As PointF = sc.P(dir * (f + leg / 2), -leg / 2)
                 Arrow(g, Pens.Black, a0, a1, False)
-                Dim ta As PointF = sc.P(dir * (f + leg * 0.75!), -leg * 0.75!)
-                Txt(g, sd.name & If(sd.name <> "", ": ", "") & "a = " & Fmt(sd.a) & mm, ta.X + dir * 4, ta.Y, fSize, Blackbrush, If(dir > 0, 0, 2), False, True)
+                Dim ta As PointF = sc.P(dir * (f + leg * 0.5!), -leg)
+                Txt(g, sd.name & If(sd.name <> "", ": ", "") & "a = " & Fmt(sd.a), ta.X + dir * 3, ta.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2))
             Case 2
                 Dim pp() As PointF = sc.Pts(dir * (f - sd.s), zb, dir * f, zb - h, dir * (f + sd.z), 0, dir * (f - sd.s), 0)
                 FillPoly(g, pp, WeldHatch)
                 g.FillPolygon(WeldHatch01, pp)
-                If sd.s > 0 Then DimLine(g, sc.P(dir * f - sd.s * If(dir > 0, 1, -1), tb), sc.P(dir * f, tb), If(dir > 0, 14, -14), "s = " & Fmt(sd.s), fSize)
-                If sd.z > 0 Then
-                    DimLine(g, sc.P(dir * f, tb), sc.P(dir * (f + sd.z), tb), If(dir > 0, 14, -14) + If(dir > 0, 1, -1) * 2.2! * LineH(), "z = " & Fmt(sd.z), fSize)
-                End If
+                If sd.s > 0 Then DimLine(g, sc.P(dir * (f - sd.s), tb), sc.P(dir * f, tb), 8 * dir, "s=" & Fmt(sd.s), fSize)
+                If sd.z > 0 Then DimLine(g, sc.P(dir * f, tb), sc.P(dir * (f + sd.z), tb), 8 * dir, "z=" & Fmt(sd.z), fSize)
                 Dim tp As PointF = sc.P(dir * (f + sd.z / 2), -h / 2)
                 If sd.name <> "" Then Txt(g, sd.name, tp.X + dir * 6, tp.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2), True)
                 If showAngle And sd.s > 0 Then
@@ -251,20 +251,20 @@ Public Class cDrawWeld
         Dim sw As GlobalSetupSteelWeld.sSetupSteel = GlobalSetupSteelWeld.SetupWeld
         Dim none As sSide
         Dim half As Single = bmp.Width / 2
-        Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True)
+        Dim y As Single = Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
         Txt(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
-        DrawJoint(New RectangleF(0, 0, half, bmp.Height), 20, none, PartPen(8, 4, sw.weldA_Grooveangle), 0, True)
-        DrawJoint(New RectangleF(half, 0, half, bmp.Height), 20, none, PartPen(8, 4, sw.weldB_Grooveangle), 0, True)
+        DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, PartPen(8, 4, sw.weldA_Grooveangle), 0, True)
+        DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, PartPen(8, 4, sw.weldB_Grooveangle), 0, True)
     End Sub
 
     Public Sub DrawWeldGap()
         Dim sw As GlobalSetupSteelWeld.sSetupSteel = GlobalSetupSteelWeld.SetupWeld
         Dim none As sSide
         Dim half As Single = bmp.Width / 2
-        Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True)
+        Dim y As Single = Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
         Txt(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
-        DrawJoint(New RectangleF(0, 0, half, bmp.Height), 20, none, Fillet(6), sw.weldA_Gap)
-        DrawJoint(New RectangleF(half, 0, half, bmp.Height), 20, none, Fillet(6), sw.weldB_Gap)
+        DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, Fillet(6), sw.weldA_Gap)
+        DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, Fillet(6), sw.weldB_Gap)
     End Sub
 
 End Class

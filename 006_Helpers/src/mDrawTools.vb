@@ -93,9 +93,9 @@ Friend Module mDrawTools
         Dim m As New PointF((a1.X + b1.X) / 2, (a1.Y + b1.Y) / 2)
         If Math.Abs(b.X - a.X) >= Math.Abs(b.Y - a.Y) Then
             Dim sz As SizeF = g.MeasureString(s, Fnt(size))
-            Txt(g, s, m.X, If(off > 0, m.Y + 1, m.Y - sz.Height - 1), size, Blackbrush, 1)
+            Txt(g, s, m.X, If(ny > 0, m.Y + 1, m.Y - sz.Height - 1), size, Blackbrush, 1)
         Else
-            Txt(g, s, m.X + If(off > 0, 3, -3), m.Y, size, Blackbrush, If(off > 0, 0, 2), False, True)
+            Txt(g, s, m.X + If(nx > 0, 3, -3), m.Y, size, Blackbrush, If(nx > 0, 0, 2), False, True)
         End If
     End Sub
 
@@ -111,7 +111,7 @@ Friend Module mDrawTools
     End Sub
 
     Friend Function Fmt(v As Single) As String
-        Return Format(v, calcDecimal(v))
+        Return Format(v, "0.##")
     End Function
 
     ''' <summary>
