@@ -76,7 +76,7 @@ Public Class cDrawWeld
         Dim H As Single = Math.Max(1.6! * t, 1.4! * up)
         Dim tb As Single = 0.5! * t
         Dim lh As Single = LineH()
-        Dim inner As New RectangleF(area.X + 2 * lh, area.Y + 1.8! * lh, area.Width - 4 * lh, area.Height - 4 * lh)
+        Dim inner As New RectangleF(area.X + 2 * lh, area.Y + 1.8! * lh, area.Width - 4 * lh, area.Height - 5 * lh)
         Dim sc As New cScale(inner, -(t / 2 + 1.5! * ext), t / 2 + 1.5! * ext, -H, tb)
         Dim zb As Single = -gap
         Dim w As Single = t / 2 + 1.5! * ext
@@ -136,7 +136,7 @@ Public Class cDrawWeld
                 FillPoly(g, pp, WeldHatch)
                 g.FillPolygon(WeldHatch01, pp)
                 If sd.s > 0 Then DimLine(g, sc.P(dir * (f - sd.s), tb), sc.P(dir * f, tb), 8 * dir, "s=" & Fmt(sd.s), fSize)
-                If sd.z > 0 Then DimLine(g, sc.P(dir * f, tb), sc.P(dir * (f + sd.z), tb), 8 * dir, "z=" & Fmt(sd.z), fSize)
+                If sd.z > 0 Then DimLine(g, sc.P(dir * f, tb), sc.P(dir * (f + sd.z), tb), (10 + LineH()) * dir, "z=" & Fmt(sd.z), fSize)
                 Dim tp As PointF = sc.P(dir * (f + sd.z / 2), -h / 2)
                 If sd.name <> "" Then Txt(g, sd.name, tp.X + dir * 6, tp.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2), True)
                 If showAngle And sd.s > 0 Then
