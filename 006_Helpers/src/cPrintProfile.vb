@@ -37,8 +37,8 @@ Public Class cPrintProfile
         GlobalVariables.mTextBox = keep
         OrigoX = ox : OrigoY = oy
         y += ph + 12
-        Dim y1 As Single = List(g, "Dimensions", prof.dimRecord, m.X, y, m.Width / 2 - 10)
-        Dim y2 As Single = List(g, "Properties", prof.propRecord, m.X + m.Width / 2, y, m.Width / 2)
+        List(g, "Dimensions", prof.dimRecord, m.X, y, m.Width / 2 - 10)
+        List(g, "Properties", prof.propRecord, m.X + m.Width / 2, y, m.Width / 2)
         ev.HasMorePages = False
     End Sub
 
