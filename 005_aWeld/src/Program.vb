@@ -35,11 +35,11 @@ Public Module Program
         GlobalSetupSteelWeld.ReadSetupWeld()
 
         GlobalProfile.StartProfiles()
-        GlobalProfile.StartProfSteel()
         GlobalProfile.ReadProfilesSteel()
         GlobalProfile.ReadProfLship_ISO()
         GlobalProfile.ReadProfLship_JIS()
         GlobalProfile.ReadProfBF()
+        GlobalProfile.StartProfSteel()
         If IO.File.Exists(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat") Then
             GlobalProfile.ReadProfListSteel()
         Else
