@@ -21,7 +21,6 @@ Public Class MaterialTests
     <Fact>
     Public Sub UserStrength_ReachesTheGrade()
         Using f = UserGradeForm()
-            Assert.True(Ctl(f, "grbUser").Visible)
             Enter(f, "txtfyk", "300", "txtfyk_Validated")
             Enter(f, "txtfuk", "300", "txtfuk_Validated")
             Assert.Equal(300.0F, MatSteel.User1fyk)

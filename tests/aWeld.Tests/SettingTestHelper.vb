@@ -1,3 +1,4 @@
+Imports System.Collections
 Imports System.Reflection
 
 ''' <summary>
@@ -15,10 +16,12 @@ Public Module SettingTestHelper
     End Function
 
     ''' <summary>
-    ''' A new run starts with an empty grade table; Program.Start fills it again.
+    ''' A new run starts with the empty tables (grades, sections) that Program.Start fills again.
     ''' </summary>
     Public Sub Restart()
-        Globals.GlobalMaterial.MatSteelData.Clear()
+        For Each field In GetType(Globals.GlobalMain).Assembly.GetTypes().SelectMany(Function(t) t.GetFields(BindingFlags.Public Or BindingFlags.Static))
+            TryCast(field.GetValue(Nothing), IDictionary)?.Clear()
+        Next
         Program.Start()
     End Sub
 
