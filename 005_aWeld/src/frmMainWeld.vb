@@ -38,8 +38,8 @@ Public Class frmMainWeld
     End Sub
 
     Sub UpdateCalcWeld()
-
-
+        mCalcWeld.calcWeldDetail()
+        DrawWeldPic()
     End Sub
 
     Private Sub txt01_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt01.Validated
@@ -109,9 +109,9 @@ Public Class frmMainWeld
         ' sees 8.
         GlobalWritePrint.FontSize = 8
         Dim drawCSs As cDrawWeld = New cDrawWeld(newBitmap, GlobalWritePrint.FontSize, dc)
+        drawCSs.DrawWeldDetail(GlobalWeld.weldD1, SetupWeld.weldA_Gap)
 
-        ' The Graphics is disposed as soon as cDrawWeld is constructed, so it is only usable by
-        ' cDrawWeld during its constructor.
+        ' The Graphics is disposed once the sketch is drawn.
         dc.Dispose()
         Pic1.Image = Nothing
         Pic1.Image = newBitmap
@@ -143,7 +143,44 @@ Public Class frmMainWeld
     End Sub
 
     Private Sub CalcWeldToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CalcWeldToolStripMenuItem.Click
+        UpdateCalcWeld()
+    End Sub
 
+    ''' <summary>
+    ''' File menu: New restarts the weld records; Open and Save As go through the file dialogs,
+    ''' Save reuses the last project file (Main.FileName) and asks for one only when there is none.
+    ''' </summary>
+    Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem.Click
+        GlobalWeld.StartWeld()
+        WriteInput()
+        UpdateCalcWeld()
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
+        Using dlg As New OpenFileDialog
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            GlobalFile.Openfile(dlg.FileName)
+        End Using
+        WriteInput()
+        UpdateCalcWeld()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
+        If String.IsNullOrEmpty(GlobalMain.Main.FileName) Then
+            SaveAsToolStripMenuItem_Click(sender, e)
+        Else
+            GlobalFile.Savefile(GlobalMain.Main.FileName)
+        End If
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
+        Using dlg As New SaveFileDialog
+            If dlg.ShowDialog(Me) = DialogResult.OK Then GlobalFile.Savefile(dlg.FileName)
+        End Using
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
     End Sub
     Private Sub txt201_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt201.Validated
         Dim txt As TextBox = txt201
