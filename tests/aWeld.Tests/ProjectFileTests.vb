@@ -1,0 +1,26 @@
+Imports Globals
+
+Public Class ProjectFileTests
+
+    <Fact>
+    Public Sub SaveThenOpen_GivesBackTheRecordsAndKeepsThisRunsDataFolder()
+        Dim path = IO.Path.GetTempFileName()
+        Using f = Open("")
+            Dim folder = GlobalMain.Main.ProgramDatafolder
+            GlobalWeld.weldD1.t = 33 : GlobalWeld.weldC2.l = 777 : SetupWeld.gm2 = 1.4F
+            GlobalMain.Main.FileName = path
+            Fire(f, "SaveToolStripMenuItem_Click")
+
+            GlobalWeld.StartWeld() : GlobalSetupSteelWeld.StartSetupWeld()
+            GlobalMain.Main.ProgramDatafolder = "elsewhere" : GlobalMain.Main.FileName = ""
+            GlobalFile.Openfile(path)
+            Assert.Equal({33.0F, 777.0F, 1.4F}, {GlobalWeld.weldD1.t, GlobalWeld.weldC2.l, SetupWeld.gm2})
+            Assert.Equal(path, GlobalMain.Main.FileName)
+            Assert.Equal("elsewhere", GlobalMain.Main.ProgramDatafolder)
+            Assert.True(GlobalMain.Main.Demo)
+            GlobalMain.Main.ProgramDatafolder = folder
+        End Using
+        IO.File.Delete(path)
+    End Sub
+
+End Class
