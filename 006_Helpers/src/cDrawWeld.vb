@@ -230,9 +230,19 @@ Public Class cDrawWeld
                                        .pen = If(kv.Key = key, RedPen2, BlackPen1)}
             series.Add(s)
         Next
-        If weld.t <= 0 Then Exit Sub
-        Dim pt As New PointF(weld.z / weld.t, weld.root / weld.t)
-        Dim sc As cScale = Chart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), series, "h/t", "2a/t", fSize, pt.X, pt.Y)
+        If series.Count = 0 Then Exit Sub
+        ' The record's stress range on the curve of its thickness gives the endurance log N.
+        Dim pts As List(Of GlobalWeld.sWeldFat) = GlobalWeld.WeldFatList(key)
+        Dim logN As Single = pts(pts.Count - 1).y
+        For i = 1 To pts.Count - 1
+            Dim a As GlobalWeld.sWeldFat = pts(i - 1), b As GlobalWeld.sWeldFat = pts(i)
+            If (weld.Sig - a.x) * (weld.Sig - b.x) <= 0 AndAlso a.x <> b.x Then
+                logN = a.y + (b.y - a.y) * (weld.Sig - a.x) / (b.x - a.x)
+                Exit For
+            End If
+        Next
+        Dim pt As New PointF(weld.Sig, logN)
+        Dim sc As cScale = Chart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), series, ChrW(&H394) & Sig & " (MPa)", "log N", fSize, pt.X, pt.Y)
         Dim p As PointF = sc.P(pt.X, -pt.Y)
         g.FillEllipse(Redbrush, p.X - 4, p.Y - 4, 8, 8)
         g.DrawEllipse(Pens.Black, p.X - 4, p.Y - 4, 8, 8)
