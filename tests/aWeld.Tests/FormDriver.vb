@@ -7,28 +7,22 @@ Imports System.Reflection
 ''' </summary>
 Public Module FormDriver
 
-    Private Started As Boolean
-
-    ''' <summary>
-    ''' Program.Start runs once per test run (the fatigue curves it reads may be added only once);
-    ''' each test then starts from the default setup and weld records.
-    ''' </summary>
-    Public Sub StartOnce()
-        If Not Started Then Program.Start()
-        Started = True
+    ''' <summary>The program started once, each test from the default setup and weld records.</summary>
+    Public Sub Fresh()
+        StartOnce()
         GlobalSetupSteelWeld.StartSetupWeld()
         GlobalWeld.StartWeld()
     End Sub
 
     Public Function Open(name As String) As Form
-        StartOnce()
+        Fresh()
         Dim window = Program.CreateWindow(name)
         window.Show()
         Return window
     End Function
 
     Public Function Hosted(Of T As Form)(window As Form) As T
-        Return If(TypeOf window Is T, CType(window, T), AllControls(window).OfType(Of T)().First())
+        Return AllControls(window).OfType(Of T)().First()
     End Function
 
     Private Function AllControls(c As Control) As IEnumerable(Of Control)

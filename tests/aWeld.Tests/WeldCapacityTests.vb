@@ -48,7 +48,7 @@ Public Class WeldCapacityTests
     <InlineData(3, True, 1500, 0.95963)>
     <InlineData(3, False, 1500, 1.0)>
     Public Sub CalcWeldCapacity_LongWeldReducesTheForceAlong(type As Integer, longWeld As Boolean, l As Single, beta As Double)
-        StartOnce()
+        Fresh()
         SetupWeld.resplongweld = longWeld
         With GlobalWeld.weldC1
             .type = type : .a_start = 5 : .a_end = 5 : .s_start = 6 : .s_end = 6 : .z_start = 4 : .l = l

@@ -83,7 +83,7 @@ Public Class WeldDetailTests
     <InlineData(3, 8.3205, 30.0, 1000.0)>
     <InlineData(4, 8.3205, 55.0, 1000.0)>
     Public Sub CalcWeldDetail_ThroatAreaAndForceOfEachType(type As Integer, aa As Double, ax As Double, fz As Double)
-        StartOnce()
+        Fresh()
         With GlobalWeld.weldD1
             .type = type : .Sig = 100 : .Tau = 0 : .t = 10 : .aFW = 5 : .s = 6 : .z = 4
         End With
