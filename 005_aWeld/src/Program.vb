@@ -75,8 +75,9 @@ Public Module Program
     ''' </summary>
     Private Function Host(input As Form, picture As Form) As Form
         Dim window As New Form With {.Text = input.Text, .Width = input.Width + picture.Width + 20, .Height = Math.Max(input.Height, picture.Height) + 40}
-        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = input.Width}
+        Dim split As New SplitContainer With {.Dock = DockStyle.Fill}
         window.Controls.Add(split)
+        split.SplitterDistance = input.Width
         For Each pair In {New With {.f = input, .p = split.Panel1}, New With {.f = picture, .p = split.Panel2}}
             pair.f.TopLevel = False
             pair.f.Dock = DockStyle.Fill

@@ -80,8 +80,8 @@ Public Class frmWeldJoint
             For i = 0 To GlobalProfile.ProfListSteel.Count - 1
                 .Items.Add(GlobalProfile.ProfListSteel(i).NameMat)
             Next i
-            ' Selects the entry of the first section, matched by its NameMat text.
-            .SelectedItem = GlobalProfile.ProfListSteel(0).NameMat
+            ' Selects the entry of the section in use, matched by its NameMat text.
+            .SelectedItem = GlobalProfile.ProfWeld.NameMat
         End With
 
         ' The copehole group is shown only for profiles whose respCopehole is set.
