@@ -1,0 +1,49 @@
+Imports Globals
+
+Public Class WeldFatigueTests
+
+    <Fact>
+    Public Sub Fatigue_SigmaAndSizeS_StoreAndGiveForceAndRootGap()
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("fatigue")
+            Dim form = WeldWindow.Input(window)
+            WeldWindow.Enter(form, "txt12", "150")
+            WeldWindow.Enter(form, "nuds", "10")
+            Assert.Equal(150.0F, GlobalWeld.weldDF.Sig)
+            Assert.Equal(150.0F * 40 / 2, GlobalWeld.weldDF.Fz)
+            Assert.Equal(20.0F, GlobalWeld.weldDF.root)
+            Assert.Equal("2a (root gap) = 20.0", WeldWindow.Ctl(form, "lbl_r").Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Start values t = 40, s = 17, z = 8, Sig = 200: t must exceed 2s, s stay within t/2, z within
+    ''' 2s, Sig be a number not below 0.
+    ''' </summary>
+    <Theory>
+    <InlineData("nudT", "30", "t")>
+    <InlineData("nuds", "25", "s")>
+    <InlineData("nudz", "40", "z")>
+    <InlineData("txt12", "-5", "Sig")>
+    <InlineData("txt12", "abc", "Sig")>
+    Public Sub Fatigue_RefusesABadValue(control As String, bad As String, name As String)
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("fatigue"), closer As New ModalCloser
+            WeldWindow.Enter(WeldWindow.Input(window), control, bad)
+            Assert.True(closer.Count > 0)
+            Assert.NotEqual(CSng(Val(bad)), CSng(WeldWindow.Field("weldDF", name)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadWeldDataFatigue_KeepsEveryCurveWithEveryRow()
+        WeldWindow.Start()
+        Dim lines = IO.File.ReadAllLines(GlobalMain.Main.ProgramDatafolder & "Weld_DNV_FatigueData.csv")
+        Dim head = lines(0).Split(";"c)
+        Dim last = lines.Last().Split(";"c)
+        Assert.Equal(head.Length - 1, GlobalWeld.WeldFatList.Count)
+        Assert.All(GlobalWeld.WeldFatList.Values, Sub(c) Assert.Equal(lines.Length - 1, c.Count))
+        Assert.Equal(CSng(Val(last.Last())), GlobalWeld.WeldFatList(CInt(head.Last())).Last().x)
+    End Sub
+
+End Class

@@ -1,0 +1,96 @@
+Imports Globals
+
+Public Class WeldJointTests
+
+    <Fact>
+    Public Sub Joint_LoadN_StoresAndRecalculatesTheSeams()
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("joint")
+            Dim before As Single = GlobalProfile.ProfWeld.weldPoint(0).SigN
+            WeldWindow.Enter(WeldWindow.Input(window), "txt1", "560")
+            Assert.Equal(560.0F, GlobalWeld.weldJoint.N)
+            Assert.Equal(2 * before, GlobalProfile.ProfWeld.weldPoint(0).SigN, 2)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Joint_SectionChosen_IsCalculatedAndShown()
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("joint")
+            Dim combo = CType(WeldWindow.Ctl(WeldWindow.Input(window), "cboProfile"), ComboBox)
+            combo.SelectedIndex = 1
+            WeldWindow.Raise(combo, "OnSelectionChangeCommitted")
+            Assert.Equal(GlobalProfile.ProfListSteel(1).Name, GlobalProfile.ProfWeld.Name)
+            Assert.Equal(GlobalProfile.ProfListSteel(1).NameMat, combo.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The first section (tf1 = 8.5) with fillet welds: s within tf1/2, z within 2s, loads numbers.
+    ''' </summary>
+    <Theory>
+    <InlineData("nuds1", "9", "weldJ1", "s")>
+    <InlineData("nudz1", "30", "weldJ1", "z")>
+    <InlineData("txt1", "abc", "weldJoint", "N")>
+    Public Sub Joint_RefusesABadValue(control As String, bad As String, record As String, name As String)
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("joint"), closer As New ModalCloser
+            WeldWindow.Enter(WeldWindow.Input(window), control, bad)
+            Assert.True(closer.Count > 0)
+            Assert.NotEqual(CSng(Val(bad)), CSng(WeldWindow.Field(record, name)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The section button: OK makes the first section of the list the joint's, Cancel puts the
+    ''' working section back as it was before the dialog.
+    ''' </summary>
+    <Theory>
+    <InlineData(DialogResult.OK, 0)>
+    <InlineData(DialogResult.Cancel, 1)>
+    Public Sub Joint_SectionDialog_OkTakesTheFirstSection(answer As DialogResult, expected As Integer)
+        WeldWindow.Start()
+        Using window = Program.CreateWindow("joint"), clock As New Timer With {.Interval = 100}
+            Dim form = WeldWindow.Input(window)
+            Dim combo = CType(WeldWindow.Ctl(form, "cboProfile"), ComboBox)
+            combo.SelectedIndex = 1
+            WeldWindow.Raise(combo, "OnSelectionChangeCommitted")
+            GlobalProfile.Prof = GlobalProfile.ProfListSteel(2)
+            AddHandler clock.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = answer)
+            clock.Start()
+            WeldWindow.Raise(WeldWindow.Ctl(form, "btnSection"), "OnClick")
+            Assert.Equal(GlobalProfile.ProfListSteel(expected).Name, GlobalProfile.ProfWeld.Name)
+            If answer = DialogResult.Cancel Then Assert.Equal(GlobalProfile.ProfListSteel(2).Name, GlobalProfile.Prof.Name)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The start's HEA 140 with fillet welds both sides and end welds, against one change each.
+    ''' </summary>
+    <Theory>
+    <InlineData("end weld off")>
+    <InlineData("cope hole on")>
+    <InlineData("part-pen")>
+    <InlineData("single fillet")>
+    <InlineData("RHS")>
+    Public Sub CalcWeldJoint_EachBranchGivesItsOwnResult(change As String)
+        WeldWindow.Start()
+        Dim before = Result()
+        Select Case change
+            Case "end weld off" : GlobalWeld.weldJoint.respEndweld = False
+            Case "cope hole on" : GlobalWeld.weldJoint.respCopehole = True
+            Case "part-pen" : GlobalWeld.weldJ1.type = 2 : GlobalWeld.weldJ2.type = 2
+            Case "single fillet" : GlobalWeld.weldJ1.type = 1 : GlobalWeld.weldJ2.type = 1
+            Case "RHS" : GlobalProfile.ProfWeld = mMaterial.CalcMaterialProf1(GlobalProfile.ProfData141.Values(20))
+        End Select
+        Assert.NotEqual(before, Result())
+    End Sub
+
+    Private Shared Function Result() As String
+        mCalcWeldJoint.calcWeldJoint()
+        With GlobalProfile.ProfWeld
+            Return String.Join(" ", .Ax_Weld, .Az_Weld, .weldPoint(0).UF_EC41a, .weldPoint(1).UF_EC41a)
+        End With
+    End Function
+
+End Class
