@@ -9,11 +9,11 @@ Friend NotInheritable Class WeldWindow
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>
-    ''' Program.Start once a run (a second start meets the fatigue curves already listed), then the
-    ''' weld records and the first section as a new start has them.
+    ''' The program started once, then the weld records and the first section as a new start has
+    ''' them.
     ''' </summary>
     Public Shared Sub Start()
-        If GlobalWeld.WeldFatList.Count = 0 Then Program.Start()
+        StartOnce()
         GlobalWeld.StartWeld()
         GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(0)
     End Sub
