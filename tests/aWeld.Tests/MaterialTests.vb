@@ -3,6 +3,12 @@ Imports Globals.GlobalMaterial
 Imports Material
 
 Public Class MaterialTests
+    Implements IDisposable
+
+    ''' <summary>The other tests find the start's record again.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GlobalMaterial.StartMaterialSteel()
+    End Sub
 
     ''' <summary>
     ''' The grade combo is locked in demo, so the user grade is the one the form opens with.
@@ -13,16 +19,16 @@ Public Class MaterialTests
         Return New frmMaterial
     End Function
 
-    Private Shared Sub Enter(f As Form, box As String, text As String, handler As String)
-        Ctl(f, box).Text = text
-        Fire(f, handler, Ctl(f, box))
+    Private Shared Sub EnterBox(f As Form, box As String, text As String, handler As String)
+        Ctl(Of TextBox)(f, box).Text = text
+        FireFrom(f, handler, Ctl(Of TextBox)(f, box))
     End Sub
 
     <Fact>
     Public Sub UserStrength_ReachesTheGrade()
         Using f = UserGradeForm()
-            Enter(f, "txtfyk", "300", "txtfyk_Validated")
-            Enter(f, "txtfuk", "300", "txtfuk_Validated")
+            EnterBox(f, "txtfyk", "300", "txtfyk_Validated")
+            EnterBox(f, "txtfuk", "300", "txtfuk_Validated")
             Assert.Equal(300.0F, MatSteel.User1fyk)
             Assert.Equal(300.0F, MatSteel.User1fuk)
         End Using
@@ -39,7 +45,7 @@ Public Class MaterialTests
             MatSteel.User1fyk = 420
             Dim before As sMat = MatSteel
             Using closer As New ModalCloser
-                Enter(f, box, text, handler)
+                EnterBox(f, box, text, handler)
                 Assert.True(closer.Count > 0)
             End Using
             Assert.Equal(before, MatSteel)
@@ -55,11 +61,11 @@ Public Class MaterialTests
         Try
             Using f = UserGradeForm()
                 file = GlobalMain.Main.ProgramDatafolder & "MaterialSteel.dat"
-                Enter(f, "txtName", New String("x"c, 5000), "txtName_Validated")
-                Fire(f, "Button1_Click", Nothing)
-                Enter(f, "txtName", "Mat9", "txtName_Validated")
-                Enter(f, "txtdens", "7800", "txtdens_Validated")
-                Fire(f, "Button1_Click", Nothing)
+                EnterBox(f, "txtName", New String("x"c, 5000), "txtName_Validated")
+                FireFrom(f, "Button1_Click", Nothing)
+                EnterBox(f, "txtName", "Mat9", "txtName_Validated")
+                EnterBox(f, "txtdens", "7800", "txtdens_Validated")
+                FireFrom(f, "Button1_Click", Nothing)
             End Using
             Restart()
             Assert.Equal("Mat9", MatSteel.User1Desc)
@@ -75,11 +81,11 @@ Public Class MaterialTests
         Restart()
         Using f As New frmConcrete
             f.WriteMatCon()
-            Assert.Equal("0", Ctl(f, "txtConcEmod").Text)
-            Enter(f, "txtConcEmod", "30000", "txtConcEmod_Validated")
+            Assert.Equal("0", Ctl(Of TextBox)(f, "txtConcEmod").Text)
+            EnterBox(f, "txtConcEmod", "30000", "txtConcEmod_Validated")
             Assert.Equal(30000.0F, CSng(MatConcrete.Ek))
             Using closer As New ModalCloser
-                Enter(f, "txtConcdens", "-25", "txtConcdens_Validated")
+                EnterBox(f, "txtConcdens", "-25", "txtConcdens_Validated")
                 Assert.True(closer.Count > 0)
             End Using
             Assert.Equal(0.0F, MatConcrete.dens)

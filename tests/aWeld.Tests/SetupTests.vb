@@ -3,6 +3,12 @@ Imports Globals.GlobalSetupSteelWeld
 Imports Setting
 
 Public Class SetupTests
+    Implements IDisposable
+
+    ''' <summary>The other tests find the start's record again.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GlobalSetupSteelWeld.StartSetupWeld()
+    End Sub
 
     <Fact>
     Public Sub Building_KeepsWeldBGrooveAngle()
@@ -10,7 +16,7 @@ Public Class SetupTests
         SetupWeld.weldB_Grooveangle = 50
         Using f As New frmSetupWeld
             Assert.Equal(50.0F, SetupWeld.weldB_Grooveangle)
-            Assert.Equal(50D, Ctl(f, "nudalfaB").Value)
+            Assert.Equal(50D, Ctl(Of NumericUpDown)(f, "nudalfaB").Value)
         End Using
     End Sub
 
@@ -24,11 +30,11 @@ Public Class SetupTests
         Restart()
         SetupWeld.gm0 = 1.1
         Using f As New frmSetupWeld
-            Ctl(f, "cboWeld").SelectedItem = country
-            Fire(f, "cboWeld_SelectionChangeCommitted", Ctl(f, "cboWeld"))
+            Ctl(Of ComboBox)(f, "cboWeld").SelectedItem = country
+            FireFrom(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
             Assert.Equal(country, SetupWeld.CountryName)
             Assert.Equal(gm0, SetupWeld.gm0)
-            Assert.Equal(typed, Ctl(f, "nudgm0").Enabled)
+            Assert.Equal(typed, Ctl(Of NumericUpDown)(f, "nudgm0").Enabled)
         End Using
     End Sub
 
@@ -38,11 +44,11 @@ Public Class SetupTests
         Dim file As String = GlobalMain.Main.ProgramDatafolder & "SetupWeld.dat"
         Try
             Using f As New frmSetupWeld
-                Ctl(f, "cboWeld").SelectedItem = "Norway"
-                Fire(f, "cboWeld_SelectionChangeCommitted", Ctl(f, "cboWeld"))
-                Ctl(f, "nudalfaB").Value = 55
-                Ctl(f, "chkLongWeld").Checked = False
-                Fire(f, "Button1_Click_1", Nothing)
+                Ctl(Of ComboBox)(f, "cboWeld").SelectedItem = "Norway"
+                FireFrom(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
+                Ctl(Of NumericUpDown)(f, "nudalfaB").Value = 55
+                Ctl(Of CheckBox)(f, "chkLongWeld").Checked = False
+                FireFrom(f, "Button1_Click_1", Nothing)
             End Using
             Restart()
             Assert.Equal("Norway", SetupWeld.CountryName)
