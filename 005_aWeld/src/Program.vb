@@ -14,7 +14,8 @@ Public Module Program
         Application.SetCompatibleTextRenderingDefault(False)
         Start()
         If args.Length > 1 Then GlobalFile.Openfile(args(1))
-        Application.Run(CreateWindow(If(args.Length > 0, args(0), "")))
+        ' Shown as a dialog, so that the OK and Cancel of a dialog opened alone close it.
+        CreateWindow(If(args.Length > 0, args(0), "")).ShowDialog()
     End Sub
 
     Public Sub Start()
