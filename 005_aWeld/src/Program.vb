@@ -14,8 +14,11 @@ Public Module Program
         Application.SetCompatibleTextRenderingDefault(False)
         Start()
         If args.Length > 1 Then GlobalFile.Openfile(args(1))
-        ' Shown as a dialog, so that the OK and Cancel of a dialog opened alone close it.
-        CreateWindow(If(args.Length > 0, args(0), "")).ShowDialog()
+        Dim name As String = If(args.Length > 0, args(0).ToLowerInvariant(), "")
+        Dim window As Form = CreateWindow(name)
+        ' A dialog opened alone is shown as one, so that its OK and Cancel close it; the other
+        ' windows run as the application (a dialog would disable the forms that a host holds).
+        If {"setup", "material", "concrete", "profile"}.Contains(name) Then window.ShowDialog() Else Application.Run(window)
     End Sub
 
     Public Sub Start()
