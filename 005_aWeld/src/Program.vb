@@ -14,7 +14,11 @@ Public Module Program
         Application.SetCompatibleTextRenderingDefault(False)
         Start()
         If args.Length > 1 Then GlobalFile.Openfile(args(1))
-        Application.Run(CreateWindow(If(args.Length > 0, args(0), "")))
+        Dim name As String = If(args.Length > 0, args(0).ToLowerInvariant(), "")
+        Dim window As Form = CreateWindow(name)
+        ' A dialog opened alone is shown as one, so that its OK and Cancel close it; the other
+        ' windows run as the application (a dialog would disable the forms that a host holds).
+        If {"setup", "material", "concrete", "profile"}.Contains(name) Then window.ShowDialog() Else Application.Run(window)
     End Sub
 
     Public Sub Start()
@@ -35,11 +39,11 @@ Public Module Program
         GlobalSetupSteelWeld.ReadSetupWeld()
 
         GlobalProfile.StartProfiles()
-        GlobalProfile.StartProfSteel()
         GlobalProfile.ReadProfilesSteel()
         GlobalProfile.ReadProfLship_ISO()
         GlobalProfile.ReadProfLship_JIS()
         GlobalProfile.ReadProfBF()
+        GlobalProfile.StartProfSteel()
         If IO.File.Exists(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat") Then
             GlobalProfile.ReadProfListSteel()
         Else
@@ -75,8 +79,9 @@ Public Module Program
     ''' </summary>
     Private Function Host(input As Form, picture As Form) As Form
         Dim window As New Form With {.Text = input.Text, .Width = input.Width + picture.Width + 20, .Height = Math.Max(input.Height, picture.Height) + 40}
-        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = input.Width}
+        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel1}
         window.Controls.Add(split)
+        split.SplitterDistance = input.Width
         For Each pair In {New With {.f = input, .p = split.Panel1}, New With {.f = picture, .p = split.Panel2}}
             pair.f.TopLevel = False
             pair.f.Dock = DockStyle.Fill
