@@ -10,12 +10,8 @@ Public Class ProfileTests
 
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
 
-    Private Shared Started As Boolean
-
-    ''' <summary>The start runs once a process: it adds the data files' rows to dictionaries.</summary>
     Private Shared Function OpenDialog() As Form
-        If Not Started Then aWeld.Program.Start()
-        Started = True
+        StartOnce()
         Dim f = aWeld.Program.CreateWindow("profile")
         f.Show()
         Application.DoEvents()
