@@ -259,22 +259,24 @@ Public Class cDrawWeld
 
     Public Sub DrawWeldGroove()
         Dim sw As GlobalSetupSteelWeld.sSetupSteel = GlobalSetupSteelWeld.SetupWeld
-        Dim none As sSide
-        Dim half As Single = bmp.Width / 2
-        Dim y As Single = Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
-        Txt(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
-        DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, PartPen(8, 4, sw.weldA_Grooveangle), 0, True)
-        DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, PartPen(8, 4, sw.weldB_Grooveangle), 0, True)
+        DrawWeldAB(PartPen(8, 4, sw.weldA_Grooveangle), PartPen(8, 4, sw.weldB_Grooveangle), 0, 0, True)
     End Sub
 
     Public Sub DrawWeldGap()
         Dim sw As GlobalSetupSteelWeld.sSetupSteel = GlobalSetupSteelWeld.SetupWeld
+        DrawWeldAB(Fillet(6), Fillet(6), sw.weldA_Gap, sw.weldB_Gap, False)
+    End Sub
+
+    ''' <summary>
+    ''' Weld A in the left half, weld B in the right, each on a 20 mm plate.
+    ''' </summary>
+    Private Sub DrawWeldAB(sideA As sSide, sideB As sSide, gapA As Single, gapB As Single, showAngle As Boolean)
         Dim none As sSide
         Dim half As Single = bmp.Width / 2
         Dim y As Single = Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
         Txt(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
-        DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, Fillet(6), sw.weldA_Gap)
-        DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, Fillet(6), sw.weldB_Gap)
+        DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, sideA, gapA, showAngle)
+        DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, sideB, gapB, showAngle)
     End Sub
 
 End Class
