@@ -606,4 +606,11 @@ Public Class frmMaterial
     Private Sub frmMaterial_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
     End Sub
+
+    ''' <summary>
+    ''' Closing validates the active box only, as on Windows: Mono's closing validates every box.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return Validate(True)
+    End Function
 End Class

@@ -227,7 +227,7 @@ Partial Public Class frmProfile
     ''' Only the rubber-band line from the press point to the current pointer position is drawn
     ''' here, and only during a drag; the section diagram itself comes from DrawProfilePic.
     ''' </summary>
-    Private Sub Pic2_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub Pic2_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Pic1.Paint
         If MouseDown Then
             e.Graphics.DrawLine(BluePen, MouseDownPt.X, MouseDownPt.Y, MouseUpPt.X, MouseUpPt.Y)
         End If

@@ -3,16 +3,18 @@ Imports Globals.GlobalProfile
 Partial Public Class frmProfile
 
     ''' <summary>
-    ''' Shows the section files last used in mnuRec1 to mnuRec4; the text starts with three
-    ''' characters that mnuRec1_Click cuts off before it opens the path.
+    ''' Shows the section file last used in mnuRec1, the one that mnuRec1_Click opens; the text starts
+    ''' with three characters that mnuRec1_Click cuts off before it opens the path.
     ''' </summary>
     Private Sub GetRecentFilesSection()
-        Dim items() As ToolStripMenuItem = {mnuRec1, mnuRec2, mnuRec3, mnuRec4}
-        For i = 0 To items.Length - 1
-            ' Available, not Visible: Visible reads False while the File menu is closed.
-            items(i).Available = i < RecentFilesSection.Count
-            If items(i).Available Then items(i).Text = "&" & (i + 1) & " " & RecentFilesSection(i)
-        Next
+        mnuRec2.Available = False
+        mnuRec3.Available = False
+        mnuRec4.Available = False
+        ' Available, not Visible: Visible reads False while the File menu is closed.
+        mnuRec1.Available = RecentFilesSection.Count > 0
+        If mnuRec1.Available Then
+            mnuRec1.Text = "&1 " & RecentFilesSection(0)
+        End If
     End Sub
 
     ''' <summary>
@@ -58,8 +60,7 @@ Partial Public Class frmProfile
     End Sub
 
     ''' <summary>
-    ''' Closing validates as on Windows, the active box only: Mono's closing validates every box,
-    ''' the hidden, empty ones of the other section types too, and shows a refusal for each.
+    ''' Closing validates the active box only, as on Windows: Mono's closing validates every box.
     ''' </summary>
     Public Overrides Function ValidateChildren() As Boolean
         Return Validate(True)

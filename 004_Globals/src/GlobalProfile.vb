@@ -1207,8 +1207,8 @@ Public Module GlobalProfile
                     wplz = wplz - 4 * Ayt * y1 + 4 * Ikl * y2
                     wplz = wplz / 1000
                     ' Because 2·tw·a = 4a²t/s0, ix is t³·s0/3 plus the closed-section term
-                    ' 4a²t/s0, divided by 10000. About 7031 in the example, and it is stored
-                    ' without scaling back.
+                    ' 4a²t/s0, divided by 10000. About 7031 in the example, and it is
+                    ' multiplied back on storage.
                     ix = (t ^ 3 * s0 / 3 + 2 * tw * a) / 10000
                     iw = 10 * (ix / (t + tw / t))
 
@@ -1229,12 +1229,12 @@ Public Module GlobalProfile
                     Prof.Ay = 2 * (d - 2 * t) * t
                     Prof.Az = 2 * (h - 2 * t) * t
                     Prof.Iy = iz1 * 10000
-                    Prof.Wely1 = wely
-                    Prof.Wply = wply
+                    Prof.Wely1 = wely * 1000
+                    Prof.Wply = wply * 1000
                     Prof.Iz = iy1 * 10000
-                    Prof.Welz1 = welz
-                    Prof.Wplz = wplz
-                    Prof.Ix = ix
+                    Prof.Welz1 = welz * 1000
+                    Prof.Wplz = wplz * 1000
+                    Prof.Ix = ix * 10000
 
                     Prof.ezel = Prof.h / 2
                     Prof.IdGr = 140

@@ -282,6 +282,50 @@ Public Class frmMainWeld
         UpdateCalcWeld()
     End Sub
 
+    Private Sub txt02_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt02.Validated
+        Dim txt As TextBox = txt02
+        Dim x01 As Single
+        Try
+            x01 = convertDecimal(txt.Text)
+            If x01 < 0 Then
+                MsgBox(" Input >=0 ")
+                txt.Focus()
+                Exit Sub
+            End If
+            txt.Text = Format(x01, "#0.0")
+            x01 = txt.Text
+        Catch ex As Exception
+            MsgBox(" You Must Enter a positive number ")
+            txt.Focus()
+            Exit Sub
+        End Try
+        GlobalWeld.weldD1.Sig = x01
+
+        UpdateCalcWeld()
+    End Sub
+
+    Private Sub txt03_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt03.Validated
+        Dim txt As TextBox = txt03
+        Dim x01 As Single
+        Try
+            x01 = convertDecimal(txt.Text)
+            If x01 < 0 Then
+                MsgBox(" Input >=0 ")
+                txt.Focus()
+                Exit Sub
+            End If
+            txt.Text = Format(x01, "#0.0")
+            x01 = txt.Text
+        Catch ex As Exception
+            MsgBox(" You Must Enter a positive number ")
+            txt.Focus()
+            Exit Sub
+        End Try
+        GlobalWeld.weldD1.Tau = x01
+
+        UpdateCalcWeld()
+    End Sub
+
     ''' <summary>
     ''' Enter or Down moves through the loop txt01 → txt101 → txt102 → txt103 → txt01, and Up moves
     ''' the opposite way. SuppressKeyPress stops the Enter key from reaching the TextBox.

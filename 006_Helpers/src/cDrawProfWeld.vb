@@ -24,7 +24,7 @@ Public Class cDrawProfWeld
         Dim lh As Single = g.MeasureString("Xg", Fnt(fSize)).Height
         Dim y As Single = Txt(g, prof.Name & "   " & prof.NameMat, 6, 4, fSize, Blackbrush, 0, True).Bottom
         y = Txt(g, "Weld 1: " & WeldText(weld1), 6, y, fSize).Bottom
-        If Not weld2.respInactive Then y = Txt(g, "Weld 2: " & WeldText(weld2), 6, y, fSize).Bottom
+        y = Txt(g, "Weld 2: " & WeldText(weld2), 6, y, fSize).Bottom
         Dim path As Drawing2D.GraphicsPath = ProfilePath(prof)
         Dim bb As RectangleF = path.GetBounds()
         If prof.RectWeld IsNot Nothing Then

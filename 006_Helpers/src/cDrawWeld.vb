@@ -233,7 +233,9 @@ Public Class cDrawWeld
         If series.Count = 0 Then Exit Sub
         ' The record's stress range on the curve of its thickness gives the endurance log N.
         Dim pts As List(Of GlobalWeld.sWeldFat) = GlobalWeld.WeldFatList(key)
+        ' a range above the curve's top belongs at its top end, one below its foot at the longest life
         Dim logN As Single = pts(pts.Count - 1).y
+        If weld.Sig > pts(0).x Then logN = pts(0).y
         For i = 1 To pts.Count - 1
             Dim a As GlobalWeld.sWeldFat = pts(i - 1), b As GlobalWeld.sWeldFat = pts(i)
             If (weld.Sig - a.x) * (weld.Sig - b.x) <= 0 AndAlso a.x <> b.x Then

@@ -22,7 +22,10 @@ Public Module mDrawProfile
         DimLine(g, sc.P(bb.Right, bb.Top), sc.P(bb.Right, bb.Bottom), -lh * 0.8!, "h = " & Fmt(h) & mm, fontSize)
         Dim axis As New Pen(Color.Gray, 1) With {.DashStyle = DashStyle.DashDot}
         If prof.ez > 0 And prof.ez <= bb.Bottom Then
-            Dim c As PointF = sc.P(prof.ey, prof.ez)
+            ' an angle's ey is measured from its heel, the other sections' from the centre line
+            Dim ey As Single = prof.ey
+            If prof.Id >= 160 And prof.Id < 170 Then ey = bb.Left + prof.ey
+            Dim c As PointF = sc.P(ey, prof.ez)
             g.DrawLine(axis, area.X - lh, c.Y, sc.P(bb.Right, 0).X + lh, c.Y)
             g.DrawLine(axis, c.X, area.Y - lh, c.X, area.Bottom + lh)
             Txt(g, "y", area.X - lh, c.Y, fontSize, Brushes.Gray, 2, False, True)
@@ -144,8 +147,8 @@ Public Module mDrawProfile
                     Dim bb As Single = If(.b > 0, .b, b1)
                     Dim y0 As Single = -bb / 2
                     l.AddRange({New PointF(y0, 0), New PointF(y0 + tw, 0)})
-                    Arc(l, y0 + tw + r, .h - tf1 - r, r, 180, 90)
-                    l.AddRange({New PointF(bb / 2, .h - tf1), New PointF(bb / 2, .h), New PointF(y0, .h)})
+                    Arc(l, y0 + tw + r, .h - tf2 - r, r, 180, 90)
+                    l.AddRange({New PointF(bb / 2, .h - tf2), New PointF(bb / 2, .h), New PointF(y0, .h)})
                 Case 401 To 409
                     p.AddRectangle(New RectangleF(-.plb / 2, -.plt, .plb, .plt))
                     Dim sw As Single = .sttw, sh As Single = .sth, y0 As Single = -sw / 2
