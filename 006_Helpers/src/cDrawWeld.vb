@@ -248,7 +248,13 @@ Public Class cDrawWeld
         Dim p As PointF = sc.P(pt.X, -pt.Y)
         g.FillEllipse(Redbrush, p.X - 4, p.Y - 4, 8, 8)
         g.DrawEllipse(Pens.Black, p.X - 4, p.Y - 4, 8, 8)
-        Txt(g, "(" & Format(pt.X, Dec2) & "; " & Format(pt.Y, Dec2) & ")", p.X + 6, p.Y - LineH(), fSize, Redbrush)
+        Dim label As String = "(" & Format(pt.X, Dec2) & "; " & Format(pt.Y, Dec2) & ")"
+        ' the label goes left of the point where it would pass the picture's right edge
+        If p.X + 6 + g.MeasureString(label, Fnt(fSize)).Width > bmp.Width Then
+            Txt(g, label, p.X - 6, p.Y - LineH(), fSize, Redbrush, 2)
+        Else
+            Txt(g, label, p.X + 6, p.Y - LineH(), fSize, Redbrush)
+        End If
     End Sub
 
     Private Function NearestCurve(t As Single) As Integer
