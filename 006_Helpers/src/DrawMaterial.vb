@@ -33,7 +33,7 @@ Public Class DrawMaterial
         ElseIf m.MatData.fyklist IsNot Nothing Then
             bands.AddRange(m.MatData.fyklist.OrderBy(Function(f) f.t))
         End If
-        Dim y As Single = Txt(g, name & "   " & m.MatData.Desc, 6, 4, fSize, Blackbrush, 0, True).Bottom
+        Dim y As Single = WriteText(g, name & "   " & m.MatData.Desc, 6, 4, fSize, Blackbrush, 0, True).Bottom
         If bands.Count = 0 Then Exit Sub
         Dim fy As New sSeries With {.pts = New List(Of PointF), .pen = RedPen2, .name = "fyk"}
         Dim fu As New sSeries With {.pts = New List(Of PointF), .pen = BluePen2, .name = "fuk"}
@@ -43,13 +43,13 @@ Public Class DrawMaterial
             fu.pts.Add(New PointF(t0, band.fuk)) : fu.pts.Add(New PointF(band.t, band.fuk))
             t0 = band.t
         Next
-        Dim sc As cScale = Chart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), New List(Of sSeries) From {fy, fu},
+        Dim sc As cScale = DrawChart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), New List(Of sSeries) From {fy, fu},
                                  "t [mm]", "f [MPa]", fSize)
         t0 = 0
         For Each band In bands
-            Dim px As Single = (sc.P(t0, 0).X + sc.P(band.t, 0).X) / 2
-            Txt(g, Format(band.fyk, Dec0), px, sc.P(0, -band.fyk).Y, fSize, Redbrush, 1, False, True)
-            Txt(g, Format(band.fuk, Dec0), px, sc.P(0, -band.fuk).Y - g.MeasureString("0", Fnt(fSize)).Height, fSize, BluebrushDark, 1)
+            Dim px As Single = (sc.ToPoint(t0, 0).X + sc.ToPoint(band.t, 0).X) / 2
+            WriteText(g, Format(band.fyk, Dec0), px, sc.ToPoint(0, -band.fyk).Y, fSize, Redbrush, 1, False, True)
+            WriteText(g, Format(band.fuk, Dec0), px, sc.ToPoint(0, -band.fuk).Y - g.MeasureString("0", GetFont(fSize)).Height, fSize, BluebrushDark, 1)
             t0 = band.t
         Next
     End Sub

@@ -37,12 +37,12 @@ Public Class cDrawWeld
     End Function
 
     Private Function LineH() As Single
-        Return g.MeasureString("Xg", Fnt(fSize)).Height
+        Return g.MeasureString("Xg", GetFont(fSize)).Height
     End Function
 
     Private Function TextLines(lines As IEnumerable(Of String), x As Single, y As Single) As Single
         For Each s In lines
-            y = Txt(g, s, x, y, fSize).Bottom
+            y = WriteText(g, s, x, y, fSize).Bottom
         Next
         Return y
     End Function
@@ -81,30 +81,30 @@ Public Class cDrawWeld
         Dim zb As Single = -gap
         Dim w As Single = t / 2 + 1.5! * ext
         ' base plate and plate
-        FillRect(g, sc.R(-w, 0, 2 * w, tb), PlateHatch)
-        g.FillRectangle(BackDiagonal, sc.R(-w, 0, 2 * w, tb))
-        Dim pl As New List(Of PointF) From {sc.P(-t / 2, -H), sc.P(t / 2, -H)}
+        FillRectangle(g, sc.ToRect(-w, 0, 2 * w, tb), PlateHatch)
+        g.FillRectangle(BackDiagonal, sc.ToRect(-w, 0, 2 * w, tb))
+        Dim pl As New List(Of PointF) From {sc.ToPoint(-t / 2, -H), sc.ToPoint(t / 2, -H)}
         If sR.kind = 2 Then
-            pl.Add(sc.P(t / 2, zb - Height(sR))) : pl.Add(sc.P(t / 2 - sR.s, zb))
+            pl.Add(sc.ToPoint(t / 2, zb - Height(sR))) : pl.Add(sc.ToPoint(t / 2 - sR.s, zb))
         Else
-            pl.Add(sc.P(t / 2, zb))
+            pl.Add(sc.ToPoint(t / 2, zb))
         End If
         If sL.kind = 2 Then
-            pl.Add(sc.P(-t / 2 + sL.s, zb)) : pl.Add(sc.P(-t / 2, zb - Height(sL)))
+            pl.Add(sc.ToPoint(-t / 2 + sL.s, zb)) : pl.Add(sc.ToPoint(-t / 2, zb - Height(sL)))
         Else
-            pl.Add(sc.P(-t / 2, zb))
+            pl.Add(sc.ToPoint(-t / 2, zb))
         End If
-        FillPoly(g, pl.ToArray, PlateHatch2)
+        FillPolygon(g, pl.ToArray, PlateHatch2)
         DrawSide(sc, t, sR, 1, zb, tb, showAngle)
         DrawSide(sc, t, sL, -1, zb, tb, showAngle)
-        DimLine(g, sc.P(-t / 2, -H), sc.P(t / 2, -H), -10, "t = " & Fmt(t) & mm, fSize)
+        DimLine(g, sc.ToPoint(-t / 2, -H), sc.ToPoint(t / 2, -H), -10, "t = " & FormatValue(t) & mm, fSize)
         If gap > 0 Then
-            Dim gp As PointF = sc.P(0, zb / 2)
-            g.DrawLine(Pens.Blue, gp.X, gp.Y, gp.X, sc.P(0, tb).Y + 4)
-            Txt(g, "gap = " & Fmt(gap) & mm, gp.X, sc.P(0, tb).Y + 4, fSize, Brushes.Blue, 1)
+            Dim gp As PointF = sc.ToPoint(0, zb / 2)
+            g.DrawLine(Pens.Blue, gp.X, gp.Y, gp.X, sc.ToPoint(0, tb).Y + 4)
+            WriteText(g, "gap = " & FormatValue(gap) & mm, gp.X, sc.ToPoint(0, tb).Y + 4, fSize, Brushes.Blue, 1)
         End If
         If sL.kind = 2 And sR.kind = 2 AndAlso t - sL.s - sR.s > 0 Then
-            Txt(g, "root = " & Fmt(t - sL.s - sR.s) & mm, sc.P(0, zb).X, sc.P(0, -H / 2).Y, fSize, Blackbrush, 1)
+            WriteText(g, "root = " & FormatValue(t - sL.s - sR.s) & mm, sc.ToPoint(0, zb).X, sc.ToPoint(0, -H / 2).Y, fSize, Blackbrush, 1)
         End If
     End Sub
 
@@ -125,26 +125,26 @@ Public Class cDrawWeld
         Select Case sd.kind
             Case 1
                 Dim leg As Single = h
-                FillPoly(g, sc.Pts(dir * f, 0, dir * (f + leg), 0, dir * f, -leg), WeldHatch)
-                g.FillPolygon(WeldHatch01, sc.Pts(dir * f, 0, dir * (f + leg), 0, dir * f, -leg))
-                Dim a0 As PointF = sc.P(dir * f, 0), a1 As PointF = sc.P(dir * (f + leg / 2), -leg / 2)
+                FillPolygon(g, sc.ToPoints(dir * f, 0, dir * (f + leg), 0, dir * f, -leg), WeldHatch)
+                g.FillPolygon(WeldHatch01, sc.ToPoints(dir * f, 0, dir * (f + leg), 0, dir * f, -leg))
+                Dim a0 As PointF = sc.ToPoint(dir * f, 0), a1 As PointF = sc.ToPoint(dir * (f + leg / 2), -leg / 2)
                 Arrow(g, Pens.Black, a0, a1, False)
-                Dim ta As PointF = sc.P(dir * (f + leg * 0.5!), -leg)
-                Txt(g, sd.name & If(sd.name <> "", ": ", "") & "a = " & Fmt(sd.a), ta.X + dir * 3, ta.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2))
+                Dim ta As PointF = sc.ToPoint(dir * (f + leg * 0.5!), -leg)
+                WriteText(g, sd.name & If(sd.name <> "", ": ", "") & "a = " & FormatValue(sd.a), ta.X + dir * 3, ta.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2))
             Case 2
-                Dim pp() As PointF = sc.Pts(dir * (f - sd.s), zb, dir * f, zb - h, dir * (f + sd.z), 0, dir * (f - sd.s), 0)
-                FillPoly(g, pp, WeldHatch)
+                Dim pp() As PointF = sc.ToPoints(dir * (f - sd.s), zb, dir * f, zb - h, dir * (f + sd.z), 0, dir * (f - sd.s), 0)
+                FillPolygon(g, pp, WeldHatch)
                 g.FillPolygon(WeldHatch01, pp)
-                If sd.s > 0 Then DimLine(g, sc.P(dir * (f - sd.s), tb), sc.P(dir * f, tb), 8 * dir, "s=" & Fmt(sd.s), fSize)
-                If sd.z > 0 Then DimLine(g, sc.P(dir * f, tb), sc.P(dir * (f + sd.z), tb), (10 + LineH()) * dir, "z=" & Fmt(sd.z), fSize)
-                Dim tp As PointF = sc.P(dir * (f + sd.z / 2), -h / 2)
-                If sd.name <> "" Then Txt(g, sd.name, tp.X + dir * 6, tp.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2), True)
+                If sd.s > 0 Then DimLine(g, sc.ToPoint(dir * (f - sd.s), tb), sc.ToPoint(dir * f, tb), 8 * dir, "s=" & FormatValue(sd.s), fSize)
+                If sd.z > 0 Then DimLine(g, sc.ToPoint(dir * f, tb), sc.ToPoint(dir * (f + sd.z), tb), (10 + LineH()) * dir, "z=" & FormatValue(sd.z), fSize)
+                Dim tp As PointF = sc.ToPoint(dir * (f + sd.z / 2), -h / 2)
+                If sd.name <> "" Then WriteText(g, sd.name, tp.X + dir * 6, tp.Y - LineH(), fSize, Blackbrush, If(dir > 0, 0, 2), True)
                 If showAngle And sd.s > 0 Then
-                    Dim c As PointF = sc.P(dir * (f - sd.s), zb)
-                    Dim r As Single = Math.Max(12, sd.s * sc.sc * 0.6!)
+                    Dim c As PointF = sc.ToPoint(dir * (f - sd.s), zb)
+                    Dim r As Single = Math.Max(12, sd.s * sc.scaleY * 0.6!)
                     Dim st As Single = If(dir > 0, -sd.ang, 180)
                     g.DrawArc(Pens.Blue, c.X - r, c.Y - r, 2 * r, 2 * r, st, sd.ang)
-                    Txt(g, ChrW(Greek.alfa) & " = " & Fmt(sd.ang) & ChrW(&HB0), c.X - dir * 4, c.Y - r - LineH(), fSize, Brushes.Blue, If(dir > 0, 2, 0))
+                    WriteText(g, ChrW(Greek.alfa) & " = " & FormatValue(sd.ang) & ChrW(&HB0), c.X - dir * 4, c.Y - r - LineH(), fSize, Brushes.Blue, If(dir > 0, 2, 0))
                 End If
         End Select
     End Sub
@@ -154,29 +154,29 @@ Public Class cDrawWeld
         Dim x As Single = 6, y As Single = 4
         Dim lines As New List(Of String)
         lines.Add(weld.id & "  -  " & TypeName(weld) & "   " & weld.Mat.MatData.Name)
-        Dim sz As String = "t = " & Fmt(weld.t) & mm
-        If weld.type <> 2 And weld.type <> 3 Then sz &= "   a = " & Fmt(weld.aFW) & mm
-        If weld.type >= 2 Then sz &= "   s = " & Fmt(weld.s) & mm & "   z = " & Fmt(weld.z) & mm
+        Dim sz As String = "t = " & FormatValue(weld.t) & mm
+        If weld.type <> 2 And weld.type <> 3 Then sz &= "   a = " & FormatValue(weld.aFW) & mm
+        If weld.type >= 2 Then sz &= "   s = " & FormatValue(weld.s) & mm & "   z = " & FormatValue(weld.z) & mm
         lines.Add(sz)
-        lines.Add(Sig & " = " & Fmt(weld.Sig) & mpa & "   " & Tau & " = " & Fmt(weld.Tau) & mpa)
+        lines.Add(Sig & " = " & FormatValue(weld.Sig) & mpa & "   " & Tau & " = " & FormatValue(weld.Tau) & mpa)
         y = TextLines(lines, x, y)
         If weld.type = 4 Then
             Dim col As Single = bmp.Width / 2
-            Txt(g, "L: aa = " & Fmt(weld.aaL) & mm, x, y, fSize)
-            Txt(g, "R: aa = " & Fmt(weld.aaR) & mm, col, y, fSize)
+            WriteText(g, "L: aa = " & FormatValue(weld.aaL) & mm, x, y, fSize)
+            WriteText(g, "R: aa = " & FormatValue(weld.aaR) & mm, col, y, fSize)
             y += lh
             Dim y2 As Single = y
-            y = UFLine(g, "UF 4.1a", weld.UF_EC41aL, x, y, fSize)
-            y = UFLine(g, "UF 4.1b", weld.UF_EC41bL, x, y, fSize)
-            y = UFLine(g, "UF 4.2", weld.UF_EC42L, x, y, fSize)
-            y2 = UFLine(g, "UF 4.1a", weld.UF_EC41aR, col, y2, fSize)
-            y2 = UFLine(g, "UF 4.1b", weld.UF_EC41bR, col, y2, fSize)
-            y2 = UFLine(g, "UF 4.2", weld.UF_EC42R, col, y2, fSize)
+            y = WriteUtilisation(g, "UF 4.1a", weld.UF_EC41aL, x, y, fSize)
+            y = WriteUtilisation(g, "UF 4.1b", weld.UF_EC41bL, x, y, fSize)
+            y = WriteUtilisation(g, "UF 4.2", weld.UF_EC42L, x, y, fSize)
+            y2 = WriteUtilisation(g, "UF 4.1a", weld.UF_EC41aR, col, y2, fSize)
+            y2 = WriteUtilisation(g, "UF 4.1b", weld.UF_EC41bR, col, y2, fSize)
+            y2 = WriteUtilisation(g, "UF 4.2", weld.UF_EC42R, col, y2, fSize)
         Else
-            y = Txt(g, "aa = " & Fmt(weld.aa) & mm, x, y, fSize).Bottom
-            y = UFLine(g, "UF 4.1a", weld.UF_EC41a, x, y, fSize)
-            y = UFLine(g, "UF 4.1b", weld.UF_EC41b, x, y, fSize)
-            y = UFLine(g, "UF 4.2", weld.UF_EC42, x, y, fSize)
+            y = WriteText(g, "aa = " & FormatValue(weld.aa) & mm, x, y, fSize).Bottom
+            y = WriteUtilisation(g, "UF 4.1a", weld.UF_EC41a, x, y, fSize)
+            y = WriteUtilisation(g, "UF 4.1b", weld.UF_EC41b, x, y, fSize)
+            y = WriteUtilisation(g, "UF 4.2", weld.UF_EC42, x, y, fSize)
         End If
         Dim sides() As sSide = WeldSides(weld)
         Dim g0 As Single = If(weld.type = 0 Or weld.type = 1, gap, 0)
@@ -187,13 +187,13 @@ Public Class cDrawWeld
         Dim res As List(Of GlobalWeld.sWeldCap) = If(weld.number = 2, GlobalWeld.weldC2Res, GlobalWeld.weldC1Res)
         Dim isFW As Boolean = weld.type = 1
         Dim lines As New List(Of String)
-        lines.Add(weld.id & "  -  " & If(isFW, "Fillet", "PartPen") & "   " & weld.Mat.MatData.Name & "   l = " & Fmt(weld.l) & mm)
+        lines.Add(weld.id & "  -  " & If(isFW, "Fillet", "PartPen") & "   " & weld.Mat.MatData.Name & "   l = " & FormatValue(weld.l) & mm)
         If isFW Then
-            lines.Add("a = " & Fmt(weld.aFW) & mm & "   aa = " & Fmt(weld.aa) & mm)
+            lines.Add("a = " & FormatValue(weld.aFW) & mm & "   aa = " & FormatValue(weld.aa) & mm)
         Else
-            lines.Add("s = " & Fmt(weld.s) & mm & "   z = " & Fmt(weld.z) & mm & "   aa = " & Fmt(weld.aa) & mm)
+            lines.Add("s = " & FormatValue(weld.s) & mm & "   z = " & FormatValue(weld.z) & mm & "   aa = " & FormatValue(weld.aa) & mm)
         End If
-        lines.Add("Fx,Rd = " & Fmt(weld.Fx / 1000) & kN & "   Fz,Rd = " & Fmt(weld.Fz / 1000) & kN)
+        lines.Add("Fx,Rd = " & FormatValue(weld.Fx / 1000) & kN & "   Fz,Rd = " & FormatValue(weld.Fz / 1000) & kN)
         Dim y As Single = TextLines(lines, 6, 4)
         Dim showChart As Boolean = weld.nStep AndAlso res IsNot Nothing AndAlso res.Count > 0
         Dim hSketch As Single = If(showChart, (bmp.Height - y) * 0.42!, bmp.Height - y)
@@ -209,12 +209,12 @@ Public Class cDrawWeld
             fx.pts.Add(New PointF(xv, c.Fx / 1000))
             fz.pts.Add(New PointF(xv, c.Fz / 1000))
         Next
-        Dim sc As cScale = Chart(g, New RectangleF(0, y + hSketch, bmp.Width, bmp.Height - y - hSketch),
+        Dim sc As cScale = DrawChart(g, New RectangleF(0, y + hSketch, bmp.Width, bmp.Height - y - hSketch),
                                  New List(Of sSeries) From {fx, fz}, If(isFW, "a [mm]", "s [mm]"), "F,Rd [kN]", fSize)
         For Each c In res
             Dim xv As Single = If(isFW, c.a, c.s)
             For Each v In {c.Fx, c.Fz}
-                Dim p As PointF = sc.P(xv, -v / 1000)
+                Dim p As PointF = sc.ToPoint(xv, -v / 1000)
                 g.FillEllipse(Blackbrush, p.X - 2, p.Y - 2, 4, 4)
             Next
         Next
@@ -222,7 +222,7 @@ Public Class cDrawWeld
 
     Public Sub DrawWeldFatigue(weld As GlobalWeld.sWeld)
         Dim y As Single = TextLines({weld.id & "  -  fatigue, partial penetration both sides",
-                                     "t = " & Fmt(weld.t) & mm & "   2a = " & Fmt(weld.root) & mm & "   z = " & Fmt(weld.z) & mm}, 6, 4)
+                                     "t = " & FormatValue(weld.t) & mm & "   2a = " & FormatValue(weld.root) & mm & "   z = " & FormatValue(weld.z) & mm}, 6, 4)
         Dim series As New List(Of sSeries)
         Dim key As Integer = NearestCurve(weld.t)
         For Each kv In GlobalWeld.WeldFatList
@@ -244,16 +244,16 @@ Public Class cDrawWeld
             End If
         Next
         Dim pt As New PointF(weld.Sig, logN)
-        Dim sc As cScale = Chart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), series, ChrW(&H394) & Sig & " (MPa)", "log N", fSize, pt.X, pt.Y)
-        Dim p As PointF = sc.P(pt.X, -pt.Y)
+        Dim sc As cScale = DrawChart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), series, ChrW(&H394) & Sig & " (MPa)", "log N", fSize, pt.X, pt.Y)
+        Dim p As PointF = sc.ToPoint(pt.X, -pt.Y)
         g.FillEllipse(Redbrush, p.X - 4, p.Y - 4, 8, 8)
         g.DrawEllipse(Pens.Black, p.X - 4, p.Y - 4, 8, 8)
         Dim label As String = "(" & Format(pt.X, Dec2) & "; " & Format(pt.Y, Dec2) & ")"
         ' the label goes left of the point where it would pass the picture's right edge
-        If p.X + 6 + g.MeasureString(label, Fnt(fSize)).Width > bmp.Width Then
-            Txt(g, label, p.X - 6, p.Y - LineH(), fSize, Redbrush, 2)
+        If p.X + 6 + g.MeasureString(label, GetFont(fSize)).Width > bmp.Width Then
+            WriteText(g, label, p.X - 6, p.Y - LineH(), fSize, Redbrush, 2)
         Else
-            Txt(g, label, p.X + 6, p.Y - LineH(), fSize, Redbrush)
+            WriteText(g, label, p.X + 6, p.Y - LineH(), fSize, Redbrush)
         End If
     End Sub
 
@@ -281,8 +281,8 @@ Public Class cDrawWeld
     Private Sub DrawWeldAB(sideA As sSide, sideB As sSide, gapA As Single, gapB As Single, showAngle As Boolean)
         Dim none As sSide
         Dim half As Single = bmp.Width / 2
-        Dim y As Single = Txt(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
-        Txt(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
+        Dim y As Single = WriteText(g, "Weld A", 4, 2, fSize, Blackbrush, 0, True).Bottom
+        WriteText(g, "Weld B", half + 4, 2, fSize, Blackbrush, 0, True)
         DrawJoint(New RectangleF(0, y, half, bmp.Height - y), 20, none, sideA, gapA, showAngle)
         DrawJoint(New RectangleF(half, y, half, bmp.Height - y), 20, none, sideB, gapB, showAngle)
     End Sub

@@ -20,9 +20,9 @@ Public Class cPrintProfile
         Dim g As Graphics = ev.Graphics
         Dim prof As GlobalProfile.sProf = GlobalProfile.Prof
         Dim m As Rectangle = ev.MarginBounds
-        Dim y As Single = Txt(g, prof.Name, m.X, m.Y, 14, Blackbrush, 0, True).Bottom
+        Dim y As Single = WriteText(g, prof.Name, m.X, m.Y, 14, Blackbrush, 0, True).Bottom
         Dim mat As String = If(prof.NameMat <> "", prof.NameMat, prof.Mat.MatData.Name)
-        y = Txt(g, "Material: " & mat & If(prof.fyk > 0, "   fyk = " & Fmt(prof.fyk) & mpa, ""), m.X, y + 4, 10).Bottom + 6
+        y = WriteText(g, "Material: " & mat & If(prof.fyk > 0, "   fyk = " & FormatValue(prof.fyk) & mpa, ""), m.X, y + 4, 10).Bottom + 6
         g.DrawLine(Pens.Black, m.X, y, m.Right, y)
         ' the drawing at twice the page resolution; the screen's label box is kept
         Dim keep As smText = GlobalVariables.mTextBox
@@ -43,15 +43,15 @@ Public Class cPrintProfile
     End Sub
 
     Private Function List(g As Graphics, title As String, recs As List(Of sProfRecord), x As Single, y As Single, w As Single) As Single
-        y = Txt(g, title, x, y, 10, Blackbrush, 0, True).Bottom + 2
+        y = WriteText(g, title, x, y, 10, Blackbrush, 0, True).Bottom + 2
         If recs Is Nothing Then Return y
         For Each r In recs
             If y > ev.MarginBounds.Bottom - 12 Then Exit For
-            Txt(g, r.Symbol, x, y, 8)
-            Txt(g, r.Value, x + w * 0.42!, y, 8, Blackbrush, 2)
-            Txt(g, r.Unit, x + w * 0.45!, y, 8)
-            Txt(g, r.Comment, x + w * 0.6!, y, 7, Brushes.DimGray)
-            y += Fnt(8).GetHeight(g)
+            WriteText(g, r.Symbol, x, y, 8)
+            WriteText(g, r.Value, x + w * 0.42!, y, 8, Blackbrush, 2)
+            WriteText(g, r.Unit, x + w * 0.45!, y, 8)
+            WriteText(g, r.Comment, x + w * 0.6!, y, 7, Brushes.DimGray)
+            y += GetFont(8).GetHeight(g)
         Next
         Return y
     End Function

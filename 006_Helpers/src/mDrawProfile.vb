@@ -9,7 +9,7 @@ Public Module mDrawProfile
 
     Public Sub DrawProfile(prof As GlobalProfile.sProf, bmp As Bitmap, fontSize As Integer, g As Graphics)
         If fontSize <= 0 Then fontSize = 8
-        Dim lh As Single = g.MeasureString("Xg", Fnt(fontSize)).Height
+        Dim lh As Single = g.MeasureString("Xg", GetFont(fontSize)).Height
         Dim path As GraphicsPath = ProfilePath(prof)
         Dim bb As RectangleF = path.GetBounds()
         If bb.Width <= 0 Or bb.Height <= 0 Then Exit Sub
@@ -18,35 +18,35 @@ Public Module mDrawProfile
         ShapeFill(g, path, sc, ProfColor(prof))
         ' main dimensions
         Dim h As Single = bb.Height, b As Single = bb.Width
-        DimLine(g, sc.P(bb.Left, bb.Top), sc.P(bb.Right, bb.Top), -lh * 0.8!, "b = " & Fmt(b) & mm, fontSize)
-        DimLine(g, sc.P(bb.Right, bb.Top), sc.P(bb.Right, bb.Bottom), -lh * 0.8!, "h = " & Fmt(h) & mm, fontSize)
+        DimLine(g, sc.ToPoint(bb.Left, bb.Top), sc.ToPoint(bb.Right, bb.Top), -lh * 0.8!, "b = " & FormatValue(b) & mm, fontSize)
+        DimLine(g, sc.ToPoint(bb.Right, bb.Top), sc.ToPoint(bb.Right, bb.Bottom), -lh * 0.8!, "h = " & FormatValue(h) & mm, fontSize)
         Dim axis As New Pen(Color.Gray, 1) With {.DashStyle = DashStyle.DashDot}
         If prof.ez > 0 And prof.ez <= bb.Bottom Then
             ' an angle's ey is measured from its heel, the other sections' from the centre line
             Dim ey As Single = prof.ey
             If prof.Id >= 160 And prof.Id < 170 Then ey = bb.Left + prof.ey
-            Dim c As PointF = sc.P(ey, prof.ez)
-            g.DrawLine(axis, area.X - lh, c.Y, sc.P(bb.Right, 0).X + lh, c.Y)
+            Dim c As PointF = sc.ToPoint(ey, prof.ez)
+            g.DrawLine(axis, area.X - lh, c.Y, sc.ToPoint(bb.Right, 0).X + lh, c.Y)
             g.DrawLine(axis, c.X, area.Y - lh, c.X, area.Bottom + lh)
-            Txt(g, "y", area.X - lh, c.Y, fontSize, Brushes.Gray, 2, False, True)
-            Txt(g, "z", c.X, area.Bottom + lh, fontSize, Brushes.Gray, 1)
+            WriteText(g, "y", area.X - lh, c.Y, fontSize, Brushes.Gray, 2, False, True)
+            WriteText(g, "z", c.X, area.Bottom + lh, fontSize, Brushes.Gray, 1)
         End If
         ' the label, moved by the drag of the profile dialog
-        OrigoX = sc.P(0, 0).X
-        OrigoY = sc.P(0, 0).Y
+        OrigoX = sc.ToPoint(0, 0).X
+        OrigoY = sc.ToPoint(0, 0).Y
         GlobalVariables.mTextBox.dx += GlobalVariables.mTextX
         GlobalVariables.mTextBox.dy += GlobalVariables.mTextY
         GlobalVariables.mTextX = 0
         GlobalVariables.mTextY = 0
         Dim lines As List(Of String) = LabelLines(prof)
-        Dim w As Single = lines.Max(Function(s) g.MeasureString(s, Fnt(fontSize)).Width)
+        Dim w As Single = lines.Max(Function(s) g.MeasureString(s, GetFont(fontSize)).Width)
         Dim x0 As Single = bmp.Width * 0.64! + GlobalVariables.mTextBox.dx
         Dim y0 As Single = 2 * lh + GlobalVariables.mTextBox.dy
         Dim box As New RectangleF(x0 - 3, y0 - 2, w + 6, lines.Count * lh + 4)
         g.FillRectangle(New SolidBrush(Color.FromArgb(230, Color.White)), box)
         g.DrawRectangle(Pens.Gray, box.X, box.Y, box.Width, box.Height)
         For i As Integer = 0 To lines.Count - 1
-            Txt(g, lines(i), x0, y0 + i * lh, fontSize, Blackbrush, 0, i = 0)
+            WriteText(g, lines(i), x0, y0 + i * lh, fontSize, Blackbrush, 0, i = 0)
         Next
         GlobalVariables.mTextBox.text = lines(0)
         GlobalVariables.mTextBox.x = box.X - OrigoX
@@ -61,7 +61,7 @@ Public Module mDrawProfile
                 If r.Symbol <> "" Then l.Add(r.Symbol & " = " & r.Value & " " & Trim(r.Unit))
             Next
         End If
-        If prof.Ax > 0 Then l.Add("A = " & Fmt(prof.Ax) & mm2)
+        If prof.Ax > 0 Then l.Add("A = " & FormatValue(prof.Ax) & mm2)
         Return l
     End Function
 
@@ -76,7 +76,7 @@ Public Module mDrawProfile
 
     Friend Sub ShapeFill(g As Graphics, path As GraphicsPath, sc As cScale, br As Brush)
         Dim p As GraphicsPath = CType(path.Clone(), GraphicsPath)
-        p.Transform(New Matrix(sc.sc, 0, 0, sc.scy, sc.ox, sc.oy))
+        p.Transform(New Matrix(sc.scaleY, 0, 0, sc.scaleZ, sc.offsetX, sc.offsetY))
         g.FillPath(br, p)
         g.DrawPath(Pens.Black, p)
     End Sub
