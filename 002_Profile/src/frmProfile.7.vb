@@ -32,7 +32,9 @@ Partial Public Class frmProfile
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
-        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then OpenSection(OpenFileDialog1.FileName)
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+            OpenSection(OpenFileDialog1.FileName)
+        End If
     End Sub
 
     ''' <summary>
@@ -47,7 +49,9 @@ Partial Public Class frmProfile
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
-        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then SaveSection(SaveFileDialog1.FileName)
+        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+            SaveSection(SaveFileDialog1.FileName)
+        End If
     End Sub
 
     ''' <summary>
@@ -55,7 +59,18 @@ Partial Public Class frmProfile
     ''' tree (H/I, U, hollow, tube, angle) and refreshes the form.
     ''' </summary>
     Private Sub tabDatab_Click(sender As Object, e As EventArgs) Handles tabDatab.Click
-        Prof = {Prof110, Prof130, Prof140, Prof150, Prof160}(tabDatab.SelectedIndex)
+        Select Case tabDatab.SelectedIndex
+            Case 0
+                Prof = Prof110
+            Case 1
+                Prof = Prof130
+            Case 2
+                Prof = Prof140
+            Case 3
+                Prof = Prof150
+            Case 4
+                Prof = Prof160
+        End Select
         UpdateProf(Prof)
     End Sub
 

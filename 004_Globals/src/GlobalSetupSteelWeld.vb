@@ -116,7 +116,11 @@ Public Module GlobalSetupSteelWeld
             SetupWeld = CType(Formatter.Deserialize(reader), sSetupSteel)
             reader.Close()
             ' The dialog stores only CountryName, gm0 and gm2; the section code reads Country.gm0.
-            With SetupWeld : .Country.CountryName = .CountryName : .Country.gm0 = .gm0 : .Country.gm2 = .gm2 : End With
+            With SetupWeld
+                .Country.CountryName = .CountryName
+                .Country.gm0 = .gm0
+                .Country.gm2 = .gm2
+            End With
             SetupSteel = SetupWeld
 
         Catch ex As Exception

@@ -30,11 +30,13 @@ Public Module mMaterial
     ''' </summary>
     Private Function BetaWeld(fyk As Single) As Single
         If SetupWeld.respbetaweld Then Return SetupWeld.betaweld
-        Dim fy() As Single = {235, 275, 355, 420}
-        Dim bw() As Single = {0.8, 0.85, 0.9, 1.0}
-        If fyk <= fy(0) Then Return bw(0)
-        For i = 1 To fy.Length - 1
-            If fyk <= fy(i) Then Return bw(i - 1) + (bw(i) - bw(i - 1)) * (fyk - fy(i - 1)) / (fy(i) - fy(i - 1))
+        Dim fykValues() As Single = {235, 275, 355, 420}
+        Dim betaValues() As Single = {0.8, 0.85, 0.9, 1.0}
+        If fyk <= fykValues(0) Then Return betaValues(0)
+        For i = 1 To fykValues.Length - 1
+            If fyk <= fykValues(i) Then
+                Return betaValues(i - 1) + (betaValues(i) - betaValues(i - 1)) * (fyk - fykValues(i - 1)) / (fykValues(i) - fykValues(i - 1))
+            End If
         Next
         Return 1.0
     End Function
@@ -46,7 +48,11 @@ Public Module mMaterial
         prof.NameMat = prof.Name & " " & prof.MatName
         prof.epsilon = CSng(Math.Sqrt(235 / prof.fyk))
         prof.gm0 = SetupSteel.Country.gm0
-        prof.neta = If(prof.fyk <= 460, 1.2, 1.0)
+        If prof.fyk <= 460 Then
+            prof.neta = 1.2
+        Else
+            prof.neta = 1.0
+        End If
         prof.betaweld = BetaWeld(prof.fyk)
         prof.shearfactor = SetupSteel.shearFactor
         Return prof

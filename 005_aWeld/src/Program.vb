@@ -14,11 +14,17 @@ Public Module Program
         Application.SetCompatibleTextRenderingDefault(False)
         Start()
         If args.Length > 1 Then GlobalFile.Openfile(args(1))
-        Dim name As String = If(args.Length > 0, args(0).ToLowerInvariant(), "")
+        Dim name As String = ""
+        If args.Length > 0 Then name = args(0).ToLowerInvariant()
         Dim window As Form = CreateWindow(name)
         ' A dialog opened alone is shown as one, so that its OK and Cancel close it; the other
         ' windows run as the application (a dialog would disable the forms that a host holds).
-        If {"setup", "material", "concrete", "profile"}.Contains(name) Then window.ShowDialog() Else Application.Run(window)
+        Select Case name
+            Case "setup", "material", "concrete", "profile"
+                window.ShowDialog()
+            Case Else
+                Application.Run(window)
+        End Select
     End Sub
 
     Public Sub Start()
@@ -58,18 +64,26 @@ Public Module Program
 
     Public Function CreateWindow(name As String) As Form
         Select Case name.ToLowerInvariant()
-            Case "detail" : Return Host(New frmWeldDetail, New frmWeldDetailPic)
-            Case "capacity" : Return Host(New frmWeldCapacity, New frmWeldCapacityPic)
-            Case "fatigue" : Return Host(New frmWeldFatigue, New frmWeldFatiguePic)
-            Case "joint" : Return Host(New frmWeldJoint, New frmWeldJointPic)
-            Case "setup" : Return New frmSetupWeld
-            Case "material" : Return New frmMaterial
+            Case "detail"
+                Return Host(New frmWeldDetail, New frmWeldDetailPic)
+            Case "capacity"
+                Return Host(New frmWeldCapacity, New frmWeldCapacityPic)
+            Case "fatigue"
+                Return Host(New frmWeldFatigue, New frmWeldFatiguePic)
+            Case "joint"
+                Return Host(New frmWeldJoint, New frmWeldJointPic)
+            Case "setup"
+                Return New frmSetupWeld
+            Case "material"
+                Return New frmMaterial
             Case "concrete"
                 Dim concrete As New frmConcrete
                 concrete.WriteMatCon()
                 Return concrete
-            Case "profile" : Return New frmProfile
-            Case Else : Return New frmMainWeld
+            Case "profile"
+                Return New frmProfile
+            Case Else
+                Return New frmMainWeld
         End Select
     End Function
 
@@ -78,17 +92,28 @@ Public Module Program
     ''' its picture on the right.
     ''' </summary>
     Private Function Host(input As Form, picture As Form) As Form
-        Dim window As New Form With {.Text = input.Text, .Width = input.Width + picture.Width + 20, .Height = Math.Max(input.Height, picture.Height) + 40}
-        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel1}
+        Dim window As New Form
+        window.Text = input.Text
+        window.Width = input.Width + picture.Width + 20
+        window.Height = Math.Max(input.Height, picture.Height) + 40
+        Dim split As New SplitContainer
+        split.Dock = DockStyle.Fill
+        split.FixedPanel = FixedPanel.Panel1
         window.Controls.Add(split)
         split.SplitterDistance = input.Width
-        For Each pair In {New With {.f = input, .p = split.Panel1}, New With {.f = picture, .p = split.Panel2}}
-            pair.f.TopLevel = False
-            pair.f.Dock = DockStyle.Fill
-            pair.p.Controls.Add(pair.f)
-            pair.f.Show()
-        Next
+        ShowInPanel(input, split.Panel1)
+        ShowInPanel(picture, split.Panel2)
         Return window
     End Function
+
+    ''' <summary>
+    ''' Shows a form inside a panel of the host, filling it.
+    ''' </summary>
+    Private Sub ShowInPanel(child As Form, panel As SplitterPanel)
+        child.TopLevel = False
+        child.Dock = DockStyle.Fill
+        panel.Controls.Add(child)
+        child.Show()
+    End Sub
 
 End Module

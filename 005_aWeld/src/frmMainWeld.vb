@@ -157,12 +157,13 @@ Public Class frmMainWeld
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
-        Using dlg As New OpenFileDialog
-            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-            GlobalFile.Openfile(dlg.FileName)
-        End Using
-        WriteInput()
-        UpdateCalcWeld()
+        Dim openDialog As New OpenFileDialog
+        If openDialog.ShowDialog(Me) = DialogResult.OK Then
+            GlobalFile.Openfile(openDialog.FileName)
+            WriteInput()
+            UpdateCalcWeld()
+        End If
+        openDialog.Dispose()
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
@@ -174,9 +175,11 @@ Public Class frmMainWeld
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
-        Using dlg As New SaveFileDialog
-            If dlg.ShowDialog(Me) = DialogResult.OK Then GlobalFile.Savefile(dlg.FileName)
-        End Using
+        Dim saveDialog As New SaveFileDialog
+        If saveDialog.ShowDialog(Me) = DialogResult.OK Then
+            GlobalFile.Savefile(saveDialog.FileName)
+        End If
+        saveDialog.Dispose()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
