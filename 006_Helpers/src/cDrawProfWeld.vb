@@ -6,13 +6,13 @@ Imports Globals.GlobalWritePrint
 ''' </summary>
 Public Class cDrawProfWeld
 
-    Private bmp As Bitmap
-    Private fSize As Integer
+    Private bitmap As Bitmap
+    Private fontSize As Integer
     Private g As Graphics
 
     Public Sub New(bitmap As Bitmap, fontSize As Integer, graphics As Graphics)
-        bmp = bitmap
-        fSize = If(fontSize > 0, fontSize, 8)
+        Me.bitmap = bitmap
+        Me.fontSize = fontSize
         g = graphics
     End Sub
 
@@ -21,59 +21,78 @@ Public Class cDrawProfWeld
     ''' prof.weldPoint with their utilisation and the stress points of prof.stressPoint.
     ''' </summary>
     Public Sub DrawProfileWeld(prof As GlobalProfile.sProf, weld1 As GlobalWeld.sWeld, weld2 As GlobalWeld.sWeld)
-        Dim lh As Single = g.MeasureString("Xg", GetFont(fSize)).Height
-        Dim y As Single = WriteText(g, prof.Name & "   " & prof.NameMat, 6, 4, fSize, Blackbrush, 0, True).Bottom
-        y = WriteText(g, "Weld 1: " & WeldText(weld1), 6, y, fSize).Bottom
-        y = WriteText(g, "Weld 2: " & WeldText(weld2), 6, y, fSize).Bottom
+        Dim lineHeight As Single = g.MeasureString("Xg", GetFont(fontSize)).Height
+        Dim y As Single = WriteText(g, prof.Name & "   " & prof.NameMat, 6, 4, fontSize, Blackbrush, 0, True).Bottom
+        y = WriteText(g, "Weld 1: " & WeldText(weld1), 6, y, fontSize).Bottom
+        y = WriteText(g, "Weld 2: " & WeldText(weld2), 6, y, fontSize).Bottom
+
+        ' the outline and the seams together are fitted into the left part of the picture
         Dim path As Drawing2D.GraphicsPath = ProfilePath(prof)
-        Dim bb As RectangleF = path.GetBounds()
+        Dim bounds As RectangleF = path.GetBounds()
         If prof.RectWeld IsNot Nothing Then
-            For Each r In prof.RectWeld
-                If r.b > 0 And r.h > 0 Then bb = RectangleF.Union(bb, New RectangleF(r.y, r.z, r.b, r.h))
+            For Each rect In prof.RectWeld
+                If rect.b > 0 And rect.h > 0 Then
+                    bounds = RectangleF.Union(bounds, New RectangleF(rect.y, rect.z, rect.b, rect.h))
+                End If
             Next
         End If
-        If bb.Width <= 0 Or bb.Height <= 0 Then Exit Sub
-        Dim area As New RectangleF(2 * lh, y + 2 * lh, bmp.Width * 0.6! - 3 * lh, bmp.Height - y - 4 * lh)
-        Dim sc As New cScale(area, bb.Left, bb.Right, bb.Top, bb.Bottom)
-        ShapeFill(g, path, sc, ProfColor(prof))
+        If bounds.Width <= 0 Or bounds.Height <= 0 Then Exit Sub
+        Dim area As New RectangleF(2 * lineHeight, y + 2 * lineHeight, bitmap.Width * 0.6! - 3 * lineHeight, bitmap.Height - y - 4 * lineHeight)
+        Dim scale As New cScale(area, bounds.Left, bounds.Right, bounds.Top, bounds.Bottom)
+        ShapeFill(g, path, scale, ProfColor(prof))
+
+        ' seams thinner than 3 pixels are widened to 3 pixels
         If prof.RectWeld IsNot Nothing Then
-            For Each r In prof.RectWeld
-                Dim pr As RectangleF = sc.ToRect(r.y, r.z, r.b, r.h)
-                If pr.Width > 0 And pr.Height > 0 Then
-                    pr.Inflate(Math.Max(0, 1.5! - pr.Width / 2), Math.Max(0, 1.5! - pr.Height / 2))
-                    FillRectangle(g, pr, WeldHatch01, Pens.Red)
+            For Each rect In prof.RectWeld
+                Dim pixelRect As RectangleF = scale.ToRect(rect.y, rect.z, rect.b, rect.h)
+                If pixelRect.Width > 0 And pixelRect.Height > 0 Then
+                    pixelRect.Inflate(Math.Max(0, 1.5! - pixelRect.Width / 2), Math.Max(0, 1.5! - pixelRect.Height / 2))
+                    FillRectangle(g, pixelRect, WeldHatch01, Pens.Red)
                 End If
             Next
         End If
         If prof.stressPoint IsNot Nothing Then
-            For Each s In prof.stressPoint
-                Dim p As PointF = sc.ToPoint(s.yy, s.zz)
-                g.FillEllipse(BluebrushDark, p.X - 3, p.Y - 3, 6, 6)
-                If s.UF_EC41a > 0 Then WriteText(g, Format(Math.Max(s.UF_EC41a, Math.Max(s.UF_EC41b, s.UF_EC42)), Dec2), p.X, p.Y + 4, fSize, BluebrushDark, 1)
+            For Each stress In prof.stressPoint
+                Dim point As PointF = scale.ToPoint(stress.yy, stress.zz)
+                g.FillEllipse(BluebrushDark, point.X - 3, point.Y - 3, 6, 6)
+                If stress.UF_EC41a > 0 Then
+                    Dim uf As Single = Math.Max(stress.UF_EC41a, Math.Max(stress.UF_EC41b, stress.UF_EC42))
+                    WriteText(g, Format(uf, Dec2), point.X, point.Y + 4, fontSize, BluebrushDark, 1)
+                End If
             Next
         End If
         If prof.weldPoint Is Nothing Then Exit Sub
-        Dim yy As Single = y
+
+        ' each check point numbered on the section, its utilisation in the column on the right
+        Dim x As Single = bitmap.Width * 0.62!
+        Dim yColumn As Single = y
         For i As Integer = 0 To prof.weldPoint.Count - 1
-            Dim w As GlobalWeld.sWeld = prof.weldPoint(i)
-            Dim p As PointF = sc.ToPoint(w.yy, w.zz)
-            Dim uf As Single = Math.Max(w.UF_EC41a, Math.Max(w.UF_EC41b, w.UF_EC42))
-            g.FillEllipse(If(uf <= 1, Greenbrush, Redbrush), p.X - 4, p.Y - 4, 8, 8)
-            g.DrawEllipse(Pens.Black, p.X - 4, p.Y - 4, 8, 8)
-            WriteText(g, CStr(i + 1), p.X + 5, p.Y - lh, fSize, Blackbrush, 0, True)
-            Dim x As Single = bmp.Width * 0.62!
-            yy = WriteText(g, "Point " & (i + 1), x, yy + lh / 2, fSize, Blackbrush, 0, True).Bottom
-            yy = WriteUtilisation(g, "UF 4.1a", w.UF_EC41a, x, yy, fSize)
-            yy = WriteUtilisation(g, "UF 4.1b", w.UF_EC41b, x, yy, fSize)
-            yy = WriteUtilisation(g, "UF 4.2", w.UF_EC42, x, yy, fSize)
+            Dim checkPoint As GlobalWeld.sWeld = prof.weldPoint(i)
+            Dim point As PointF = scale.ToPoint(checkPoint.yy, checkPoint.zz)
+            Dim uf As Single = Math.Max(checkPoint.UF_EC41a, Math.Max(checkPoint.UF_EC41b, checkPoint.UF_EC42))
+            Dim brush As Brush = Redbrush
+            If uf <= 1 Then brush = Greenbrush
+            g.FillEllipse(brush, point.X - 4, point.Y - 4, 8, 8)
+            g.DrawEllipse(Pens.Black, point.X - 4, point.Y - 4, 8, 8)
+            WriteText(g, CStr(i + 1), point.X + 5, point.Y - lineHeight, fontSize, Blackbrush, 0, True)
+            yColumn = WriteText(g, "Point " & (i + 1), x, yColumn + lineHeight / 2, fontSize, Blackbrush, 0, True).Bottom
+            yColumn = WriteUtilisation(g, "UF 4.1a", checkPoint.UF_EC41a, x, yColumn, fontSize)
+            yColumn = WriteUtilisation(g, "UF 4.1b", checkPoint.UF_EC41b, x, yColumn, fontSize)
+            yColumn = WriteUtilisation(g, "UF 4.2", checkPoint.UF_EC42, x, yColumn, fontSize)
         Next
     End Sub
 
-    Private Function WeldText(w As GlobalWeld.sWeld) As String
-        Dim i As Integer = Math.Max(0, Math.Min(w.type, GlobalWeld.Weldtypes_Joint.Length - 1))
-        Dim s As String = GlobalWeld.Weldtypes_Joint(i) & If(i = 0 Or i = 2, " both sides", "")
-        If i < 2 Then Return s & ",  a = " & FormatValue(w.aFW) & mm
-        Return s & ",  s = " & FormatValue(w.s) & mm & ",  z = " & FormatValue(w.z) & mm
+    ''' <summary>
+    ''' The weld's type with a for the fillet types, s and z for the partial penetration types.
+    ''' </summary>
+    Private Function WeldText(weld As GlobalWeld.sWeld) As String
+        Dim text As String = GlobalWeld.Weldtypes_Joint(weld.type)
+        If weld.type = 0 Or weld.type = 2 Then text &= " both sides"
+        If weld.type < 2 Then
+            Return text & ",  a = " & FormatValue(weld.aFW) & mm
+        Else
+            Return text & ",  s = " & FormatValue(weld.s) & mm & ",  z = " & FormatValue(weld.z) & mm
+        End If
     End Function
 
 End Class
