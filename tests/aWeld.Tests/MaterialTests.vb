@@ -19,33 +19,28 @@ Public Class MaterialTests
         Return New frmMaterial
     End Function
 
-    Private Shared Sub EnterBox(f As Form, box As String, text As String, handler As String)
-        Ctl(Of TextBox)(f, box).Text = text
-        FireFrom(f, handler, Ctl(Of TextBox)(f, box))
-    End Sub
-
     <Fact>
     Public Sub UserStrength_ReachesTheGrade()
         Using f = UserGradeForm()
-            EnterBox(f, "txtfyk", "300", "txtfyk_Validated")
-            EnterBox(f, "txtfuk", "300", "txtfuk_Validated")
+            Enter(f, "txtfyk", "300")
+            Enter(f, "txtfuk", "300")
             Assert.Equal(300.0F, MatSteel.User1fyk)
             Assert.Equal(300.0F, MatSteel.User1fuk)
         End Using
     End Sub
 
     <Theory>
-    <InlineData("txtfuk", "400", "txtfuk_Validated")>
-    <InlineData("txtfyk", "40", "txtfyk_Validated")>
-    <InlineData("txtdens", "1500", "txtdens_Validated")>
-    <InlineData("txtEk", "5000", "txtE_Validated")>
-    <InlineData("txtdens", "x", "txtdens_Validated")>
-    Public Sub BadValue_IsRefused(box As String, text As String, handler As String)
+    <InlineData("txtfuk", "400")>
+    <InlineData("txtfyk", "40")>
+    <InlineData("txtdens", "1500")>
+    <InlineData("txtEk", "5000")>
+    <InlineData("txtdens", "x")>
+    Public Sub BadValue_IsRefused(box As String, text As String)
         Using f = UserGradeForm()
             MatSteel.User1fyk = 420
             Dim before As sMat = MatSteel
             Using closer As New ModalCloser
-                EnterBox(f, box, text, handler)
+                Enter(f, box, text)
                 Assert.True(closer.Count > 0)
             End Using
             Assert.Equal(before, MatSteel)
@@ -61,11 +56,11 @@ Public Class MaterialTests
         Try
             Using f = UserGradeForm()
                 file = GlobalMain.Main.ProgramDatafolder & "MaterialSteel.dat"
-                EnterBox(f, "txtName", New String("x"c, 5000), "txtName_Validated")
-                FireFrom(f, "Button1_Click", Nothing)
-                EnterBox(f, "txtName", "Mat9", "txtName_Validated")
-                EnterBox(f, "txtdens", "7800", "txtdens_Validated")
-                FireFrom(f, "Button1_Click", Nothing)
+                Enter(f, "txtName", New String("x"c, 5000))
+                Fire(f, "Button1_Click")
+                Enter(f, "txtName", "Mat9")
+                Enter(f, "txtdens", "7800")
+                Fire(f, "Button1_Click")
             End Using
             Restart()
             Assert.Equal("Mat9", MatSteel.User1Desc)
@@ -82,10 +77,10 @@ Public Class MaterialTests
         Using f As New frmConcrete
             f.WriteMatCon()
             Assert.Equal("0", Ctl(Of TextBox)(f, "txtConcEmod").Text)
-            EnterBox(f, "txtConcEmod", "30000", "txtConcEmod_Validated")
+            Enter(f, "txtConcEmod", "30000")
             Assert.Equal(30000.0F, CSng(MatConcrete.Ek))
             Using closer As New ModalCloser
-                EnterBox(f, "txtConcdens", "-25", "txtConcdens_Validated")
+                Enter(f, "txtConcdens", "-25")
                 Assert.True(closer.Count > 0)
             End Using
             Assert.Equal(0.0F, MatConcrete.dens)

@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports System.Reflection
 Imports Globals
 
 ''' <summary>
@@ -8,23 +7,11 @@ Imports Globals
 ''' </summary>
 Public Class ProfileTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-
     Private Shared Function OpenDialog() As Form
-        StartOnce()
-        Dim f = aWeld.Program.CreateWindow("profile")
-        f.Show()
+        Dim f = Open("profile")
         Application.DoEvents()
         Return f
     End Function
-
-    Private Shared Function Member(Of T)(f As Form, name As String) As T
-        Return CType(f.GetType().GetProperty(name, Flags).GetValue(f), T)
-    End Function
-
-    Private Shared Sub Fire(f As Form, handler As String, sender As Object)
-        f.GetType().GetMethod(handler, Flags).Invoke(f, {sender, EventArgs.Empty})
-    End Sub
 
     ''' <summary>What CalcProfile gives for a copy of the section, with lists of its own.</summary>
     Private Shared Function Calculated(p As GlobalProfile.sProf) As GlobalProfile.sProf
@@ -37,9 +24,9 @@ Public Class ProfileTests
     <Fact>
     Public Sub CatalogueSection_PickedInTree_ShowsWhatCalcProfileComputes()
         Dim f = OpenDialog()
-        Assert.False(Member(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
-        Assert.False(Member(Of Button)(f, "btnDelete").Enabled)
-        Dim tree = Member(Of TreeView)(f, "treeHprof")
+        Assert.False(Ctl(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
+        Assert.False(Ctl(Of Button)(f, "btnDelete").Enabled)
+        Dim tree = Ctl(Of TreeView)(f, "treeHprof")
         Dim node = tree.Nodes("HEB").Nodes(3)
 
         tree.SelectedNode = node
@@ -48,22 +35,20 @@ Public Class ProfileTests
         Assert.Equal(node.Text, GlobalProfile.Prof.Name)
         Assert.Equal(expected.Iy, GlobalProfile.Prof.Iy)
         Assert.Equal(expected.Wply, GlobalProfile.Prof.Wply)
-        Assert.Equal(GlobalProfile.Prof.propRecord.Count, Member(Of ListView)(f, "lvwProfProp").Items.Count)
-        Assert.Equal(node.Text, Member(Of TextBox)(f, "txtProfName").Text)
-        Assert.NotNull(Member(Of PictureBox)(f, "Pic1").Image)
+        Assert.Equal(GlobalProfile.Prof.propRecord.Count, Ctl(Of ListView)(f, "lvwProfProp").Items.Count)
+        Assert.Equal(node.Text, Ctl(Of TextBox)(f, "txtProfName").Text)
+        Assert.NotNull(Ctl(Of PictureBox)(f, "Pic1").Image)
         f.Close()
     End Sub
 
     <Fact>
     Public Sub WeldedSection_TypedHeight_IsRecalculated()
         Dim f = OpenDialog()
-        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        Dim welded = Ctl(Of ListView)(f, "lvwWelded")
         welded.Items(0).Focused = True
         Fire(f, "lvwWelded_Click", welded)
-        Dim txt = Member(Of TextBox)(f, "txt201")
 
-        txt.Text = "500"
-        Fire(f, "txt201_Validated", txt)
+        Enter(f, "txt201", "500")
 
         Dim p = GlobalProfile.Prof
         Assert.Equal(201, p.Id)
@@ -78,15 +63,13 @@ Public Class ProfileTests
     <InlineData("abc")>
     Public Sub WeldedSection_BadHeight_IsRefused(typed As String)
         Dim f = OpenDialog()
-        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        Dim welded = Ctl(Of ListView)(f, "lvwWelded")
         welded.Items(0).Focused = True
         Fire(f, "lvwWelded_Click", welded)
         Dim before = GlobalProfile.Prof.h
-        Dim txt = Member(Of TextBox)(f, "txt201")
 
         Using closer As New ModalCloser
-            txt.Text = typed
-            Fire(f, "txt201_Validated", txt)
+            Enter(f, "txt201", typed)
             Assert.True(closer.Count > 0)
         End Using
 
@@ -102,16 +85,16 @@ Public Class ProfileTests
         GlobalFile.FileNamePathSection = path
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
 
-        Fire(f, "SaveToolStripMenuItem_Click", Nothing)
+        Fire(f, "SaveToolStripMenuItem_Click")
         GlobalProfile.ProfListSteel.RemoveAt(0)
         Using closer As New ModalCloser
-            Fire(f, "mnuRec1_Click", Nothing)
+            Fire(f, "mnuRec1_Click")
             Assert.Equal(0, closer.Count)
         End Using
 
         Assert.Equal(names, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
-        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
-        Assert.Equal("&1 " & path, Member(Of ToolStripMenuItem)(f, "mnuRec1").Text)
+        Assert.Equal(names, Ctl(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        Assert.Equal("&1 " & path, Ctl(Of ToolStripMenuItem)(f, "mnuRec1").Text)
         IO.File.Delete(path)
         f.Close()
     End Sub
@@ -121,11 +104,11 @@ Public Class ProfileTests
         Dim f = OpenDialog()
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
 
-        Member(Of Button)(f, "Button1").PerformClick()
+        Ctl(Of Button)(f, "Button1").PerformClick()
         GlobalProfile.ProfListSteel.RemoveAt(0)
-        Member(Of Button)(f, "Button4").PerformClick()
+        Ctl(Of Button)(f, "Button4").PerformClick()
 
-        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        Assert.Equal(names, Ctl(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
         IO.File.Delete(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat")
         f.Close()
     End Sub
@@ -137,12 +120,12 @@ Public Class ProfileTests
     <Fact>
     Public Sub PrintPage_RendersOnePage()
         Dim f = OpenDialog()
-        Dim doc = Member(Of PrintDocument)(f, "PrintDocument1")
+        Dim doc = Ctl(Of PrintDocument)(f, "PrintDocument1")
         Dim page As New Bitmap(827, 1169)
         Dim e As New PrintPageEventArgs(Graphics.FromImage(page), New Rectangle(50, 50, 727, 1069), New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings)
         e.HasMorePages = True
 
-        f.GetType().GetMethod("PrintDocument1_PrintPage", Flags).Invoke(f, {doc, e})
+        Fire(f, "PrintDocument1_PrintPage", doc, e)
 
         Assert.False(e.HasMorePages)
         f.Close()
@@ -152,7 +135,7 @@ Public Class ProfileTests
     Public Sub OkButton_HandsTheListBack()
         OpenDialog().Close()
         Dim f = aWeld.Program.CreateWindow("profile")
-        Dim ok = Member(Of Button)(f, "btmOk")
+        Dim ok = Ctl(Of Button)(f, "btmOk")
         Dim clock As New Timer With {.Interval = 300}
         AddHandler clock.Tick, Sub()
                                    clock.Stop()

@@ -31,7 +31,7 @@ Public Class SetupTests
         SetupWeld.gm0 = 1.1
         Using f As New frmSetupWeld
             Ctl(Of ComboBox)(f, "cboWeld").SelectedItem = country
-            FireFrom(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
+            Fire(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
             Assert.Equal(country, SetupWeld.CountryName)
             Assert.Equal(gm0, SetupWeld.gm0)
             Assert.Equal(typed, Ctl(Of NumericUpDown)(f, "nudgm0").Enabled)
@@ -45,10 +45,10 @@ Public Class SetupTests
         Try
             Using f As New frmSetupWeld
                 Ctl(Of ComboBox)(f, "cboWeld").SelectedItem = "Norway"
-                FireFrom(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
+                Fire(f, "cboWeld_SelectionChangeCommitted", Ctl(Of ComboBox)(f, "cboWeld"))
                 Ctl(Of NumericUpDown)(f, "nudalfaB").Value = 55
                 Ctl(Of CheckBox)(f, "chkLongWeld").Checked = False
-                FireFrom(f, "Button1_Click_1", Nothing)
+                Fire(f, "Button1_Click_1")
             End Using
             Restart()
             Assert.Equal("Norway", SetupWeld.CountryName)

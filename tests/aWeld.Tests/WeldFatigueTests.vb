@@ -4,15 +4,14 @@ Public Class WeldFatigueTests
 
     <Fact>
     Public Sub Fatigue_SigmaAndSizeS_StoreAndGiveForceAndRootGap()
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("fatigue")
-            Dim form = WeldWindow.Input(window)
-            WeldWindow.Enter(form, "txt12", "150")
-            WeldWindow.Enter(form, "nuds", "10")
+        Using window = Open("fatigue")
+            Dim form = Hosted(Of frmWeldFatigue)(window)
+            Enter(form, "txt12", "150")
+            Enter(form, "nuds", "10")
             Assert.Equal(150.0F, GlobalWeld.weldDF.Sig)
             Assert.Equal(150.0F * 40 / 2, GlobalWeld.weldDF.Fz)
             Assert.Equal(20.0F, GlobalWeld.weldDF.root)
-            Assert.Equal("2a (root gap) = 20.0", WeldWindow.Ctl(form, "lbl_r").Text)
+            Assert.Equal("2a (root gap) = 20.0", Ctl(Of Label)(form, "lbl_r").Text)
         End Using
     End Sub
 
@@ -27,17 +26,16 @@ Public Class WeldFatigueTests
     <InlineData("txt12", "-5", "Sig")>
     <InlineData("txt12", "abc", "Sig")>
     Public Sub Fatigue_RefusesABadValue(control As String, bad As String, name As String)
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("fatigue"), closer As New ModalCloser
-            WeldWindow.Enter(WeldWindow.Input(window), control, bad)
+        Using window = Open("fatigue"), closer As New ModalCloser
+            Enter(Hosted(Of frmWeldFatigue)(window), control, bad)
             Assert.True(closer.Count > 0)
-            Assert.NotEqual(CSng(Val(bad)), CSng(WeldWindow.Field("weldDF", name)))
+            Assert.NotEqual(CSng(Val(bad)), CSng(Field("weldDF", name)))
         End Using
     End Sub
 
     <Fact>
     Public Sub ReadWeldDataFatigue_KeepsEveryCurveWithEveryRow()
-        WeldWindow.Start()
+        Fresh()
         Dim lines = IO.File.ReadAllLines(GlobalMain.Main.ProgramDatafolder & "Weld_DNV_FatigueData.csv")
         Dim head = lines(0).Split(";"c)
         Dim last = lines.Last().Split(";"c)

@@ -4,10 +4,9 @@ Public Class WeldJointTests
 
     <Fact>
     Public Sub Joint_LoadN_StoresAndRecalculatesTheSeams()
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("joint")
+        Using window = Open("joint")
             Dim before As Single = GlobalProfile.ProfWeld.weldPoint(0).SigN
-            WeldWindow.Enter(WeldWindow.Input(window), "txt1", "560")
+            Enter(Hosted(Of frmWeldJoint)(window), "txt1", "560")
             Assert.Equal(560.0F, GlobalWeld.weldJoint.N)
             Assert.Equal(2 * before, GlobalProfile.ProfWeld.weldPoint(0).SigN, 2)
         End Using
@@ -15,11 +14,11 @@ Public Class WeldJointTests
 
     <Fact>
     Public Sub Joint_SectionChosen_IsCalculatedAndShown()
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("joint")
-            Dim combo = CType(WeldWindow.Ctl(WeldWindow.Input(window), "cboProfile"), ComboBox)
+        Using window = Open("joint")
+            Dim form = Hosted(Of frmWeldJoint)(window)
+            Dim combo = Ctl(Of ComboBox)(form, "cboProfile")
             combo.SelectedIndex = 1
-            WeldWindow.Raise(combo, "OnSelectionChangeCommitted")
+            Fire(form, "cboProfile_SelectionChangeCommitted", combo)
             Assert.Equal(GlobalProfile.ProfListSteel(1).Name, GlobalProfile.ProfWeld.Name)
             Assert.Equal(GlobalProfile.ProfListSteel(1).NameMat, combo.Text)
         End Using
@@ -33,11 +32,10 @@ Public Class WeldJointTests
     <InlineData("nudz1", "30", "weldJ1", "z")>
     <InlineData("txt1", "abc", "weldJoint", "N")>
     Public Sub Joint_RefusesABadValue(control As String, bad As String, record As String, name As String)
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("joint"), closer As New ModalCloser
-            WeldWindow.Enter(WeldWindow.Input(window), control, bad)
+        Using window = Open("joint"), closer As New ModalCloser
+            Enter(Hosted(Of frmWeldJoint)(window), control, bad)
             Assert.True(closer.Count > 0)
-            Assert.NotEqual(CSng(Val(bad)), CSng(WeldWindow.Field(record, name)))
+            Assert.NotEqual(CSng(Val(bad)), CSng(Field(record, name)))
         End Using
     End Sub
 
@@ -49,16 +47,15 @@ Public Class WeldJointTests
     <InlineData(DialogResult.OK, 0)>
     <InlineData(DialogResult.Cancel, 1)>
     Public Sub Joint_SectionDialog_OkTakesTheFirstSection(answer As DialogResult, expected As Integer)
-        WeldWindow.Start()
-        Using window = Program.CreateWindow("joint"), clock As New Timer With {.Interval = 100}
-            Dim form = WeldWindow.Input(window)
-            Dim combo = CType(WeldWindow.Ctl(form, "cboProfile"), ComboBox)
+        Using window = Open("joint"), clock As New Timer With {.Interval = 100}
+            Dim form = Hosted(Of frmWeldJoint)(window)
+            Dim combo = Ctl(Of ComboBox)(form, "cboProfile")
             combo.SelectedIndex = 1
-            WeldWindow.Raise(combo, "OnSelectionChangeCommitted")
+            Fire(form, "cboProfile_SelectionChangeCommitted", combo)
             GlobalProfile.Prof = GlobalProfile.ProfListSteel(2)
             AddHandler clock.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = answer)
             clock.Start()
-            WeldWindow.Raise(WeldWindow.Ctl(form, "btnSection"), "OnClick")
+            Fire(form, "btnSection_Click")
             Assert.Equal(GlobalProfile.ProfListSteel(expected).Name, GlobalProfile.ProfWeld.Name)
             If answer = DialogResult.Cancel Then Assert.Equal(GlobalProfile.ProfListSteel(2).Name, GlobalProfile.Prof.Name)
         End Using
@@ -74,7 +71,7 @@ Public Class WeldJointTests
     <InlineData("single fillet")>
     <InlineData("RHS")>
     Public Sub CalcWeldJoint_EachBranchGivesItsOwnResult(change As String)
-        WeldWindow.Start()
+        Fresh()
         Dim before = Result()
         Select Case change
             Case "end weld off" : GlobalWeld.weldJoint.respEndweld = False
