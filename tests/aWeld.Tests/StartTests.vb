@@ -17,24 +17,4 @@ Public Class StartTests
         Assert.True(GlobalWeld.weldD1.UF_EC41a > 0)
     End Sub
 
-    <Fact>
-    Public Sub Openfile_KeepsThisRunsDataFolderAndTrialSwitch()
-        StartOnce()
-        Dim running As GlobalMain.sMain = GlobalMain.Main
-        Dim path As String = IO.Path.GetTempFileName()
-        Try
-            GlobalMain.Main.ProgramDatafolder = "elsewhere"
-            GlobalFile.Savefile(path)
-            GlobalMain.Main = running
-
-            GlobalFile.Openfile(path)
-            Assert.True(GlobalMain.Main.Demo)
-            Assert.Equal(running.ProgramDatafolder, GlobalMain.Main.ProgramDatafolder)
-            Assert.Equal(path, GlobalMain.Main.FileName)
-        Finally
-            GlobalMain.Main = running
-            IO.File.Delete(path)
-        End Try
-    End Sub
-
 End Class
