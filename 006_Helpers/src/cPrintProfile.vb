@@ -50,7 +50,7 @@ Public Class cPrintProfile
             Txt(g, r.Symbol, x, y, 8)
             Txt(g, r.Value, x + w * 0.42!, y, 8, Blackbrush, 2)
             Txt(g, r.Unit, x + w * 0.45!, y, 8)
-            y = Txt(g, r.Comment, x + w * 0.6!, y, 7, Brushes.DimGray).Bottom + 1
+            Txt(g, r.Comment, x + w * 0.6!, y, 7, Brushes.DimGray) : y += Fnt(8).GetHeight(g)
         Next
         Return y
     End Function
