@@ -115,21 +115,46 @@ Public Class ProfileTests
 
     ''' <summary>
     ''' Mono's PrintDocument.Print wants an installed printer even for a preview, so the page is
-    ''' drawn as the document hands it to its PrintPage handler, on a bitmap.
+    ''' drawn as the document hands it to its PrintPage handler, on a bitmap. Each list, at the
+    ''' foot of its half of the page, has a line of ink for its title and one for each row.
     ''' </summary>
     <Fact>
-    Public Sub PrintPage_RendersOnePage()
+    Public Sub PrintPage_ShowsEachRowOfTheListsOnALineOfItsOwn()
         Dim f = OpenDialog()
+        Dim tree = Ctl(Of TreeView)(f, "treeHprof")
+        tree.SelectedNode = tree.Nodes("HEB").Nodes(3)
         Dim doc = Ctl(Of PrintDocument)(f, "PrintDocument1")
-        Dim page As New Bitmap(827, 1169)
-        Dim e As New PrintPageEventArgs(Graphics.FromImage(page), New Rectangle(50, 50, 727, 1069), New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings)
-        e.HasMorePages = True
+        Dim m As New Rectangle(50, 50, 727, 1069)
 
-        Fire(f, "PrintDocument1_PrintPage", doc, e)
+        Using page As New Bitmap(827, 1169), g = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            Fire(f, "PrintDocument1_PrintPage", doc, New PrintPageEventArgs(g, m, New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings))
 
-        Assert.False(e.HasMorePages)
+            Assert.InRange(LinesAtFoot(page, m.X, m.X + m.Width \ 2), GlobalProfile.Prof.dimRecord.Count, Integer.MaxValue)
+            Assert.InRange(LinesAtFoot(page, m.X + m.Width \ 2, m.Right), GlobalProfile.Prof.propRecord.Count, Integer.MaxValue)
+        End Using
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' The lines of ink between x0 and x1 in the block at the foot of the page: runs of pixel rows
+    ''' with a dark pixel, counted upwards until a blank wider than a line parts the block from the
+    ''' drawing.
+    ''' </summary>
+    Private Shared Function LinesAtFoot(page As Bitmap, x0 As Integer, x1 As Integer) As Integer
+        Dim lines = 0, blank = 0
+        For y = page.Height - 1 To 0 Step -1
+            Dim row = y
+            If Enumerable.Range(x0, x1 - x0).Any(Function(x) page.GetPixel(x, row).GetBrightness() < 0.5F) Then
+                If lines = 0 OrElse blank > 0 Then lines += 1
+                blank = 0
+            ElseIf lines > 0 Then
+                blank += 1
+                If blank > 12 Then Exit For
+            End If
+        Next
+        Return lines
+    End Function
 
     <Fact>
     Public Sub OkButton_HandsTheListBack()
