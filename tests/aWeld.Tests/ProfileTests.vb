@@ -156,19 +156,37 @@ Public Class ProfileTests
         Return lines
     End Function
 
-    <Fact>
-    Public Sub OkButton_HandsTheListBack()
-        OpenDialog().Close()
-        Dim f = aWeld.Program.CreateWindow("profile")
-        Dim ok = Ctl(Of Button)(f, "btmOk")
-        Dim clock As New Timer With {.Interval = 300}
-        AddHandler clock.Tick, Sub()
-                                   clock.Stop()
-                                   ok.PerformClick()
-                               End Sub
-        clock.Start()
+    ''' <summary>
+    ''' The joint window's section button opens the dialog, where the second section is moved up:
+    ''' OK hands back the list with it first, which makes it the joint's section; Cancel hands back
+    ''' the old list and the joint keeps its section.
+    ''' </summary>
+    <Theory>
+    <InlineData("btmOk")>
+    <InlineData("btnCancel")>
+    Public Sub OkButton_HandsTheListBack(button As String)
+        Using window = Open("joint"), clock As New Timer With {.Interval = 300}
+            Dim kept As New List(Of GlobalProfile.sProf)(GlobalProfile.ProfListSteel)
+            Dim names = kept.Select(Function(p) p.Name).ToList()
+            AddHandler clock.Tick, Sub()
+                                       clock.Stop()
+                                       Dim f = Application.OpenForms.OfType(Of Profile.frmProfile)().First()
+                                       Ctl(Of ListBox)(f, "lboxProfList").SelectedIndex = 1
+                                       Ctl(Of Button)(f, "btnUp").PerformClick()
+                                       Ctl(Of Button)(f, button).PerformClick()
+                                   End Sub
+            clock.Start()
+            Try
+                Fire(Hosted(Of frmWeldJoint)(window), "btnSection_Click")
 
-        Assert.Equal(DialogResult.OK, f.ShowDialog())
+                Dim handed = If(button = "btmOk", {names(1), names(0)}.Concat(names.Skip(2)).ToList(), names)
+                Assert.Equal(handed, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
+                Assert.Equal(handed(0), GlobalProfile.ProfWeld.Name)
+            Finally
+                GlobalProfile.ProfListSteel.Clear()
+                GlobalProfile.ProfListSteel.AddRange(kept)
+            End Try
+        End Using
     End Sub
 
 End Class
