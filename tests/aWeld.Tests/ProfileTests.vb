@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports System.Reflection
 Imports Globals
 
 ''' <summary>
@@ -8,23 +7,11 @@ Imports Globals
 ''' </summary>
 Public Class ProfileTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-
     Private Shared Function OpenDialog() As Form
-        StartOnce()
-        Dim f = aWeld.Program.CreateWindow("profile")
-        f.Show()
+        Dim f = Open("profile")
         Application.DoEvents()
         Return f
     End Function
-
-    Private Shared Function Member(Of T)(f As Form, name As String) As T
-        Return CType(f.GetType().GetProperty(name, Flags).GetValue(f), T)
-    End Function
-
-    Private Shared Sub Fire(f As Form, handler As String, sender As Object)
-        f.GetType().GetMethod(handler, Flags).Invoke(f, {sender, EventArgs.Empty})
-    End Sub
 
     ''' <summary>What CalcProfile gives for a copy of the section, with lists of its own.</summary>
     Private Shared Function Calculated(p As GlobalProfile.sProf) As GlobalProfile.sProf
@@ -37,9 +24,9 @@ Public Class ProfileTests
     <Fact>
     Public Sub CatalogueSection_PickedInTree_ShowsWhatCalcProfileComputes()
         Dim f = OpenDialog()
-        Assert.False(Member(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
-        Assert.False(Member(Of Button)(f, "btnDelete").Enabled)
-        Dim tree = Member(Of TreeView)(f, "treeHprof")
+        Assert.False(Ctl(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
+        Assert.False(Ctl(Of Button)(f, "btnDelete").Enabled)
+        Dim tree = Ctl(Of TreeView)(f, "treeHprof")
         Dim node = tree.Nodes("HEB").Nodes(3)
 
         tree.SelectedNode = node
@@ -48,22 +35,20 @@ Public Class ProfileTests
         Assert.Equal(node.Text, GlobalProfile.Prof.Name)
         Assert.Equal(expected.Iy, GlobalProfile.Prof.Iy)
         Assert.Equal(expected.Wply, GlobalProfile.Prof.Wply)
-        Assert.Equal(GlobalProfile.Prof.propRecord.Count, Member(Of ListView)(f, "lvwProfProp").Items.Count)
-        Assert.Equal(node.Text, Member(Of TextBox)(f, "txtProfName").Text)
-        Assert.NotNull(Member(Of PictureBox)(f, "Pic1").Image)
+        Assert.Equal(GlobalProfile.Prof.propRecord.Count, Ctl(Of ListView)(f, "lvwProfProp").Items.Count)
+        Assert.Equal(node.Text, Ctl(Of TextBox)(f, "txtProfName").Text)
+        Assert.NotNull(Ctl(Of PictureBox)(f, "Pic1").Image)
         f.Close()
     End Sub
 
     <Fact>
     Public Sub WeldedSection_TypedHeight_IsRecalculated()
         Dim f = OpenDialog()
-        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        Dim welded = Ctl(Of ListView)(f, "lvwWelded")
         welded.Items(0).Focused = True
         Fire(f, "lvwWelded_Click", welded)
-        Dim txt = Member(Of TextBox)(f, "txt201")
 
-        txt.Text = "500"
-        Fire(f, "txt201_Validated", txt)
+        Enter(f, "txt201", "500")
 
         Dim p = GlobalProfile.Prof
         Assert.Equal(201, p.Id)
@@ -78,15 +63,13 @@ Public Class ProfileTests
     <InlineData("abc")>
     Public Sub WeldedSection_BadHeight_IsRefused(typed As String)
         Dim f = OpenDialog()
-        Dim welded = Member(Of ListView)(f, "lvwWelded")
+        Dim welded = Ctl(Of ListView)(f, "lvwWelded")
         welded.Items(0).Focused = True
         Fire(f, "lvwWelded_Click", welded)
         Dim before = GlobalProfile.Prof.h
-        Dim txt = Member(Of TextBox)(f, "txt201")
 
         Using closer As New ModalCloser
-            txt.Text = typed
-            Fire(f, "txt201_Validated", txt)
+            Enter(f, "txt201", typed)
             Assert.True(closer.Count > 0)
         End Using
 
@@ -102,16 +85,16 @@ Public Class ProfileTests
         GlobalFile.FileNamePathSection = path
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
 
-        Fire(f, "SaveToolStripMenuItem_Click", Nothing)
+        Fire(f, "SaveToolStripMenuItem_Click")
         GlobalProfile.ProfListSteel.RemoveAt(0)
         Using closer As New ModalCloser
-            Fire(f, "mnuRec1_Click", Nothing)
+            Fire(f, "mnuRec1_Click")
             Assert.Equal(0, closer.Count)
         End Using
 
         Assert.Equal(names, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
-        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
-        Assert.Equal("&1 " & path, Member(Of ToolStripMenuItem)(f, "mnuRec1").Text)
+        Assert.Equal(names, Ctl(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        Assert.Equal("&1 " & path, Ctl(Of ToolStripMenuItem)(f, "mnuRec1").Text)
         IO.File.Delete(path)
         f.Close()
     End Sub
@@ -121,46 +104,89 @@ Public Class ProfileTests
         Dim f = OpenDialog()
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
 
-        Member(Of Button)(f, "Button1").PerformClick()
+        Ctl(Of Button)(f, "Button1").PerformClick()
         GlobalProfile.ProfListSteel.RemoveAt(0)
-        Member(Of Button)(f, "Button4").PerformClick()
+        Ctl(Of Button)(f, "Button4").PerformClick()
 
-        Assert.Equal(names, Member(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
+        Assert.Equal(names, Ctl(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
         IO.File.Delete(GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat")
         f.Close()
     End Sub
 
     ''' <summary>
     ''' Mono's PrintDocument.Print wants an installed printer even for a preview, so the page is
-    ''' drawn as the document hands it to its PrintPage handler, on a bitmap.
+    ''' drawn as the document hands it to its PrintPage handler, on a bitmap. Each list, at the
+    ''' foot of its half of the page, has a line of ink for its title and one for each row.
     ''' </summary>
     <Fact>
-    Public Sub PrintPage_RendersOnePage()
+    Public Sub PrintPage_ShowsEachRowOfTheListsOnALineOfItsOwn()
         Dim f = OpenDialog()
-        Dim doc = Member(Of PrintDocument)(f, "PrintDocument1")
-        Dim page As New Bitmap(827, 1169)
-        Dim e As New PrintPageEventArgs(Graphics.FromImage(page), New Rectangle(50, 50, 727, 1069), New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings)
-        e.HasMorePages = True
+        Dim tree = Ctl(Of TreeView)(f, "treeHprof")
+        tree.SelectedNode = tree.Nodes("HEB").Nodes(3)
+        Dim doc = Ctl(Of PrintDocument)(f, "PrintDocument1")
+        Dim m As New Rectangle(50, 50, 727, 1069)
 
-        f.GetType().GetMethod("PrintDocument1_PrintPage", Flags).Invoke(f, {doc, e})
+        Using page As New Bitmap(827, 1169), g = Graphics.FromImage(page)
+            g.Clear(Color.White)
+            Fire(f, "PrintDocument1_PrintPage", doc, New PrintPageEventArgs(g, m, New Rectangle(0, 0, 827, 1169), doc.DefaultPageSettings))
 
-        Assert.False(e.HasMorePages)
+            Assert.InRange(LinesAtFoot(page, m.X, m.X + m.Width \ 2), GlobalProfile.Prof.dimRecord.Count, Integer.MaxValue)
+            Assert.InRange(LinesAtFoot(page, m.X + m.Width \ 2, m.Right), GlobalProfile.Prof.propRecord.Count, Integer.MaxValue)
+        End Using
         f.Close()
     End Sub
 
-    <Fact>
-    Public Sub OkButton_HandsTheListBack()
-        OpenDialog().Close()
-        Dim f = aWeld.Program.CreateWindow("profile")
-        Dim ok = Member(Of Button)(f, "btmOk")
-        Dim clock As New Timer With {.Interval = 300}
-        AddHandler clock.Tick, Sub()
-                                   clock.Stop()
-                                   ok.PerformClick()
-                               End Sub
-        clock.Start()
+    ''' <summary>
+    ''' The lines of ink between x0 and x1 in the block at the foot of the page: runs of pixel rows
+    ''' with a dark pixel, counted upwards until a blank wider than a line parts the block from the
+    ''' drawing.
+    ''' </summary>
+    Private Shared Function LinesAtFoot(page As Bitmap, x0 As Integer, x1 As Integer) As Integer
+        Dim lines = 0, blank = 0
+        For y = page.Height - 1 To 0 Step -1
+            Dim row = y
+            If Enumerable.Range(x0, x1 - x0).Any(Function(x) page.GetPixel(x, row).GetBrightness() < 0.5F) Then
+                If lines = 0 OrElse blank > 0 Then lines += 1
+                blank = 0
+            ElseIf lines > 0 Then
+                blank += 1
+                If blank > 12 Then Exit For
+            End If
+        Next
+        Return lines
+    End Function
 
-        Assert.Equal(DialogResult.OK, f.ShowDialog())
+    ''' <summary>
+    ''' The joint window's section button opens the dialog, where the second section is moved up:
+    ''' OK hands back the list with it first, which makes it the joint's section; Cancel hands back
+    ''' the old list and the joint keeps its section.
+    ''' </summary>
+    <Theory>
+    <InlineData("btmOk")>
+    <InlineData("btnCancel")>
+    Public Sub OkButton_HandsTheListBack(button As String)
+        Using window = Open("joint"), clock As New Timer With {.Interval = 300}
+            Dim kept As New List(Of GlobalProfile.sProf)(GlobalProfile.ProfListSteel)
+            Dim names = kept.Select(Function(p) p.Name).ToList()
+            AddHandler clock.Tick, Sub()
+                                       clock.Stop()
+                                       Dim f = Application.OpenForms.OfType(Of Profile.frmProfile)().First()
+                                       Ctl(Of ListBox)(f, "lboxProfList").SelectedIndex = 1
+                                       Ctl(Of Button)(f, "btnUp").PerformClick()
+                                       Ctl(Of Button)(f, button).PerformClick()
+                                   End Sub
+            clock.Start()
+            Try
+                Fire(Hosted(Of frmWeldJoint)(window), "btnSection_Click")
+
+                Dim handed = If(button = "btmOk", {names(1), names(0)}.Concat(names.Skip(2)).ToList(), names)
+                Assert.Equal(handed, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
+                Assert.Equal(handed(0), GlobalProfile.ProfWeld.Name)
+            Finally
+                GlobalProfile.ProfListSteel.Clear()
+                GlobalProfile.ProfListSteel.AddRange(kept)
+            End Try
+        End Using
     End Sub
 
 End Class
