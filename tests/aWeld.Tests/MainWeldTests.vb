@@ -3,7 +3,7 @@ Imports Globals
 Public Class MainWeldTests
 
     <Fact>
-    Public Sub MainWindow_TakesTheThroatRecalculatesAndRedraws()
+    Public Sub MainWindow_TakesTheThroatAndLoadsRecalculatesAndRedraws()
         Using f = Open("")
             Dim uf As Single = GlobalWeld.weldD1.UF_EC41a
             Dim sketch = Picture(f, "Pic1")
@@ -11,6 +11,12 @@ Public Class MainWeldTests
             Assert.Equal(20.0F, GlobalWeld.weldD1.aFW)
             Assert.True(GlobalWeld.weldD1.UF_EC41a < uf)
             Assert.NotSame(sketch, Picture(f, "Pic1"))
+            uf = GlobalWeld.weldD1.UF_EC41a
+            Enter(f, "txt02", "100")
+            Enter(f, "txt03", "50")
+            Assert.Equal(100.0F, GlobalWeld.weldD1.Sig)
+            Assert.Equal(50.0F, GlobalWeld.weldD1.Tau)
+            Assert.NotEqual(uf, GlobalWeld.weldD1.UF_EC41a)
         End Using
     End Sub
 

@@ -26,15 +26,22 @@ Public Class ProfileTests
         Dim f = OpenDialog()
         Assert.False(Ctl(Of Button)(f, "btnAdd").Enabled)      ' demo keeps the list locked
         Assert.False(Ctl(Of Button)(f, "btnDelete").Enabled)
-        Dim tree = Ctl(Of TreeView)(f, "treeHprof")
-        Dim node = tree.Nodes("HEB").Nodes(3)
+        Ctl(Of TabControl)(f, "tabDatab").SelectedIndex = 2
+        Application.DoEvents()
+        Dim tree = Ctl(Of TreeView)(f, "treeRHSprof")
+        Dim node = tree.Nodes("SHSh").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "SHSh 200x200x10")
 
         tree.SelectedNode = node
 
-        Dim expected = Calculated(GlobalProfile.ProfData102(node.Text))
-        Assert.Equal(node.Text, GlobalProfile.Prof.Name)
-        Assert.Equal(expected.Iy, GlobalProfile.Prof.Iy)
-        Assert.Equal(expected.Wply, GlobalProfile.Prof.Wply)
+        Dim p = GlobalProfile.Prof
+        Dim expected = Calculated(GlobalProfile.ProfData141(node.Text))
+        Assert.Equal(node.Text, p.Name)
+        Assert.Equal(expected.Iy, p.Iy)
+        Assert.Equal(expected.Wply, p.Wply)
+        ' the moduli and Ix in mm3 and mm4, as Iy: Wel = 2 Iy / h, Wpl above Wel, Ix above Iy
+        Assert.InRange(p.Wely1, 0.99F * 2 * p.Iy / p.h, 1.01F * 2 * p.Iy / p.h)
+        Assert.InRange(p.Wply, p.Wely1, 1.5F * p.Wely1)
+        Assert.InRange(p.Ix, p.Iy, 2 * p.Iy)
         Assert.Equal(GlobalProfile.Prof.propRecord.Count, Ctl(Of ListView)(f, "lvwProfProp").Items.Count)
         Assert.Equal(node.Text, Ctl(Of TextBox)(f, "txtProfName").Text)
         Assert.NotNull(Ctl(Of PictureBox)(f, "Pic1").Image)
@@ -82,10 +89,13 @@ Public Class ProfileTests
     Public Sub SectionFile_SavedThenOpenedFromRecentFiles_GivesBackTheList()
         Dim f = OpenDialog()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "aWeld-sections-test.sec")
-        GlobalFile.FileNamePathSection = path
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
 
+        GlobalFile.FileNamePathSection = path & ".old"
         Fire(f, "SaveToolStripMenuItem_Click")
+        GlobalFile.FileNamePathSection = path
+        Fire(f, "SaveToolStripMenuItem_Click")
+        Assert.False(Ctl(Of ToolStripMenuItem)(f, "mnuRec2").Available)   ' only mnuRec1 opens a file
         GlobalProfile.ProfListSteel.RemoveAt(0)
         Using closer As New ModalCloser
             Fire(f, "mnuRec1_Click")
@@ -96,6 +106,7 @@ Public Class ProfileTests
         Assert.Equal(names, Ctl(Of ListBox)(f, "lboxProfList").Items.Cast(Of String))
         Assert.Equal("&1 " & path, Ctl(Of ToolStripMenuItem)(f, "mnuRec1").Text)
         IO.File.Delete(path)
+        IO.File.Delete(path & ".old")
         f.Close()
     End Sub
 
@@ -176,12 +187,14 @@ Public Class ProfileTests
                                        Ctl(Of Button)(f, button).PerformClick()
                                    End Sub
             clock.Start()
+            GlobalProfile.Prof = kept(2)
             Try
                 Fire(Hosted(Of frmWeldJoint)(window), "btnSection_Click")
 
                 Dim handed = If(button = "btmOk", {names(1), names(0)}.Concat(names.Skip(2)).ToList(), names)
                 Assert.Equal(handed, GlobalProfile.ProfListSteel.Select(Function(p) p.Name))
                 Assert.Equal(handed(0), GlobalProfile.ProfWeld.Name)
+                If button = "btnCancel" Then Assert.Equal(names(2), GlobalProfile.Prof.Name)   ' the working section as it was
             Finally
                 GlobalProfile.ProfListSteel.Clear()
                 GlobalProfile.ProfListSteel.AddRange(kept)

@@ -40,28 +40,6 @@ Public Class WeldJointTests
     End Sub
 
     ''' <summary>
-    ''' The section button: OK makes the first section of the list the joint's, Cancel puts the
-    ''' working section back as it was before the dialog.
-    ''' </summary>
-    <Theory>
-    <InlineData(DialogResult.OK, 0)>
-    <InlineData(DialogResult.Cancel, 1)>
-    Public Sub Joint_SectionDialog_OkTakesTheFirstSection(answer As DialogResult, expected As Integer)
-        Using window = Open("joint"), clock As New Timer With {.Interval = 100}
-            Dim form = Hosted(Of frmWeldJoint)(window)
-            Dim combo = Ctl(Of ComboBox)(form, "cboProfile")
-            combo.SelectedIndex = 1
-            Fire(form, "cboProfile_SelectionChangeCommitted", combo)
-            GlobalProfile.Prof = GlobalProfile.ProfListSteel(2)
-            AddHandler clock.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.DialogResult = answer)
-            clock.Start()
-            Fire(form, "btnSection_Click")
-            Assert.Equal(GlobalProfile.ProfListSteel(expected).Name, GlobalProfile.ProfWeld.Name)
-            If answer = DialogResult.Cancel Then Assert.Equal(GlobalProfile.ProfListSteel(2).Name, GlobalProfile.Prof.Name)
-        End Using
-    End Sub
-
-    ''' <summary>
     ''' The start's HEA 140 with fillet welds both sides and end welds, against one change each.
     ''' </summary>
     <Theory>
