@@ -6,50 +6,67 @@ Imports Globals.GlobalWritePrint
 ''' </summary>
 Public Class DrawMaterial
 
-    Private bmp As Bitmap
-    Private fSize As Integer
+    Private bitmap As Bitmap
+    Private fontSize As Integer
     Private g As Graphics
 
     Public Sub New(bitmap As Bitmap, fontSize As Integer, graphics As Graphics)
-        bmp = bitmap
-        fSize = If(fontSize > 0, fontSize, 8)
+        Me.bitmap = bitmap
+        Me.fontSize = fontSize
         g = graphics
     End Sub
 
     ''' <summary>
     ''' A step chart of fyk and fuk over the thickness bands of the grade (each row's t is the upper
-    ''' thickness of its band); User1 and User2 have one value over all thicknesses.
+    ''' thickness of its band, the rows in rising order); User1 and User2 have one value over all
+    ''' thicknesses.
     ''' </summary>
     Public Sub DrawMaterialSteel()
-        Dim m As GlobalMaterial.sMat = GlobalMaterial.MatSteel
-        Dim name As String = If(m.MatData.Name, "")
+        Dim mat As GlobalMaterial.sMat = GlobalMaterial.MatSteel
+        Dim name As String = mat.MatData.Name
         Dim bands As New List(Of GlobalMaterial.sfyk)
-        Dim band As GlobalMaterial.sfyk
         If name = "User1" Or name = "User2" Then
-            band.t = 100
-            band.fyk = If(name = "User1", m.User1fyk, m.User2fyk)
-            band.fuk = If(name = "User1", m.User1fuk, m.User2fuk)
-            bands.Add(band)
-        ElseIf m.MatData.fyklist IsNot Nothing Then
-            bands.AddRange(m.MatData.fyklist.OrderBy(Function(f) f.t))
+            Dim userBand As GlobalMaterial.sfyk
+            userBand.t = 100
+            If name = "User1" Then
+                userBand.fyk = mat.User1fyk
+                userBand.fuk = mat.User1fuk
+            Else
+                userBand.fyk = mat.User2fyk
+                userBand.fuk = mat.User2fuk
+            End If
+            bands.Add(userBand)
+        ElseIf mat.MatData.fyklist IsNot Nothing Then
+            bands.AddRange(mat.MatData.fyklist)
         End If
-        Dim y As Single = WriteText(g, name & "   " & m.MatData.Desc, 6, 4, fSize, Blackbrush, 0, True).Bottom
+        Dim y As Single = WriteText(g, name & "   " & mat.MatData.Desc, 6, 4, fontSize, Blackbrush, 0, True).Bottom
         If bands.Count = 0 Then Exit Sub
-        Dim fy As New sSeries With {.pts = New List(Of PointF), .pen = RedPen2, .name = "fyk"}
-        Dim fu As New sSeries With {.pts = New List(Of PointF), .pen = BluePen2, .name = "fuk"}
+        Dim fykSeries As sSeries
+        fykSeries.pts = New List(Of PointF)
+        fykSeries.pen = RedPen2
+        fykSeries.name = "fyk"
+        Dim fukSeries As sSeries
+        fukSeries.pts = New List(Of PointF)
+        fukSeries.pen = BluePen2
+        fukSeries.name = "fuk"
         Dim t0 As Single = 0
         For Each band In bands
-            fy.pts.Add(New PointF(t0, band.fyk)) : fy.pts.Add(New PointF(band.t, band.fyk))
-            fu.pts.Add(New PointF(t0, band.fuk)) : fu.pts.Add(New PointF(band.t, band.fuk))
+            fykSeries.pts.Add(New PointF(t0, band.fyk))
+            fykSeries.pts.Add(New PointF(band.t, band.fyk))
+            fukSeries.pts.Add(New PointF(t0, band.fuk))
+            fukSeries.pts.Add(New PointF(band.t, band.fuk))
             t0 = band.t
         Next
-        Dim sc As cScale = DrawChart(g, New RectangleF(0, y, bmp.Width, bmp.Height - y), New List(Of sSeries) From {fy, fu},
-                                 "t [mm]", "f [MPa]", fSize)
+        Dim series As New List(Of sSeries)
+        series.Add(fykSeries)
+        series.Add(fukSeries)
+        Dim scale As cScale = DrawChart(g, New RectangleF(0, y, bitmap.Width, bitmap.Height - y), series, "t [mm]", "f [MPa]", fontSize)
+        Dim lineHeight As Single = g.MeasureString("0", GetFont(fontSize)).Height
         t0 = 0
         For Each band In bands
-            Dim px As Single = (sc.ToPoint(t0, 0).X + sc.ToPoint(band.t, 0).X) / 2
-            WriteText(g, Format(band.fyk, Dec0), px, sc.ToPoint(0, -band.fyk).Y, fSize, Redbrush, 1, False, True)
-            WriteText(g, Format(band.fuk, Dec0), px, sc.ToPoint(0, -band.fuk).Y - g.MeasureString("0", GetFont(fSize)).Height, fSize, BluebrushDark, 1)
+            Dim middle As Single = (scale.ToPoint(t0, 0).X + scale.ToPoint(band.t, 0).X) / 2
+            WriteText(g, Format(band.fyk, Dec0), middle, scale.ToPoint(0, -band.fyk).Y, fontSize, Redbrush, 1, False, True)
+            WriteText(g, Format(band.fuk, Dec0), middle, scale.ToPoint(0, -band.fuk).Y - lineHeight, fontSize, BluebrushDark, 1)
             t0 = band.t
         Next
     End Sub

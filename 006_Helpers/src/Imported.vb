@@ -1,9 +1,17 @@
-' The profile form imports these three; none of their members is called.
+''' <summary>
+''' Imported by the profile form; it has no members.
+''' </summary>
 Public Class AutoSizeFormClass
 End Class
 
+''' <summary>
+''' Imported by the profile form; it has no members.
+''' </summary>
 Public Module mLittfunctions
 End Module
 
+''' <summary>
+''' Imported by the profile form; it has no members.
+''' </summary>
 Public Module mTextbox
 End Module

@@ -7,46 +7,56 @@ Imports Globals.GlobalWritePrint
 ''' </summary>
 Public Module mDrawProfile
 
-    Public Sub DrawProfile(prof As GlobalProfile.sProf, bmp As Bitmap, fontSize As Integer, g As Graphics)
-        If fontSize <= 0 Then fontSize = 8
-        Dim lh As Single = g.MeasureString("Xg", GetFont(fontSize)).Height
+    ''' <summary>
+    ''' Draws the section with its width, height and axes on the left of the bitmap, and the box
+    ''' with its name and dimensions on the right, where the profile dialog drags it.
+    ''' </summary>
+    Public Sub DrawProfile(prof As GlobalProfile.sProf, bitmap As Bitmap, fontSize As Integer, g As Graphics)
+        Dim font As Font = GetFont(fontSize)
+        Dim lineHeight As Single = g.MeasureString("Xg", font).Height
         Dim path As GraphicsPath = ProfilePath(prof)
-        Dim bb As RectangleF = path.GetBounds()
-        If bb.Width <= 0 Or bb.Height <= 0 Then Exit Sub
-        Dim area As New RectangleF(4 * lh, 3 * lh, bmp.Width * 0.62! - 5 * lh, bmp.Height - 6 * lh)
-        Dim sc As New cScale(area, bb.Left, bb.Right, bb.Top, bb.Bottom)
-        ShapeFill(g, path, sc, ProfColor(prof))
+        Dim bounds As RectangleF = path.GetBounds()
+        If bounds.Width <= 0 Or bounds.Height <= 0 Then Exit Sub
+        Dim area As New RectangleF(4 * lineHeight, 3 * lineHeight, bitmap.Width * 0.62! - 5 * lineHeight, bitmap.Height - 6 * lineHeight)
+        Dim scale As New cScale(area, bounds.Left, bounds.Right, bounds.Top, bounds.Bottom)
+        ShapeFill(g, path, scale, ProfColor(prof))
         ' main dimensions
-        Dim h As Single = bb.Height, b As Single = bb.Width
-        DimLine(g, sc.ToPoint(bb.Left, bb.Top), sc.ToPoint(bb.Right, bb.Top), -lh * 0.8!, "b = " & FormatValue(b) & mm, fontSize)
-        DimLine(g, sc.ToPoint(bb.Right, bb.Top), sc.ToPoint(bb.Right, bb.Bottom), -lh * 0.8!, "h = " & FormatValue(h) & mm, fontSize)
-        Dim axis As New Pen(Color.Gray, 1) With {.DashStyle = DashStyle.DashDot}
-        If prof.ez > 0 And prof.ez <= bb.Bottom Then
+        Dim h As Single = bounds.Height
+        Dim b As Single = bounds.Width
+        DimLine(g, scale.ToPoint(bounds.Left, bounds.Top), scale.ToPoint(bounds.Right, bounds.Top), -lineHeight * 0.8!, "b = " & FormatValue(b) & mm, fontSize)
+        DimLine(g, scale.ToPoint(bounds.Right, bounds.Top), scale.ToPoint(bounds.Right, bounds.Bottom), -lineHeight * 0.8!, "h = " & FormatValue(h) & mm, fontSize)
+        Dim axis As New Pen(Color.Gray, 1)
+        axis.DashStyle = DashStyle.DashDot
+        If prof.ez > 0 And prof.ez <= bounds.Bottom Then
             ' an angle's ey is measured from its heel, the other sections' from the centre line
             Dim ey As Single = prof.ey
-            If prof.Id >= 160 And prof.Id < 170 Then ey = bb.Left + prof.ey
-            Dim c As PointF = sc.ToPoint(ey, prof.ez)
-            g.DrawLine(axis, area.X - lh, c.Y, sc.ToPoint(bb.Right, 0).X + lh, c.Y)
-            g.DrawLine(axis, c.X, area.Y - lh, c.X, area.Bottom + lh)
-            WriteText(g, "y", area.X - lh, c.Y, fontSize, Brushes.Gray, 2, False, True)
-            WriteText(g, "z", c.X, area.Bottom + lh, fontSize, Brushes.Gray, 1)
+            If prof.Id >= 160 And prof.Id < 170 Then ey = bounds.Left + prof.ey
+            Dim centre As PointF = scale.ToPoint(ey, prof.ez)
+            g.DrawLine(axis, area.X - lineHeight, centre.Y, scale.ToPoint(bounds.Right, 0).X + lineHeight, centre.Y)
+            g.DrawLine(axis, centre.X, area.Y - lineHeight, centre.X, area.Bottom + lineHeight)
+            WriteText(g, "y", area.X - lineHeight, centre.Y, fontSize, Brushes.Gray, 2, False, True)
+            WriteText(g, "z", centre.X, area.Bottom + lineHeight, fontSize, Brushes.Gray, 1)
         End If
         ' the label, moved by the drag of the profile dialog
-        OrigoX = sc.ToPoint(0, 0).X
-        OrigoY = sc.ToPoint(0, 0).Y
+        OrigoX = scale.ToPoint(0, 0).X
+        OrigoY = scale.ToPoint(0, 0).Y
         GlobalVariables.mTextBox.dx += GlobalVariables.mTextX
         GlobalVariables.mTextBox.dy += GlobalVariables.mTextY
         GlobalVariables.mTextX = 0
         GlobalVariables.mTextY = 0
         Dim lines As List(Of String) = LabelLines(prof)
-        Dim w As Single = lines.Max(Function(s) g.MeasureString(s, GetFont(fontSize)).Width)
-        Dim x0 As Single = bmp.Width * 0.64! + GlobalVariables.mTextBox.dx
-        Dim y0 As Single = 2 * lh + GlobalVariables.mTextBox.dy
-        Dim box As New RectangleF(x0 - 3, y0 - 2, w + 6, lines.Count * lh + 4)
+        Dim width As Single = 0
+        For i As Integer = 0 To lines.Count - 1
+            Dim lineWidth As Single = g.MeasureString(lines(i), font).Width
+            If lineWidth > width Then width = lineWidth
+        Next
+        Dim left As Single = bitmap.Width * 0.64! + GlobalVariables.mTextBox.dx
+        Dim top As Single = 2 * lineHeight + GlobalVariables.mTextBox.dy
+        Dim box As New RectangleF(left - 3, top - 2, width + 6, lines.Count * lineHeight + 4)
         g.FillRectangle(New SolidBrush(Color.FromArgb(230, Color.White)), box)
         g.DrawRectangle(Pens.Gray, box.X, box.Y, box.Width, box.Height)
         For i As Integer = 0 To lines.Count - 1
-            WriteText(g, lines(i), x0, y0 + i * lh, fontSize, Blackbrush, 0, i = 0)
+            WriteText(g, lines(i), left, top + i * lineHeight, fontSize, Blackbrush, 0, i = 0)
         Next
         GlobalVariables.mTextBox.text = lines(0)
         GlobalVariables.mTextBox.x = box.X - OrigoX
@@ -55,49 +65,66 @@ Public Module mDrawProfile
     End Sub
 
     Private Function LabelLines(prof As GlobalProfile.sProf) As List(Of String)
-        Dim l As New List(Of String) From {If(prof.Name, "")}
+        Dim lines As New List(Of String)
+        If prof.Name Is Nothing Then
+            lines.Add("")
+        Else
+            lines.Add(prof.Name)
+        End If
         If prof.dimRecord IsNot Nothing Then
-            For Each r In prof.dimRecord
-                If r.Symbol <> "" Then l.Add(r.Symbol & " = " & r.Value & " " & Trim(r.Unit))
+            For Each record In prof.dimRecord
+                If record.Symbol <> "" Then lines.Add(record.Symbol & " = " & record.Value & " " & Trim(record.Unit))
             Next
         End If
-        If prof.Ax > 0 Then l.Add("A = " & FormatValue(prof.Ax) & mm2)
-        Return l
+        If prof.Ax > 0 Then lines.Add("A = " & FormatValue(prof.Ax) & mm2)
+        Return lines
     End Function
 
+    ''' <summary>
+    ''' The fill of the section, by the hundred of its Id.
+    ''' </summary>
     Friend Function ProfColor(prof As GlobalProfile.sProf) As Brush
         Select Case prof.Id
-            Case Is < 200 : Return Prof100Color
-            Case Is < 300 : Return Prof200Color
-            Case Is < 400 : Return Prof300Color
-            Case Else : Return Prof400Color
+            Case Is < 200
+                Return Prof100Color
+            Case Is < 300
+                Return Prof200Color
+            Case Is < 400
+                Return Prof300Color
+            Case Else
+                Return Prof400Color
         End Select
     End Function
 
+    ''' <summary>
+    ''' Fills and outlines the path, scaled from section coordinates to pixels.
+    ''' </summary>
     Friend Sub ShapeFill(g As Graphics, path As GraphicsPath, sc As cScale, br As Brush)
-        Dim p As GraphicsPath = CType(path.Clone(), GraphicsPath)
-        p.Transform(New Matrix(sc.scaleY, 0, 0, sc.scaleZ, sc.offsetX, sc.offsetY))
-        g.FillPath(br, p)
-        g.DrawPath(Pens.Black, p)
+        Dim shape As GraphicsPath = CType(path.Clone(), GraphicsPath)
+        shape.Transform(New Matrix(sc.scaleY, 0, 0, sc.scaleZ, sc.offsetX, sc.offsetY))
+        g.FillPath(br, shape)
+        g.DrawPath(Pens.Black, shape)
     End Sub
 
     ' points of an arc around (cy, cz), angles in degrees, z pointing down
-    Private Sub Arc(l As List(Of PointF), cy As Single, cz As Single, r As Single, a0 As Single, a1 As Single)
-        If r <= 0 Then l.Add(New PointF(cy, cz)) : Exit Sub
-        For i As Integer = 0 To 8
-            Dim a As Double = (a0 + (a1 - a0) * i / 8) * Math.PI / 180
-            l.Add(New PointF(CSng(cy + r * Math.Cos(a)), CSng(cz + r * Math.Sin(a))))
-        Next
+    Private Sub Arc(points As List(Of PointF), cy As Single, cz As Single, radius As Single, startAngle As Single, endAngle As Single)
+        If radius <= 0 Then
+            points.Add(New PointF(cy, cz))
+        Else
+            For i As Integer = 0 To 8
+                Dim angle As Double = (startAngle + (endAngle - startAngle) * i / 8) * Math.PI / 180
+                points.Add(New PointF(CSng(cy + radius * Math.Cos(angle)), CSng(cz + radius * Math.Sin(angle))))
+            Next
+        End If
     End Sub
 
-    Private Function RoundRect(y As Single, z As Single, b As Single, h As Single, r As Single) As PointF()
-        r = Math.Max(0, Math.Min(r, Math.Min(b, h) / 2))
-        Dim l As New List(Of PointF)
-        Arc(l, y + b - r, z + r, r, 270, 360)
-        Arc(l, y + b - r, z + h - r, r, 0, 90)
-        Arc(l, y + r, z + h - r, r, 90, 180)
-        Arc(l, y + r, z + r, r, 180, 270)
-        Return l.ToArray
+    Private Function RoundRect(y As Single, z As Single, b As Single, h As Single, radius As Single) As PointF()
+        Dim points As New List(Of PointF)
+        Arc(points, y + b - radius, z + radius, radius, 270, 360)
+        Arc(points, y + b - radius, z + h - radius, radius, 0, 90)
+        Arc(points, y + radius, z + h - radius, radius, 90, 180)
+        Arc(points, y + radius, z + radius, radius, 180, 270)
+        Return points.ToArray
     End Function
 
     ''' <summary>
@@ -105,88 +132,126 @@ Public Module mDrawProfile
     ''' (or the coordinates of the section's rectangle list).
     ''' </summary>
     Friend Function ProfilePath(prof As GlobalProfile.sProf) As GraphicsPath
-        Dim p As New GraphicsPath(FillMode.Alternate)
-        Dim l As New List(Of PointF)
+        Dim path As New GraphicsPath(FillMode.Alternate)
+        Dim points As New List(Of PointF)
         With prof
-            Dim b1 As Single = If(.b1 > 0, .b1, .b), b2 As Single = If(.b2 > 0, .b2, b1)
-            Dim tf1 As Single = If(.tf1 > 0, .tf1, .tf), tf2 As Single = If(.tf2 > 0, .tf2, tf1)
-            Dim tw As Single = If(.tw > 0, .tw, .t)
-            Dim t As Single = If(.t > 0, .t, tw)
-            Dim r As Single = If(.r1 > 0, .r1, .r)
-            Dim d As Single = If(.d > 0, .d, .h)
+            ' the readers leave some of these 0 for some section types
+            Dim b1 As Single = .b
+            If .b1 > 0 Then b1 = .b1
+            Dim b2 As Single = b1
+            If .b2 > 0 Then b2 = .b2
+            Dim tf1 As Single = .tf
+            If .tf1 > 0 Then tf1 = .tf1
+            Dim tf2 As Single = tf1
+            If .tf2 > 0 Then tf2 = .tf2
+            Dim tw As Single = .t
+            If .tw > 0 Then tw = .tw
+            Dim t As Single = tw
+            If .t > 0 Then t = .t
+            Dim r As Single = .r
+            If .r1 > 0 Then r = .r1
+            Dim d As Single = .h
+            If .d > 0 Then d = .d
             Select Case .Id
                 Case 101 To 105, 200 To 202
                     If .Id >= 200 AndAlso .Rect IsNot Nothing AndAlso .Rect.Count > 0 Then Return RectPath(.Rect)
                     If .Id >= 200 Then r = 0
-                    l.AddRange({New PointF(-b1 / 2, 0), New PointF(b1 / 2, 0), New PointF(b1 / 2, tf1)})
-                    Arc(l, tw / 2 + r, tf1 + r, r, 270, 180)
-                    Arc(l, tw / 2 + r, .h - tf2 - r, r, 180, 90)
-                    l.AddRange({New PointF(b2 / 2, .h - tf2), New PointF(b2 / 2, .h), New PointF(-b2 / 2, .h), New PointF(-b2 / 2, .h - tf2)})
-                    Arc(l, -tw / 2 - r, .h - tf2 - r, r, 90, 0)
-                    Arc(l, -tw / 2 - r, tf1 + r, r, 0, -90)
-                    l.Add(New PointF(-b1 / 2, tf1))
+                    points.Add(New PointF(-b1 / 2, 0))
+                    points.Add(New PointF(b1 / 2, 0))
+                    points.Add(New PointF(b1 / 2, tf1))
+                    Arc(points, tw / 2 + r, tf1 + r, r, 270, 180)
+                    Arc(points, tw / 2 + r, .h - tf2 - r, r, 180, 90)
+                    points.Add(New PointF(b2 / 2, .h - tf2))
+                    points.Add(New PointF(b2 / 2, .h))
+                    points.Add(New PointF(-b2 / 2, .h))
+                    points.Add(New PointF(-b2 / 2, .h - tf2))
+                    Arc(points, -tw / 2 - r, .h - tf2 - r, r, 90, 0)
+                    Arc(points, -tw / 2 - r, tf1 + r, r, 0, -90)
+                    points.Add(New PointF(-b1 / 2, tf1))
                 Case 131 To 135
                     Dim y0 As Single = -b1 / 2
-                    l.AddRange({New PointF(y0, 0), New PointF(b1 / 2, 0), New PointF(b1 / 2, tf1)})
-                    Arc(l, y0 + tw + r, tf1 + r, r, 270, 180)
-                    Arc(l, y0 + tw + r, .h - tf1 - r, r, 180, 90)
-                    l.AddRange({New PointF(b1 / 2, .h - tf1), New PointF(b1 / 2, .h), New PointF(y0, .h)})
+                    points.Add(New PointF(y0, 0))
+                    points.Add(New PointF(b1 / 2, 0))
+                    points.Add(New PointF(b1 / 2, tf1))
+                    Arc(points, y0 + tw + r, tf1 + r, r, 270, 180)
+                    Arc(points, y0 + tw + r, .h - tf1 - r, r, 180, 90)
+                    points.Add(New PointF(b1 / 2, .h - tf1))
+                    points.Add(New PointF(b1 / 2, .h))
+                    points.Add(New PointF(y0, .h))
                 Case 141 To 144
-                    Dim ro As Single = If(r > 0, r, 2 * t)
-                    p.AddPolygon(RoundRect(-b1 / 2, 0, b1, .h, ro))
-                    p.AddPolygon(RoundRect(-b1 / 2 + t, t, b1 - 2 * t, .h - 2 * t, Math.Max(ro - t, 0)))
-                    Return p
+                    Dim outer As Single = 2 * t
+                    If r > 0 Then outer = r
+                    path.AddPolygon(RoundRect(-b1 / 2, 0, b1, .h, outer))
+                    path.AddPolygon(RoundRect(-b1 / 2 + t, t, b1 - 2 * t, .h - 2 * t, Math.Max(outer - t, 0)))
+                    Return path
                 Case 151 To 154, 310
-                    p.AddEllipse(-d / 2, 0, d, d)
-                    If t > 0 And t < d / 2 Then p.AddEllipse(-d / 2 + t, t, d - 2 * t, d - 2 * t)
-                    Return p
+                    path.AddEllipse(-d / 2, 0, d, d)
+                    If t > 0 And t < d / 2 Then path.AddEllipse(-d / 2 + t, t, d - 2 * t, d - 2 * t)
+                    Return path
                 Case 303
-                    p.AddEllipse(-d / 2, 0, d, d)
-                    Return p
+                    path.AddEllipse(-d / 2, 0, d, d)
+                    Return path
                 Case 160 To 169
-                    Dim bb As Single = If(.b > 0, .b, b1)
-                    Dim y0 As Single = -bb / 2
-                    l.AddRange({New PointF(y0, 0), New PointF(y0 + tw, 0)})
-                    Arc(l, y0 + tw + r, .h - tf2 - r, r, 180, 90)
-                    l.AddRange({New PointF(bb / 2, .h - tf2), New PointF(bb / 2, .h), New PointF(y0, .h)})
+                    Dim width As Single = b1
+                    If .b > 0 Then width = .b
+                    Dim y0 As Single = -width / 2
+                    points.Add(New PointF(y0, 0))
+                    points.Add(New PointF(y0 + tw, 0))
+                    Arc(points, y0 + tw + r, .h - tf2 - r, r, 180, 90)
+                    points.Add(New PointF(width / 2, .h - tf2))
+                    points.Add(New PointF(width / 2, .h))
+                    points.Add(New PointF(y0, .h))
                 Case 401 To 409
-                    p.AddRectangle(New RectangleF(-.plb / 2, -.plt, .plb, .plt))
-                    Dim sw As Single = .sttw, sh As Single = .sth, y0 As Single = -sw / 2
+                    path.AddRectangle(New RectangleF(-.plb / 2, -.plt, .plb, .plt))
+                    Dim stiffWeb As Single = .sttw
+                    Dim stiffHeight As Single = .sth
+                    Dim y0 As Single = -stiffWeb / 2
                     If .IdStiff >= 160 And .IdStiff < 170 Then
-                        Dim sf As Single = If(.sttf > 0, .sttf, sw)
-                        l.AddRange({New PointF(y0, 0), New PointF(y0 + sw, 0), New PointF(y0 + sw, sh - sf),
-                                    New PointF(y0 + .stb, sh - sf), New PointF(y0 + .stb, sh), New PointF(y0, sh)})
+                        Dim stiffFlange As Single = stiffWeb
+                        If .sttf > 0 Then stiffFlange = .sttf
+                        points.Add(New PointF(y0, 0))
+                        points.Add(New PointF(y0 + stiffWeb, 0))
+                        points.Add(New PointF(y0 + stiffWeb, stiffHeight - stiffFlange))
+                        points.Add(New PointF(y0 + .stb, stiffHeight - stiffFlange))
+                        points.Add(New PointF(y0 + .stb, stiffHeight))
+                        points.Add(New PointF(y0, stiffHeight))
                     ElseIf .stc > 0 Then
-                        l.AddRange({New PointF(y0, 0), New PointF(y0 + sw, 0), New PointF(y0 + sw, sh - .stc)})
-                        Arc(l, y0 + Math.Max(.stb, sw + .stc / 3) - .stc / 3, sh - .stc / 3, .stc / 3, -90, 90)
-                        l.Add(New PointF(y0, sh))
+                        points.Add(New PointF(y0, 0))
+                        points.Add(New PointF(y0 + stiffWeb, 0))
+                        points.Add(New PointF(y0 + stiffWeb, stiffHeight - .stc))
+                        Arc(points, y0 + Math.Max(.stb, stiffWeb + .stc / 3) - .stc / 3, stiffHeight - .stc / 3, .stc / 3, -90, 90)
+                        points.Add(New PointF(y0, stiffHeight))
                     Else
-                        l.AddRange({New PointF(y0, 0), New PointF(y0 + sw, 0), New PointF(y0 + sw, sh), New PointF(y0, sh)})
+                        points.Add(New PointF(y0, 0))
+                        points.Add(New PointF(y0 + stiffWeb, 0))
+                        points.Add(New PointF(y0 + stiffWeb, stiffHeight))
+                        points.Add(New PointF(y0, stiffHeight))
                     End If
-                    p.AddPolygon(l.ToArray)
-                    Return p
+                    path.AddPolygon(points.ToArray)
+                    Return path
                 Case 410 To 415
-                    p = RectPath(.Rect)
-                    p.AddRectangle(New RectangleF(-.plb / 2, -.plt, .plb, .plt))
-                    Return p
+                    path = RectPath(.Rect)
+                    path.AddRectangle(New RectangleF(-.plb / 2, -.plt, .plb, .plt))
+                    Return path
                 Case Else
                     If .Rect IsNot Nothing AndAlso .Rect.Count > 0 Then Return RectPath(.Rect)
-                    Dim bb As Single = If(.b > 0, .b, b1)
-                    p.AddRectangle(New RectangleF(-bb / 2, 0, bb, .h))
-                    Return p
+                    Dim width As Single = b1
+                    If .b > 0 Then width = .b
+                    path.AddRectangle(New RectangleF(-width / 2, 0, width, .h))
+                    Return path
             End Select
         End With
-        If l.Count > 2 Then p.AddPolygon(l.ToArray)
-        Return p
+        path.AddPolygon(points.ToArray)
+        Return path
     End Function
 
     Private Function RectPath(rects As List(Of GlobalProfile.sRect)) As GraphicsPath
-        Dim p As New GraphicsPath(FillMode.Winding)
-        If rects Is Nothing Then Return p
-        For Each r In rects
-            If r.b > 0 And r.h > 0 Then p.AddRectangle(New RectangleF(r.y, r.z, r.b, r.h))
+        Dim path As New GraphicsPath(FillMode.Winding)
+        If rects Is Nothing Then Return path
+        For Each record In rects
+            If record.b > 0 And record.h > 0 Then path.AddRectangle(New RectangleF(record.y, record.z, record.b, record.h))
         Next
-        Return p
+        Return path
     End Function
 
 End Module
