@@ -180,8 +180,9 @@ Public Class ProfileTests
             Dim kept As New List(Of GlobalProfile.sProf)(GlobalProfile.ProfListSteel)
             Dim names = kept.Select(Function(p) p.Name).ToList()
             AddHandler clock.Tick, Sub()
+                                       Dim f = Application.OpenForms.OfType(Of Profile.frmProfile)().FirstOrDefault(Function(x) x.Modal)
+                                       If f Is Nothing Then Return        ' the dialog is not up yet
                                        clock.Stop()
-                                       Dim f = Application.OpenForms.OfType(Of Profile.frmProfile)().First()
                                        Ctl(Of ListBox)(f, "lboxProfList").SelectedIndex = 1
                                        Ctl(Of Button)(f, "btnUp").PerformClick()
                                        Ctl(Of Button)(f, button).PerformClick()
