@@ -73,7 +73,10 @@ Public Module mDrawProfile
         End If
         If prof.dimRecord IsNot Nothing Then
             For Each record In prof.dimRecord
-                If record.Symbol <> "" Then lines.Add(record.Symbol & " = " & record.Value & " " & Trim(record.Unit))
+                ' most symbols carry their own "="
+                Dim symbol As String = Trim(record.Symbol)
+                If Not symbol.EndsWith("=") Then symbol = symbol & " ="
+                If record.Symbol <> "" Then lines.Add(symbol & " " & record.Value & " " & Trim(record.Unit))
             Next
         End If
         If prof.Ax > 0 Then lines.Add("A = " & FormatValue(prof.Ax) & mm2)
