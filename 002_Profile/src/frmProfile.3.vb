@@ -445,12 +445,14 @@ Partial Public Class frmProfile
 
     End Sub
     ''' <summary>
-    ''' Shared by six input boxes, each with its dimRecord index in its Tag. The text is parsed with
-    ''' convertDecimal. A value of at least 1 is shown with one decimal and stored unrounded in that
-    ''' record's inp, and then the section is recomputed.
+    ''' Shared by the welded section's six input boxes and the stiffener's five, each with its
+    ''' dimRecord index in its Tag, and by the stiffened plate's width and thickness. The text is
+    ''' parsed with convertDecimal. A value of at least 1 is shown with one decimal and stored
+    ''' unrounded in that record's inp, or in plb or plt, and then the section is recomputed.
     ''' </summary>
     Private Sub txt201_Validated(sender As Object, e As System.EventArgs) Handles _
-        txt201.Validated, txt202.Validated, txt203.Validated, txt204.Validated, txt205.Validated, txt206.Validated
+        txt201.Validated, txt202.Validated, txt203.Validated, txt204.Validated, txt205.Validated, txt206.Validated,
+        txt401.Validated, txt402.Validated, txt403.Validated, txt404.Validated, txt405.Validated, txtPlb.Validated, txtPlt.Validated
         Dim tb As TextBox
         Dim value As Single
         Dim index As Integer
@@ -468,11 +470,17 @@ Partial Public Class frmProfile
             End If
             ' For an input of "12.34", the box shows "12.3" while inp receives 12.34.
             tb.Text = Format(value, "#0.0")
-            Dim rec As sProfRecord
-            ' The record is read out, changed and written back whole, replacing entry index.
-            rec = Prof.dimRecord(index)
-            rec.inp = value
-            Prof.dimRecord(index) = rec
+            If tb Is txtPlb Then
+                Prof.plb = value
+            ElseIf tb Is txtPlt Then
+                Prof.plt = value
+            Else
+                Dim rec As sProfRecord
+                ' The record is read out, changed and written back whole, replacing entry index.
+                rec = Prof.dimRecord(index)
+                rec.inp = value
+                Prof.dimRecord(index) = rec
+            End If
         Catch ex As Exception
             MessageBox.Show(" You Must Enter a numeric number ", "Weld", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             tb.Focus()
@@ -622,6 +630,27 @@ Partial Public Class frmProfile
                     txt200(Prof.dimRecord.Count - 1).Focus()
                 Else
                     txt200(index - 1).Focus()
+                End If
+        End Select
+    End Sub
+
+    Private Sub txt401_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles _
+        txt401.KeyDown, txt402.KeyDown, txt403.KeyDown, txt404.KeyDown, txt405.KeyDown
+
+        Dim index As Integer = CInt(CType(sender, TextBox).Tag)
+        Select Case e.KeyCode
+            Case Keys.Enter, Keys.Down
+                e.SuppressKeyPress = True
+                If index = Prof.dimRecord.Count - 1 Then
+                    txt400(0).Focus()
+                Else
+                    txt400(index + 1).Focus()
+                End If
+            Case Keys.Up
+                If index = 0 Then
+                    txt400(Prof.dimRecord.Count - 1).Focus()
+                Else
+                    txt400(index - 1).Focus()
                 End If
         End Select
     End Sub

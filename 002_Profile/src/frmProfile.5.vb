@@ -289,6 +289,10 @@ Partial Public Class frmProfile
 
     End Sub
 
+    Private Sub SplitContainer6_SplitterMoved(sender As Object, e As SplitterEventArgs) Handles SplitContainer6.SplitterMoved
+
+    End Sub
+
     Private Sub lboxProfList_SelectedIndexChanged(sender As Object, e As EventArgs)
 
     End Sub
@@ -529,6 +533,14 @@ Partial Public Class frmProfile
 
     End Sub
 
+    Private Sub GroupBox4_Enter(sender As Object, e As EventArgs) Handles GroupBox4.Enter
+
+    End Sub
+
+    Private Sub grb410_Enter(sender As Object, e As EventArgs) Handles grb410.Enter
+
+    End Sub
+
     Private Sub BuiltUp_Click(sender As Object, e As EventArgs) Handles BuiltUp.Click
 
     End Sub
@@ -576,6 +588,10 @@ Partial Public Class frmProfile
 
     End Sub
 
+    Private Sub treeStPlate_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles treeStPlate.NodeMouseClick
+
+    End Sub
+
     Private Sub txt327_TextChanged(sender As Object, e As EventArgs)
 
     End Sub
@@ -619,6 +635,18 @@ Partial Public Class frmProfile
 
     End Sub
 
+    Private Sub txt401_TextChanged(sender As Object, e As EventArgs) Handles txt401.TextChanged, txt402.TextChanged, txt403.TextChanged, txt405.TextChanged
+
+    End Sub
+
+    Private Sub txtPlb_TextChanged(sender As Object, e As EventArgs) Handles txtPlb.TextChanged
+
+    End Sub
+
+    Private Sub txtPlt_TextChanged(sender As Object, e As EventArgs) Handles txtPlt.TextChanged
+
+    End Sub
+
     Private Sub rbtn501_CheckedChanged(sender As Object, e As EventArgs)
 
     End Sub
@@ -653,6 +681,14 @@ Partial Public Class frmProfile
     End Sub
 
     Private Sub tabProf_Move(sender As Object, e As EventArgs) Handles tabProf.Move
+
+    End Sub
+
+    Private Sub tabProf_Leave(sender As Object, e As EventArgs) Handles tabProf.Leave
+
+    End Sub
+
+    Private Sub tabProf_Selected(sender As Object, e As TabControlEventArgs) Handles tabProf.Selected
 
     End Sub
 
@@ -811,6 +847,11 @@ Partial Public Class frmProfile
 
     Private Sub StiffPl_Click(sender As Object, e As EventArgs) Handles StiffPl.Click
 
+    End Sub
+
+    Private Sub chkFlangebuck_CheckedChanged(sender As Object, e As EventArgs) Handles chkFlangebuck.CheckedChanged
+        SetupSteel.respFlangebuck = chkFlangebuck.Checked
+        UpdateProf(Prof)
     End Sub
 
 End Class

@@ -29,6 +29,10 @@ L0:
 
     End Sub
 
+    Private Sub toolStripSeparator2_Click(sender As Object, e As EventArgs) Handles toolStripSeparator2.Click
+
+    End Sub
+
     Private Sub treeHprof_ClientSizeChanged(sender As Object, e As EventArgs) Handles treeHprof.ClientSizeChanged
     End Sub
 
@@ -99,6 +103,10 @@ L0:
 
     End Sub
 
+    Private Sub txtProfName_TextChanged(sender As Object, e As EventArgs) Handles txtProfName.TextChanged
+
+    End Sub
+
 
     Private Sub txt502y_KeyDown(sender As Object, e As KeyEventArgs) Handles txt502y.KeyDown
         Select Case e.KeyCode
@@ -114,6 +122,21 @@ L0:
     End Sub
 
     Private Sub txt502y_Validated(sender As Object, e As EventArgs) Handles txt502y.Validated
+
+    End Sub
+
+    Private Sub txt502z_KeyDown(sender As Object, e As KeyEventArgs) Handles txt502z.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Enter, Keys.Down
+                e.SuppressKeyPress = True
+                Dgv502.Focus()
+            Case Keys.Up
+                txt502y.Focus()
+            Case Else
+        End Select
+    End Sub
+
+    Private Sub txt502z_Validated(sender As Object, e As EventArgs) Handles txt502z.Validated
 
     End Sub
 
@@ -342,6 +365,10 @@ L0:
     End Sub
 
     Private Sub treeTubeProf_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles treeTubeProf.NodeMouseClick
+
+    End Sub
+
+    Private Sub treeTubeProf_Leave(sender As Object, e As EventArgs) Handles treeTubeProf.Leave
 
     End Sub
 

@@ -48,7 +48,7 @@ Public Class cPrintProfile
         OrigoX = savedOrigoX
         OrigoY = savedOrigoY
         y += pictureHeight + 12
-        List(g, "Dimensions", prof.dimRecord, margin.X, y, margin.Width / 2 - 10)
+        List(g, "Dimensions", DimensionRecords(prof), margin.X, y, margin.Width / 2 - 10)
         List(g, "Properties", prof.propRecord, margin.X + margin.Width / 2, y, margin.Width / 2)
         printPage.HasMorePages = False
     End Sub

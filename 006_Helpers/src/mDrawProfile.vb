@@ -72,7 +72,7 @@ Public Module mDrawProfile
             lines.Add(prof.Name)
         End If
         If prof.dimRecord IsNot Nothing Then
-            For Each record In prof.dimRecord
+            For Each record In DimensionRecords(prof)
                 ' most symbols carry their own "="
                 Dim symbol As String = Trim(record.Symbol)
                 If Not symbol.EndsWith("=") Then symbol = symbol & " ="
@@ -81,6 +81,23 @@ Public Module mDrawProfile
         End If
         If prof.Ax > 0 Then lines.Add("A = " & FormatValue(prof.Ax) & mm2)
         Return lines
+    End Function
+
+    ''' <summary>
+    ''' The dimensions as written beside the drawing and on the print page: the welded sections
+    ''' keep theirs in inp, which is written as the dialog's boxes show it, in mm.
+    ''' </summary>
+    Friend Function DimensionRecords(prof As GlobalProfile.sProf) As List(Of sProfRecord)
+        Dim records As New List(Of sProfRecord)
+        For Each record In prof.dimRecord
+            Dim shown As sProfRecord = record
+            If shown.Value = "" And prof.Id >= 200 And prof.Id < 300 Then
+                shown.Value = Format(shown.inp, "#0.0")
+                shown.Unit = " mm"
+            End If
+            records.Add(shown)
+        Next
+        Return records
     End Function
 
     ''' <summary>

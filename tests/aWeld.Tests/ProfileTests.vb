@@ -62,6 +62,9 @@ Public Class ProfileTests
         Assert.Equal(500.0F, p.h)
         Assert.StartsWith("IGA 500x", p.Name)
         Assert.Equal(Calculated(p).Iy, p.Iy)
+        ' the label box beside the drawing writes the height as its box shows it
+        Dim label = GetType(Helpers.mDrawProfile).GetMethod("LabelLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {p})
+        Assert.Contains("h = " & Ctl(Of TextBox)(f, "txt201").Text & " mm", CType(label, List(Of String)))
         f.Close()
     End Sub
 
