@@ -608,49 +608,31 @@ Partial Public Class frmProfile
     End Sub
 
     ''' <summary>
-    ''' Moves focus between the txt200 boxes in dimRecord order, wrapping at both ends. With 4
-    ''' records, Enter or Down in box 3 goes to box 0, and Up in box 0 goes to box 3.
-    ''' SuppressKeyPress is set only for Enter and Down, so those keys go no further into the
-    ''' textbox.
+    ''' Moves focus between the txt200 boxes, or the stiffener's txt400 boxes, in dimRecord order,
+    ''' wrapping at both ends. With 4 records, Enter or Down in box 3 goes to box 0, and Up in box 0
+    ''' goes to box 3. SuppressKeyPress is set only for Enter and Down, so those keys go no further
+    ''' into the textbox.
     ''' </summary>
     Private Sub txt201_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles _
-        txt201.KeyDown, txt202.KeyDown, txt203.KeyDown, txt204.KeyDown, txt205.KeyDown, txt206.KeyDown
-
-        Dim index As Integer = CInt(CType(sender, TextBox).Tag)
-        Select Case e.KeyCode
-            Case Keys.Enter, Keys.Down
-                e.SuppressKeyPress = True
-                If index = Prof.dimRecord.Count - 1 Then
-                    txt200(0).Focus()
-                Else
-                    txt200(index + 1).Focus()
-                End If
-            Case Keys.Up
-                If index = 0 Then
-                    txt200(Prof.dimRecord.Count - 1).Focus()
-                Else
-                    txt200(index - 1).Focus()
-                End If
-        End Select
-    End Sub
-
-    Private Sub txt401_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles _
+        txt201.KeyDown, txt202.KeyDown, txt203.KeyDown, txt204.KeyDown, txt205.KeyDown, txt206.KeyDown,
         txt401.KeyDown, txt402.KeyDown, txt403.KeyDown, txt404.KeyDown, txt405.KeyDown
 
         Dim index As Integer = CInt(CType(sender, TextBox).Tag)
+        Dim boxes() As TextBox = txt200
+        If CType(sender, TextBox).Parent Is grb410 Then boxes = txt400
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Down
                 e.SuppressKeyPress = True
                 If index = Prof.dimRecord.Count - 1 Then
-                    txt400(0).Focus()
+                    boxes(0).Focus()
                 Else
-                    txt400(index + 1).Focus()
+                    boxes(index + 1).Focus()
                 End If
             Case Keys.Up
                 If index = 0 Then
-                    txt400(Prof.dimRecord.Count - 1).Focus()
+                    boxes(Prof.dimRecord.Count - 1).Focus()
                 Else
-                    txt400(index - 1).Focus()
+                    boxes(index - 1).Focus()
                 End If
         End Select
     End Sub
