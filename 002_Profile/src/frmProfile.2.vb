@@ -206,9 +206,14 @@ ByVal keyData As System.Windows.Forms.Keys) As Boolean
                         tabDatab.SelectedIndex = 1
                         Dim FoundNode As TreeNode
                         ' Nodes.Find matches the node Name key in all child levels and takes the
-                        ' first hit; with no hit, index (0) throws IndexOutOfRangeException.
-                        FoundNode = treeUprof.Nodes.Find(prof.Name, True)(0)
-                        treeUprof.SelectedNode = FoundNode
+                        ' first hit; with no hit, a message is shown and the selection is kept.
+                        Dim FoundNodes As TreeNode() = treeUprof.Nodes.Find(prof.Name, True)
+                        If FoundNodes.Length = 0 Then
+                            MessageBox.Show("No Match Found")
+                        Else
+                            FoundNode = FoundNodes(0)
+                            treeUprof.SelectedNode = FoundNode
+                        End If
                         Me.ActiveControl = treeUprof
                     Case 140 To 149 '############   RHS Section ################'
                         tabDatab.SelectedIndex = 2
