@@ -18,12 +18,13 @@ Partial Public Class frmProfile
         ' L0 like any failure in OpenFileSection.
         FileNamePathSection = mnuRec1.Text.Substring(3)
         OpenSection(FileNamePathSection)
-' L0 is also reached after a successful open, with Err.Number 0, which matches no branch. Only 53
-' shows a message. Other error numbers, 62 included, end the sub without any message.
+' L0 is also reached after a successful open, with Err.Number 0, which matches no branch. 53
+' shows its own message. Other non-zero error numbers, 62 included, show the error description.
 L0:
         If Err.Number = 32755 Then : Exit Sub ' cancel was chosen
         ElseIf Err.Number = 53 Then : MsgBox("can't find file - ")
-        ElseIf Err.Number = 62 Then
+        ElseIf Err.Number <> 0 Then
+            MsgBox(Err.Description)
         End If
 
 
@@ -265,6 +266,7 @@ L0:
         Try
             ' A negative value or text that convertDecimal cannot parse puts focus back in the box
             ' and leaves Prof.dimRecord and the shown properties unchanged.
+            If s.Text = Format(Prof.dimRecord(iVar).inp, "0.000E+0") Then Exit Sub
             v = convertDecimal(s.Text)
             If v < 0 Then MsgBox(" Input > 0 ") : s.Focus() : Exit Sub
 
@@ -384,6 +386,8 @@ L0:
         e.Graphics.FillRectangle(Brushes.SteelBlue, e.Bounds)
         Dim font1 As New Font("Arial", 9, FontStyle.Bold)
         e.Graphics.DrawString(e.Header.Text, font1, Brushes.White, e.Bounds, s)
+        font1.Dispose()
+        s.Dispose()
 
     End Sub
 
@@ -391,8 +395,8 @@ L0:
     Private Sub treeTubeProf_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles treeTubeProf.AfterSelect
 
         ' Only node texts containing "CHSh " or "CHSc " load a new profile. For any other node,
-        ' such as a group heading, Prof stays as it was, but it is still recalculated and copied
-        ' into Prof150.
+        ' such as a group heading, Prof stays as it was, but it is still recalculated; Prof150
+        ' is left as it was.
         Select Case True
             Case e.Node.Text.Contains("CHSh ")
                 Prof = ProfData151(e.Node.Text)
@@ -404,7 +408,7 @@ L0:
 
         ' Prof150 keeps the most recent tube selection apart from Prof, which later picks from
         ' other lists overwrite.
-        Prof150 = Prof
+        If e.Node.Parent IsNot Nothing Then Prof150 = Prof
 
     End Sub
 
@@ -471,6 +475,7 @@ L0:
         ' The list index is used directly as the index into ProfListSteel, so the list must be
         ' filled in the same order as that collection. The chosen profile then goes to UpdateGui
         ' rather than UpdateProf.
+        If lboxProfList.SelectedIndex < 0 Then Exit Sub
         Prof = ProfListSteel(lboxProfList.SelectedIndex)
 
         UpdateGui(Prof)

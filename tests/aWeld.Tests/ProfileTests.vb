@@ -114,6 +114,17 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub SectionList_ClickedWithNothingSelected_KeepsTheSection()
+        Dim f = OpenDialog()
+        Dim list = Ctl(Of ListBox)(f, "lboxProfList")
+        list.SelectedIndex = -1
+        Dim before = GlobalProfile.Prof.Name
+        Fire(f, "lboxProfList_Click", list)
+        Assert.Equal(before, GlobalProfile.Prof.Name)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub DefaultList_SavedThenOpened_MeetInOneFolder()
         Dim f = OpenDialog()
         Dim names = GlobalProfile.ProfListSteel.Select(Function(p) p.Name).ToList()
