@@ -178,14 +178,14 @@ Module mCalcProf100
         End If
 
         '--- Class profil
-        If prof.ScWypos < 2 And prof.ScF1y < 2 Then
+        If prof.ScWy < 2 And prof.ScF1y < 2 Then
             ' A combined class is the worse of its two parts, because each branch needs both parts
-            ' below the next class: a class 1 web with a class 3 flange gives 3. ScMypos reads
-            ' ScWypos and ScMz reads ScF1z as they stand on prof; this method assigns neither.
+            ' below the next class: a class 1 web with a class 3 flange gives 3. ScMz reads
+            ' ScF1z as it stands on prof; this method does not assign it.
             prof.ScMypos = 1
-        ElseIf prof.ScWypos < 3 And prof.ScF1y < 3 Then
+        ElseIf prof.ScWy < 3 And prof.ScF1y < 3 Then
             prof.ScMypos = 2
-        ElseIf prof.ScWypos < 4 And prof.ScF1y < 4 Then
+        ElseIf prof.ScWy < 4 And prof.ScF1y < 4 Then
             prof.ScMypos = 3
         Else
             ' Class 4 section, effective
@@ -273,11 +273,11 @@ Module mCalcProf100
         End If
 
         '--- Class profil
-        If prof.ScWypos < 2 And prof.ScF1y < 2 Then
+        If prof.ScWy < 2 And prof.ScF1y < 2 Then
             prof.ScMypos = 1
-        ElseIf prof.ScWypos < 3 And prof.ScF1y < 3 Then
+        ElseIf prof.ScWy < 3 And prof.ScF1y < 3 Then
             prof.ScMypos = 2
-        ElseIf prof.ScWypos < 4 And prof.ScF1y < 4 Then
+        ElseIf prof.ScWy < 4 And prof.ScF1y < 4 Then
             prof.ScMypos = 3
         Else
             ' Class 4 section, effective
@@ -441,7 +441,7 @@ Module mCalcProf100
 
         '---
         ' Web bending right side
-        prof.ezeffMy2 = prof.h - effect.ezEff
+        prof.ezeffMy2 = prof.h - prof.ezeffMy1
 
 
         '---
@@ -483,11 +483,11 @@ Module mCalcProf100
             prof.RectN.Add(rect)
             prof.RectEff.Add(rect)
             effect = CType(CalcEff(prof), GlobalProfile.sProfEff)
-            ' With Ac = 0 no CalcEff runs in this stage, and Axeff keeps the value prof already
-            ' held.
             prof.Axeff = effect.AxEff
         Else
-
+            ' With Ac = 0 CalcEff still runs in this stage, on the flange holes alone.
+            effect = CType(CalcEff(prof), GlobalProfile.sProfEff)
+            prof.Axeff = effect.AxEff
         End If
         ' The compression holes are placed symmetrically, so the effective centroid for N is fixed
         ' at mid-height.
@@ -615,6 +615,7 @@ Module mCalcProf100
         rec.Value = Format(prof.Welz1, "0.000E+0") & " mm3"
         prof.propRecord.Add(rec)
         rec.Symbol = "Weff,z = "
+        rec.Value = Format(prof.Weffz, "0.000E+0") & " mm3"
         prof.propRecord.Add(rec)
         rec.Symbol = "Wpl,z = "
         rec.Value = Format(prof.Wplz, "0.000E+0") & " mm3"
@@ -817,6 +818,7 @@ Module mCalcProf100
         rec.Value = Format(prof.ScMz, "#0")
         prof.capRecord.Add(rec)
         rec.Symbol = " Capacity"
+        rec.Value = ""
         prof.capRecord.Add(rec)
 
         rec.Symbol = "Nt,Rd ="
@@ -931,7 +933,6 @@ Module mCalcProf100
             prof.effRecord.Add(rec)
         End If
 
-        prof.ScMz = GlobalProfile.ENumScN.Class_4
         If prof.ScMz = GlobalProfile.ENumScN.Class_4 Then
             rec.Symbol = " Mz"
             rec.Value = ""

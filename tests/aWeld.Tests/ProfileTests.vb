@@ -42,6 +42,7 @@ Public Class ProfileTests
         Assert.InRange(p.Wely1, 0.99F * 2 * p.Iy / p.h, 1.01F * 2 * p.Iy / p.h)
         Assert.InRange(p.Wply, p.Wely1, 1.5F * p.Wely1)
         Assert.InRange(p.Ix, p.Iy, 2 * p.Iy)
+        Assert.Equal(1, p.ScMz)                                 ' a stocky hollow section is class 1 about z
         Assert.Equal(GlobalProfile.Prof.propRecord.Count, Ctl(Of ListView)(f, "lvwProfProp").Items.Count)
         Assert.Equal(node.Text, Ctl(Of TextBox)(f, "txtProfName").Text)
         Assert.NotNull(Ctl(Of PictureBox)(f, "Pic1").Image)
