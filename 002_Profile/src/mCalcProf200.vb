@@ -224,7 +224,7 @@ Public Module mCalcProf200
                     If cs <= 42 * prof.epsilon / (0.67 + 0.33 * Nenner) Then
                         prof.ScWypos = 3
                     Else
-                        prof.ScWypos = 3
+                        prof.ScWypos = 4
                     End If
                 Else
                     If cs <= 62 * prof.epsilon * (1 - Nenner) * Math.Sqrt(-Nenner) Then
@@ -300,7 +300,7 @@ ClassMy1:
                     If cs <= 42 * prof.epsilon / (0.67 + 0.33 * Nenner) Then
                         prof.ScWyneg = 3
                     Else
-                        prof.ScWyneg = 3
+                        prof.ScWyneg = 4
                     End If
                 Else
                     If cs <= 62 * prof.epsilon * (1 - Nenner) * Math.Sqrt(-Nenner) Then
@@ -777,7 +777,7 @@ ClassMy2:
         bo = (1 - rb) * prof.cw                               'bo u2.18
         ' ho places the lost depth bo above an effective part of 0.5 * rb * cw at the bottom, with
         ' z measured from the top face.
-        ho = prof.h - (prof.tf1 + prof.r + 0.5 * rb * prof.cw + bo)         'Debäu oder 0.3
+        ho = prof.h - (prof.tf2 + prof.r + 0.5 * rb * prof.cw + bo)         'Debäu oder 0.3
 
         'Welle 1 oder 2 nur 50%
         If bo <> 0.0 Then
