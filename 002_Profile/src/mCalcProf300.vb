@@ -8,8 +8,8 @@ Public Module mCalcProf300
 
     ''' <summary>
     ''' Sets prof.ScW from the ratio d/t, compared with limits of 50, 70 and 90 times epsilon
-    ''' squared. Each test is strict, so a ratio equal to a limit falls into the next class. For
-    ''' example, d = 100 and t = 2 give 50, which with epsilon = 1 is class 2, not class 1.
+    ''' squared. Each test includes its limit, so a ratio equal to a limit stays in the lower class.
+    ''' For example, d = 100 and t = 2 give 50, which with epsilon = 1 is class 1.
     ''' </summary>
     Public Sub CalcSectionClass310(ByRef prof As Globals.GlobalProfile.sProf)
         Dim temp As Single
@@ -18,11 +18,11 @@ Public Module mCalcProf300
         ' With t = 0 the Single division gives infinity, or NaN when d is also 0. Every comparison
         ' below then fails, so the class ends up as 4.
         temp = prof.d / prof.t
-        If temp < 50 * prof.epsilon ^ 2 Then
+        If temp <= 50 * prof.epsilon ^ 2 Then
             prof.ScW = 1
-        ElseIf temp < 70 * prof.epsilon ^ 2 Then
+        ElseIf temp <= 70 * prof.epsilon ^ 2 Then
             prof.ScW = 2
-        ElseIf temp < 90 * prof.epsilon ^ 2 Then
+        ElseIf temp <= 90 * prof.epsilon ^ 2 Then
             prof.ScW = 3
         Else
             prof.ScW = 4
