@@ -577,10 +577,10 @@ Public Module mCalcProfile
 
             For i = 0 To nL
                 t(i, 1) = .Rect(i).b * .Rect(i).h
-                ' Columns 2 and 3 hold the far edges y+b and z+h, and the first moments and Iyz
+                ' Columns 2 and 3 hold the centres y+b/2 and z+h/2, and the first moments and Iyz
                 ' below are built from them.
-                t(i, 2) = .Rect(i).y + .Rect(i).b
-                t(i, 3) = .Rect(i).z + .Rect(i).h
+                t(i, 2) = .Rect(i).y + .Rect(i).b / 2
+                t(i, 3) = .Rect(i).z + .Rect(i).h / 2
                 t(i, 4) = t(i, 1) * t(i, 2)
                 t(i, 5) = t(i, 1) * t(i, 3)
                 t(i, 6) = t(i, 4) * t(i, 2)
@@ -599,23 +599,23 @@ Public Module mCalcProfile
                 End If
             Next
 
-            ' Row nL is cleared and then used as the totals row.
+            ' Row nL+1 is cleared and then used as the totals row.
             For i = 1 To 10
-                t(nL, i) = 0
+                t(nL + 1, i) = 0
             Next i
 
 
             For i = 0 To nL
-                t(nL, 1) = t(nL, 1) + t(i, 1)
-                t(nL, 4) = t(nL, 4) + t(i, 4)
-                t(nL, 5) = t(nL, 5) + t(i, 5)
-                t(nL, 6) = t(nL, 6) + t(i, 6)
-                t(nL, 7) = t(nL, 7) + t(i, 7)
-                t(nL, 8) = t(nL, 8) + t(i, 8)
-                t(nL, 9) = t(nL, 9) + t(i, 9)
-                t(nL, 10) = t(nL, 10) + t(i, 10)
+                t(nL + 1, 1) = t(nL + 1, 1) + t(i, 1)
+                t(nL + 1, 4) = t(nL + 1, 4) + t(i, 4)
+                t(nL + 1, 5) = t(nL + 1, 5) + t(i, 5)
+                t(nL + 1, 6) = t(nL + 1, 6) + t(i, 6)
+                t(nL + 1, 7) = t(nL + 1, 7) + t(i, 7)
+                t(nL + 1, 8) = t(nL + 1, 8) + t(i, 8)
+                t(nL + 1, 9) = t(nL + 1, 9) + t(i, 9)
+                t(nL + 1, 10) = t(nL + 1, 10) + t(i, 10)
             Next i
-            .Ax = t(nL, 1)
+            .Ax = t(nL + 1, 1)
             ' The plastic axis search starts at zmin+2 and steps by 0.1, so it ends on a coarser
             ' grid than CalcRect's.
             .ezpl = zmin + 2
@@ -658,9 +658,9 @@ Public Module mCalcProfile
             Loop
 
             .Wply = 0
-            ' These plastic-modulus loops start at index 1, so Rect(0) adds nothing to Wply or
+            ' These plastic-modulus loops start at index 0, so every rectangle adds to Wply and
             ' Wplz.
-            For i = 1 To nL
+            For i = 0 To nL
                 Epsilon1 = .Rect(i).z
                 Epsilon2 = .Rect(i).z + .Rect(i).h
 
@@ -675,7 +675,7 @@ Public Module mCalcProfile
             Next
 
             .Wplz = 0
-            For i = 1 To nL
+            For i = 0 To nL
                 Gamma1 = .Rect(i).y
                 Gamma2 = .Rect(i).y + .Rect(i).b
 
@@ -695,14 +695,14 @@ Public Module mCalcProfile
 
             .g = GlobalMaterial.MatSteel.dens * .Ax * 10 ^ -6
 
-            .eyel = t(nL, 4) / t(nL, 1)
-            .ezel = t(nL, 5) / t(nL, 1)
+            .eyel = t(nL + 1, 4) / t(nL + 1, 1)
+            .ezel = t(nL + 1, 5) / t(nL + 1, 1)
             .Iyz = 0
             For i = 0 To nL
                 .Iyz = .Iyz + t(i, 1) * (t(i, 2) - .eyel) * (t(i, 3) - .ezel)
             Next i
-            .Iy = t(nL, 8) + t(nL, 7) - t(nL, 1) * .ezel ^ 2
-            .Iz = t(nL, 9) + t(nL, 6) - t(nL, 1) * .eyel ^ 2
+            .Iy = t(nL + 1, 8) + t(nL + 1, 7) - t(nL + 1, 1) * .ezel ^ 2
+            .Iz = t(nL + 1, 9) + t(nL + 1, 6) - t(nL + 1, 1) * .eyel ^ 2
             ' Wely1 here uses the distance to zmax and Wely2 to zmin, and Welz1 and Welz3 likewise
             ' swap ends compared with CalcRect.
             .Wely1 = .Iy / (zmax - .ezel)
