@@ -18,19 +18,22 @@ Public Module GlobalFile
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
         Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
+        Try
 
-        bformatter.Serialize(fstream, Main)
-        bformatter.Serialize(fstream, SetupWeld)
-        bformatter.Serialize(fstream, MatSteel)
+            bformatter.Serialize(fstream, Main)
+            bformatter.Serialize(fstream, SetupWeld)
+            bformatter.Serialize(fstream, MatSteel)
 
-        bformatter.Serialize(fstream, weldD1)
-        bformatter.Serialize(fstream, weldD2)
-        bformatter.Serialize(fstream, weldC1)
-        bformatter.Serialize(fstream, weldC2)
-        bformatter.Serialize(fstream, weldJoint)
+            bformatter.Serialize(fstream, weldD1)
+            bformatter.Serialize(fstream, weldD2)
+            bformatter.Serialize(fstream, weldC1)
+            bformatter.Serialize(fstream, weldC2)
+            bformatter.Serialize(fstream, weldJoint)
 
 
-        fstream.Close()
+        Finally
+            fstream.Close()
+        End Try
 
     End Sub
     Public Sub SaveFileWeld(ByVal Filename As String)
@@ -38,24 +41,27 @@ Public Module GlobalFile
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
         Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
-        Main.FileName = Filename
+        Try
+            Main.FileName = Filename
 
-        bformatter.Serialize(fstream, Main)
-        bformatter.Serialize(fstream, SetupWeld)
-        bformatter.Serialize(fstream, MatSteel)
+            bformatter.Serialize(fstream, Main)
+            bformatter.Serialize(fstream, SetupWeld)
+            bformatter.Serialize(fstream, MatSteel)
 
-        bformatter.Serialize(fstream, weldC1)
-        bformatter.Serialize(fstream, weldC2)
-        bformatter.Serialize(fstream, weldD1)
-        bformatter.Serialize(fstream, weldD2)
-        bformatter.Serialize(fstream, weldDF)
-        bformatter.Serialize(fstream, weldJoint)
-        bformatter.Serialize(fstream, weldJ1)
-        bformatter.Serialize(fstream, weldJ2)
-        bformatter.Serialize(fstream, ProfWeld)
-        bformatter.Serialize(fstream, ProfListSteel)
+            bformatter.Serialize(fstream, weldC1)
+            bformatter.Serialize(fstream, weldC2)
+            bformatter.Serialize(fstream, weldD1)
+            bformatter.Serialize(fstream, weldD2)
+            bformatter.Serialize(fstream, weldDF)
+            bformatter.Serialize(fstream, weldJoint)
+            bformatter.Serialize(fstream, weldJ1)
+            bformatter.Serialize(fstream, weldJ2)
+            bformatter.Serialize(fstream, ProfWeld)
+            bformatter.Serialize(fstream, ProfListSteel)
 
-        fstream.Close()
+        Finally
+            fstream.Close()
+        End Try
 
     End Sub
     Public Sub OpenFileWeld(ByVal Filename As String)
@@ -64,29 +70,32 @@ Public Module GlobalFile
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
         Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
+        Try
 
-        ' The data folder and the trial switch are this run's own, not the saving machine's.
-        Dim running As sMain = Main
-        Main = CType(bformatter.Deserialize(fstream), sMain)
-        Main.ProgramDatafolder = running.ProgramDatafolder
-        Main.Demo = running.Demo
-        SetupWeld = CType(bformatter.Deserialize(fstream), sSetupSteel)
-        MatSteel = CType(bformatter.Deserialize(fstream), sMat)
+            ' The data folder and the trial switch are this run's own, not the saving machine's.
+            Dim running As sMain = Main
+            Main = CType(bformatter.Deserialize(fstream), sMain)
+            Main.ProgramDatafolder = running.ProgramDatafolder
+            Main.Demo = running.Demo
+            SetupWeld = CType(bformatter.Deserialize(fstream), sSetupSteel)
+            MatSteel = CType(bformatter.Deserialize(fstream), sMat)
 
-        weldC1 = CType(bformatter.Deserialize(fstream), sWeld)
-        weldC2 = CType(bformatter.Deserialize(fstream), sWeld)
-        weldD1 = CType(bformatter.Deserialize(fstream), sWeld)
-        weldD2 = CType(bformatter.Deserialize(fstream), sWeld)
-        weldDF = CType(bformatter.Deserialize(fstream), sWeld)
-        weldJoint = CType(bformatter.Deserialize(fstream), sWeldJoint)
+            weldC1 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldC2 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldD1 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldD2 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldDF = CType(bformatter.Deserialize(fstream), sWeld)
+            weldJoint = CType(bformatter.Deserialize(fstream), sWeldJoint)
 
-        weldJ1 = CType(bformatter.Deserialize(fstream), sWeld)
-        weldJ2 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldJ1 = CType(bformatter.Deserialize(fstream), sWeld)
+            weldJ2 = CType(bformatter.Deserialize(fstream), sWeld)
 
-        ProfWeld = CType(bformatter.Deserialize(fstream), sProf)
-        ProfListSteel = CType(bformatter.Deserialize(fstream), List(Of sProf))
+            ProfWeld = CType(bformatter.Deserialize(fstream), sProf)
+            ProfListSteel = CType(bformatter.Deserialize(fstream), List(Of sProf))
 
-        fstream.Close()
+        Finally
+            fstream.Close()
+        End Try
 
         Main.FileName = Filename
 
