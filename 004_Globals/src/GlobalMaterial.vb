@@ -180,12 +180,12 @@ Public Module GlobalMaterial
         Dim Filename As String = Main.ProgramDatafolder & "MaterialSteel.dat"
 
         Try
-            Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
-            Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
+                Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
-            bformatter.Serialize(fstream, MatSteel)
+                bformatter.Serialize(fstream, MatSteel)
 
-            fstream.Close()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(" Error in " + Filename + " ", "Weld",
@@ -201,10 +201,10 @@ Public Module GlobalMaterial
         Try
             Filename = Main.ProgramDatafolder & "MaterialSteel.dat"
 
-            Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
-            Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            MatSteel = CType(bformatter.Deserialize(fstream), sMat)
-            fstream.Close()
+            Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
+                Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                MatSteel = CType(bformatter.Deserialize(fstream), sMat)
+            End Using
         Catch ex As Exception
             MessageBox.Show(" Error in " + Filename + " ", "Weld",
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
