@@ -213,10 +213,10 @@ Public Module GlobalSetupBeam
             ' FileMode.Create replaces an existing Setup.dat. XmlSerializer writes the public
             ' fields of Setup, including the nested Country and the four load-combination lists,
             ' and any error only shows a message box.
-            Dim writer As New System.IO.FileStream(fsearch, IO.FileMode.Create)
-            Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetup))
-            Formatter.Serialize(writer, Setup)
-            writer.Close()
+            Using writer As New System.IO.FileStream(fsearch, IO.FileMode.Create)
+                Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetup))
+                Formatter.Serialize(writer, Setup)
+            End Using
 
         Catch ex As Exception
             MsgBox(" Problem to save file ")
@@ -280,13 +280,13 @@ Public Module GlobalSetupBeam
 
         Try
             Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetup))
-            Dim reader As New System.IO.FileStream(fsearch, IO.FileMode.Open)
-            Dim temp As Object = Formatter.Deserialize(reader)
-            ' Deserialize replaces the whole Setup, country and lists included. If the file is
-            ' missing or unreadable, the Catch shows a message and Setup keeps whatever it held
-            ' before, such as StartSetup's defaults.
-            Setup = If(temp Is Nothing, New sSetup, CType(temp, sSetup))
-            reader.Close()
+            Using reader As New System.IO.FileStream(fsearch, IO.FileMode.Open)
+                Dim temp As Object = Formatter.Deserialize(reader)
+                ' Deserialize replaces the whole Setup, country and lists included. If the file is
+                ' missing or unreadable, the Catch shows a message and Setup keeps whatever it held
+                ' before, such as StartSetup's defaults.
+                Setup = If(temp Is Nothing, New sSetup, CType(temp, sSetup))
+            End Using
 
         Catch ex As Exception
             MsgBox(" Problem to read file ")
