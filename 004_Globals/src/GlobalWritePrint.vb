@@ -171,7 +171,7 @@ Public Module GlobalWritePrint
 
     Public formfont125 As New Font("Arial", 8, FontStyle.Regular)
 
-    Public Font_AU10 As New Font("Arial Unciode MS", 10, FontStyle.Regular)
+    Public Font_AU10 As New Font("Arial Unicode MS", 10, FontStyle.Regular)
 
     ''' <summary>
     ''' The naming pattern is a letter for the family, then the size, then u for underline, b for
@@ -231,12 +231,12 @@ Public Module GlobalWritePrint
     Public Font_C8 As New Font("Consolas", 8, FontStyle.Regular)
     Public Font_C9 As New Font("Consolas", 9, FontStyle.Regular)
 
-    Public Font_C8u As New Font("Consolasl", 8, FontStyle.Underline)
+    Public Font_C8u As New Font("Consolas", 8, FontStyle.Underline)
     Public Font_C8b As New Font("Consolas", 8, FontStyle.Bold)
     Public Font_C8bu As New Font("Consolas", 8, FontStyle.Bold Or FontStyle.Underline)
 
 
-    Public Font_C9u As New Font("Consolasl", 9, FontStyle.Underline)
+    Public Font_C9u As New Font("Consolas", 9, FontStyle.Underline)
     Public Font_C9b As New Font("Consolas", 9, FontStyle.Bold)
     Public Font_C9bu As New Font("Consolas", 9, FontStyle.Bold Or FontStyle.Underline)
 
