@@ -39,13 +39,18 @@ Public Module basUtilities
 
         ' Uses the default pixel format, unlike the control capture above.
         Dim bm As Bitmap = New Bitmap(bounds.Width, bounds.Height)
-        Dim g As Graphics = Graphics.FromImage(bm)
+        Try
+            Using g As Graphics = Graphics.FromImage(bm)
 
-        ' Copies the screen area whose top-left corner is at bounds.X, bounds.Y to the bitmap
-        ' origin, using the bitmap's size, which equals the size of bounds.
-        g.CopyFromScreen(bounds.X, bounds.Y, 0, 0, bm.Size,
-           CopyPixelOperation.SourceCopy)
-        g.Dispose()
+                ' Copies the screen area whose top-left corner is at bounds.X, bounds.Y to the bitmap
+                ' origin, using the bitmap's size, which equals the size of bounds.
+                g.CopyFromScreen(bounds.X, bounds.Y, 0, 0, bm.Size,
+                   CopyPixelOperation.SourceCopy)
+            End Using
+        Catch
+            bm.Dispose()
+            Throw
+        End Try
 
         Return bm
     End Function
