@@ -22,11 +22,13 @@ Public Class frmWeldCapacityPic
 
     ''' <summary>
     ''' Rebuilds both images from the current GlobalWeld data: each picture is docked to fill its
-    ''' panel and gets a new white bitmap of that size, drawn by cDrawWeld. Both pictures need
-    ''' nonzero width and height, since the Bitmap constructor rejects a zero dimension.
+    ''' panel and gets a new white bitmap of that size, drawn by cDrawWeld. A picture with no width
+    ''' or height, as in a minimized window, ends the redraw, since the Bitmap constructor rejects a
+    ''' zero dimension.
     ''' </summary>
     Sub DrawWeld()
         Pic1.Dock = DockStyle.Fill
+        If Pic1.Width <= 0 OrElse Pic1.Height <= 0 Then Exit Sub
         Dim bitmap_area As Bitmap = New Bitmap(Pic1.Width, Pic1.Height)
         Dim gr_area As Graphics = Graphics.FromImage(bitmap_area)
         gr_area.Clear(Color.White)
@@ -45,11 +47,14 @@ Public Class frmWeldCapacityPic
         cDrawWeld.DrawWeldCapacity(GlobalWeld.weldC1)
 
         gr_area.Dispose()
+        Dim oldImage As Image = Pic1.Image
         Pic1.Image = Nothing
         Pic1.Image = bitmap_area
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
 
         Pic2.Dock = DockStyle.Fill
+        If Pic2.Width <= 0 OrElse Pic2.Height <= 0 Then Exit Sub
         Dim bitmap_area1 As Bitmap = New Bitmap(Pic2.Width, Pic2.Height)
         Dim gr_area1 As Graphics = Graphics.FromImage(bitmap_area1)
         gr_area1.Clear(Color.White)
@@ -70,8 +75,10 @@ Public Class frmWeldCapacityPic
         End If
 
         gr_area1.Dispose()
+        Dim oldImage1 As Image = Pic2.Image
         Pic2.Image = Nothing
         Pic2.Image = bitmap_area1
+        If oldImage1 IsNot Nothing Then oldImage1.Dispose()
     End Sub
 
     Private Sub SplitContainer1_Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Panel2.Paint
