@@ -30,6 +30,7 @@ Public Class frmWeldDetailPic
     End Sub
     Public Sub DrawWeld()
         Pic1.Dock = DockStyle.Fill
+        If Pic1.Width <= 0 OrElse Pic1.Height <= 0 Then Exit Sub
         Dim bmp As New Bitmap(Pic1.Width, Pic1.Height)
         Dim gr As Graphics = Graphics.FromImage(bmp)
         gr.Clear(Color.White)
@@ -50,14 +51,17 @@ Public Class frmWeldDetailPic
         '
         gr.Dispose()
 
+        Dim oldImage As Image = Pic1.Image
         Pic1.Image = Nothing
         Pic1.Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         '
         'SecondPage
         Pic2.Dock = DockStyle.Fill
 
         ' The second bitmap is sized on its own, because the two panels can differ in width after
         ' the splitter moves.
+        If Pic2.Width <= 0 OrElse Pic2.Height <= 0 Then Exit Sub
         Dim bmp2 As New Bitmap(Pic2.Width, Pic2.Height)
         Dim gr2 As Graphics = Graphics.FromImage(bmp2)
 
@@ -79,8 +83,10 @@ Public Class frmWeldDetailPic
         '
         gr2.Dispose()
         '
+        Dim oldImage2 As Image = Pic2.Image
         Pic2.Image = Nothing
         Pic2.Image = bmp2
+        If oldImage2 IsNot Nothing Then oldImage2.Dispose()
 
     End Sub
 
