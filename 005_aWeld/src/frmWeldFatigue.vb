@@ -27,7 +27,7 @@ Public Class frmWeldFatigue
         WriteInput()
         UpdateCalcWeld()
 
-        lbl_fuk.Text = "fuk = " & Format(GlobalWeld.weldDF.fuk, "#0")
+        lbl_fuk.Text = "fuk = " & Format(GlobalWeld.weldDF.fuk, "#0") & " MPa"
         Initializing = False
     End Sub
 
@@ -284,10 +284,10 @@ Public Class frmWeldFatigue
         ' Converting the Decimal to Integer is exact here, because nudT shows no decimal places.
         dval = nudT.Value
         ' t must be strictly greater than 2s. With s = 6 the smallest accepted t is 13. On
-        ' rejection weldDF.t keeps its old value and the spinner is reset to twice the s spinner.
+        ' rejection weldDF.t keeps its old value and the spinner is reset to that stored value.
         If dval <= 2 * GlobalWeld.weldDF.s Then
             MessageBox.Show(" t>=2*s  ", "Weld", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
-            nudT.Value = 2 * nuds.Value
+            nudT.Value = GlobalWeld.weldDF.t
             nudT.Focus()
             Exit Sub
         End If
@@ -331,6 +331,10 @@ Public Class frmWeldFatigue
 
 
         GlobalWeld.weldDF.s = dval
+        If GlobalWeld.weldDF.z > 2 * dval Then
+            GlobalWeld.weldDF.z = 2 * dval
+            nudz.Value = 2 * nuds.Value
+        End If
         UpdateCalcWeld()
 
     End Sub

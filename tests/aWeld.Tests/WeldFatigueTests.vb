@@ -12,6 +12,9 @@ Public Class WeldFatigueTests
             Assert.Equal(150.0F * 40 / 2, GlobalWeld.weldDF.Fz)
             Assert.Equal(20.0F, GlobalWeld.weldDF.root)
             Assert.Equal("2a (root gap) = 20.0", Ctl(Of Label)(form, "lbl_r").Text)
+            ' a smaller s takes z down to its limit 2s
+            Enter(form, "nuds", "3")
+            Assert.Equal(6.0F, GlobalWeld.weldDF.z)
         End Using
     End Sub
 
@@ -27,9 +30,12 @@ Public Class WeldFatigueTests
     <InlineData("txt12", "abc", "Sig")>
     Public Sub Fatigue_RefusesABadValue(control As String, bad As String, name As String)
         Using window = Open("fatigue"), closer As New ModalCloser
-            Enter(Hosted(Of frmWeldFatigue)(window), control, bad)
+            Dim form = Hosted(Of frmWeldFatigue)(window)
+            Enter(form, control, bad)
             Assert.True(closer.Count > 0)
             Assert.NotEqual(CSng(Val(bad)), CSng(Field("weldDF", name)))
+            ' a spinner shows the value kept
+            If control <> "txt12" Then Assert.Equal(CSng(Field("weldDF", name)), CSng(Ctl(Of NumericUpDown)(form, control).Value))
         End Using
     End Sub
 
