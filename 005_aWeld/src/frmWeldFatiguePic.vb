@@ -41,12 +41,13 @@ Public Class frmWeldFatiguePic
     ''' <summary>
     ''' Draws the fatigue chart of GlobalWeld.weldDF into Pic2 and its detail sketch into Pic1. Each
     ''' goes on a new white bitmap sized to the filled picture and drawn through its own cDrawWeld.
-    ''' Both pictures need nonzero width and height, since the Bitmap constructor rejects a zero
-    ''' dimension.
+    ''' A picture with no width or height, as in a minimized window, ends the redraw, since the
+    ''' Bitmap constructor rejects a zero dimension.
     ''' </summary>
     Sub DrawPic
         if Initializing Then exit Sub
         Pic2.Dock = DockStyle.Fill
+        If Pic2.Width <= 0 OrElse Pic2.Height <= 0 Then Exit Sub
         Dim bitmap_area1 As Bitmap = New Bitmap(Pic2.Width, Pic2.Height)
         Dim gr_area1 As Graphics = Graphics.FromImage(bitmap_area1)
         gr_area1.Clear(Color.White)
@@ -65,10 +66,13 @@ Public Class frmWeldFatiguePic
         cDrawWeld2.DrawWeldFatigue(GlobalWeld.weldDF)
         ' The Graphics is released once drawing ends, and the bitmap stays in use as Pic2's image.
         gr_area1.Dispose()
+        Dim oldImage2 As Image = Pic2.Image
         Pic2.Image = Nothing
+        If oldImage2 IsNot Nothing Then oldImage2.Dispose()
         Pic2.Image = bitmap_area1
 
         Pic1.Dock = DockStyle.Fill
+        If Pic1.Width <= 0 OrElse Pic1.Height <= 0 Then Exit Sub
         Dim bitmap_area As Bitmap = New Bitmap(Pic1.Width, Pic1.Height)
 
         Dim gr_area As Graphics = Graphics.FromImage(bitmap_area)
@@ -91,7 +95,9 @@ Public Class frmWeldFatiguePic
         cDrawWeld3.DrawWeldDetail(GlobalWeld.weldDF, 0.0!)
 
         gr_area.Dispose()
+        Dim oldImage1 As Image = Pic1.Image
         Pic1.Image = Nothing
+        If oldImage1 IsNot Nothing Then oldImage1.Dispose()
         Pic1.Image = bitmap_area
 
 
