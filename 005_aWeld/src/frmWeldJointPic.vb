@@ -32,6 +32,7 @@ Public Class frmWeldJointPic
         '
         pic1.Dock = DockStyle.Fill
         '
+        If pic1.Width <= 0 OrElse pic1.Height <= 0 Then Exit Sub
         Dim bmp As New Bitmap(pic1.Width, pic1.Height)
         Dim gr As Graphics = Graphics.FromImage(bmp)
         gr.Clear(Color.White)
@@ -50,7 +51,9 @@ Public Class frmWeldJointPic
         '
         gr.Dispose()
 
+        Dim oldImage As Image = pic1.Image
         pic1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         pic1.Image = bmp
     End Sub
 
