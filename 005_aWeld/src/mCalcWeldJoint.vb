@@ -830,7 +830,7 @@ Public Module mCalcWeldJoint
                 If GlobalWeld.weldJoint.respCopehole Then
                     t.b = .b2
                     t.h = weld1.aa
-                    t.y = -.b1 / 2
+                    t.y = -.b2 / 2
                     t.z = .h - .tf2 + zo1 - weld1.aa
                     '   Schweißraupe links
                     .RectWeld.Add(t)
@@ -846,14 +846,14 @@ Public Module mCalcWeldJoint
                         '   Schweißraupe links
                         t.b = .a
                         t.h = weld1.aa
-                        t.y = -.b1 / 2
+                        t.y = -.b2 / 2
                         t.z = .h - .tf2 + zo1 - weld1.aa
                         '   Schweißraupe links
                         .RectWeld.Add(t)
                         .weldlength1 += t.b
                         t.b = .a
                         t.h = weld1.aa
-                        t.y = .b1 / 2 - .a
+                        t.y = .b2 / 2 - .a
                         t.z = .h - .tf2 + zo1 - weld1.aa
                         .RectWeld.Add(t)
                         .weldlength1 += t.b
@@ -1026,7 +1026,7 @@ Public Module mCalcWeldJoint
                     tv.dir = "DR"
                     .stressPoint.Add(tv)
                     tv.yy = .b1 / 2 - .a + weld2.aa / 2
-                    tv.zz = .h - .tf1 - rw1
+                    tv.zz = .h - .tf2 - rw1
                     tv.dir = "UR"
                     .stressPoint.Add(tv)
                     tv.yy = -.b1 / 2 + .a + zu2 - weld2.aa / 2
@@ -1139,6 +1139,7 @@ Public Module mCalcWeldJoint
             If weld1.type = 0 Or weld1.type = 2 Then
                 '   Schweißraupe rechts
                 t.h = .h - .tw - .r1 / 2 - .r2 / 2
+                aa2 = zo1
                 t.y = .tw / 2 - aa2
                 t.z = 0.5 * .r2
                 .RectWeld.Add(t)
@@ -1350,7 +1351,7 @@ Public Module mCalcWeldJoint
                     t.b = .b2
                     t.h = weld1.aa
                     t.y = -.b2 / 2
-                    t.z = .h - .tf1 + zo1 - weld1.aa
+                    t.z = .h - .tf2 + zo1 - weld1.aa
                     '   Schweißraupe links
                     .RectWeld.Add(t)
                     .weldlength1 += t.b
@@ -1358,7 +1359,7 @@ Public Module mCalcWeldJoint
                     t.b = .b2 - .tw - rw1
                     t.h = weld1.aa
                     t.y = -.b2 / 2 + .tw + rw1
-                    t.z = .h - .tf1 + zo1 - weld1.aa
+                    t.z = .h - .tf2 + zo1 - weld1.aa
                     '   Schweißraupe rechts
                     .RectWeld.Add(t)
                     .weldlength1 += t.b
@@ -1380,7 +1381,7 @@ Public Module mCalcWeldJoint
                     t.y = -.b1 / 2 - s1
                     t.z = .h - .tf2
                     .RectWeld.Add(t)
-                    .weldlength1 += t.h
+                    If s1 <> 0 Then .weldlength1 += t.h
                 End If
             Else
                 t.h = 0
@@ -2389,6 +2390,7 @@ Public Module mCalcWeldJoint
                 ' At 45° each shear is split by 0.7071, and both parts enter the combined stress.
                 .Taupy = GlobalWeld.weldJoint.Vy * 1000 / prof.Ay_Weld * 0.7071
                 .Taupz = GlobalWeld.weldJoint.Vz * 1000 / prof.Az_Weld * 0.7071
+                .Taup = Math.Sqrt(.Taupy ^ 2 + .Taupz ^ 2)
                 .SigvM = Math.Sqrt(.Sigv ^ 2 + 3 * (.Tauv ^ 2 + .Taupy ^ 2 + .Taupz ^ 2))
                 .UF_EC41a = .SigvM / (prof.fuk / (prof.betaweld * GlobalSetupSteelWeld.SetupWeld.gm2))
                 .UF_EC41b = Math.Abs(.Sigv / (0.9 * prof.fuk / GlobalSetupSteelWeld.SetupWeld.gm2))

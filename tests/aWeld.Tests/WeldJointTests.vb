@@ -61,6 +61,20 @@ Public Class WeldJointTests
         Assert.NotEqual(before, Result())
     End Sub
 
+    ''' <summary>
+    ''' A tube's seam at 45 degrees takes its part of the shear Vy, as the weld force shows.
+    ''' </summary>
+    <Fact>
+    Public Sub CalcWeldJoint_TubeShearVy_CountsAtThe45DegreePoint()
+        Fresh()
+        GlobalProfile.ProfWeld = mMaterial.CalcMaterialProf1(GlobalProfile.ProfData151.Values(20))
+        GlobalWeld.weldJoint.Vy = 100
+        mCalcWeldJoint.calcWeldJoint()
+        With GlobalProfile.ProfWeld.weldPoint(1)
+            Assert.True(.Fwed > .Fz / 1000)
+        End With
+    End Sub
+
     Private Shared Function Result() As String
         mCalcWeldJoint.calcWeldJoint()
         With GlobalProfile.ProfWeld
