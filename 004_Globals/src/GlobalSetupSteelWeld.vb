@@ -90,10 +90,10 @@ Public Module GlobalSetupSteelWeld
         Dim fsearch As String = GlobalMain.Main.ProgramDatafolder + "SetupWeld.dat"
 
         Try
-            Dim writer As New System.IO.FileStream(fsearch, IO.FileMode.Create)
-            Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetupSteel))
-            Formatter.Serialize(writer, SetupWeld)
-            writer.Close()
+            Using writer As New System.IO.FileStream(fsearch, IO.FileMode.Create)
+                Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetupSteel))
+                Formatter.Serialize(writer, SetupWeld)
+            End Using
 
         Catch ex As Exception
             MsgBox(" Problem to save file ")
@@ -112,9 +112,9 @@ Public Module GlobalSetupSteelWeld
 
         Try
             Dim Formatter As New System.Xml.Serialization.XmlSerializer(GetType(sSetupSteel))
-            Dim reader As New System.IO.FileStream(fsearch, IO.FileMode.Open)
-            SetupWeld = CType(Formatter.Deserialize(reader), sSetupSteel)
-            reader.Close()
+            Using reader As New System.IO.FileStream(fsearch, IO.FileMode.Open)
+                SetupWeld = CType(Formatter.Deserialize(reader), sSetupSteel)
+            End Using
             ' The dialog stores only CountryName, gm0 and gm2; the section code reads Country.gm0.
             With SetupWeld
                 .Country.CountryName = .CountryName
