@@ -133,11 +133,11 @@ Public Module GlobalProfile
         Dim filename As String = GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat"
         Dim formatter As New BinaryFormatter
         Try
-            Dim stream As New FileStream(filename, FileMode.Open)
-            ' Deserialize returns Object, and the implicit conversion to List(Of sProf) relies on
-            ' late binding. A wrong type raises InvalidCastException, which the Catch handles.
-            ProfListSteel = formatter.Deserialize(stream)
-            stream.Close()
+            Using stream As New FileStream(filename, FileMode.Open)
+                ' Deserialize returns Object, and the implicit conversion to List(Of sProf) relies on
+                ' late binding. A wrong type raises InvalidCastException, which the Catch handles.
+                ProfListSteel = formatter.Deserialize(stream)
+            End Using
         Catch ex As Exception
             MessageBox.Show(" Error in " & filename & " ", "Weld", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
         End Try
@@ -150,9 +150,9 @@ Public Module GlobalProfile
         Dim filename As String = GlobalMain.Main.ProgramDatafolder & "ProfListTimber.dat"
         Dim formatter As New BinaryFormatter
         Try
-            Dim stream As New FileStream(filename, FileMode.Open)
-            ProfListTimber = formatter.Deserialize(stream)
-            stream.Close()
+            Using stream As New FileStream(filename, FileMode.Open)
+                ProfListTimber = formatter.Deserialize(stream)
+            End Using
         Catch ex As Exception
             MessageBox.Show(" Error in " & filename & " ", "Weld", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
         End Try
@@ -169,10 +169,10 @@ Public Module GlobalProfile
         Dim filename As String = GlobalMain.Main.ProgramDatafolder & "ProfListSteel.dat"
         'Save changes to disc
         Try
-            Dim stream As New FileStream(filename, FileMode.OpenOrCreate)
-            Dim formatter As New BinaryFormatter
-            formatter.Serialize(stream, ProfListSteel)
-            stream.Close()
+            Using stream As New FileStream(filename, FileMode.OpenOrCreate)
+                Dim formatter As New BinaryFormatter
+                formatter.Serialize(stream, ProfListSteel)
+            End Using
         Catch ex As Exception
             MessageBox.Show(" Error in " & filename & " ", "Weld", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
         End Try
@@ -1491,9 +1491,9 @@ Public Module GlobalProfile
     Public Sub OpenProfListSteel()
         Dim filename As String = GlobalMain.DatafolderMain & "ProfListSteel.dat"
         Dim formatter As New BinaryFormatter
-        Dim stream As New FileStream(filename, FileMode.Open)
-        ProfListSteel = formatter.Deserialize(stream)
-        stream.Close()
+        Using stream As New FileStream(filename, FileMode.Open)
+            ProfListSteel = formatter.Deserialize(stream)
+        End Using
         Exit Sub
     End Sub
 
