@@ -255,6 +255,7 @@ Partial Public Class frmProfile
     Public Sub DrawProfilePic(ByRef prof As sProf)
 
         prof.hmax = prof.hmax
+        If Pic1.Width <= 0 OrElse Pic1.Height <= 0 Then Exit Sub
         Dim b1 As Bitmap = New Bitmap(Pic1.Width, Pic1.Height)
         grA = Graphics.FromImage(b1)
         grA.Clear(Color.White)
@@ -264,8 +265,10 @@ Partial Public Class frmProfile
         Call DrawProfile(prof, b1, FontSize, grA)
         ' The Graphics is disposed once drawing ends; the bitmap stays in use as Pic1's image.
         grA.Dispose()
+        Dim oldImage As Image = Pic1.Image
         Pic1.Image = Nothing
         Pic1.Image = b1
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
