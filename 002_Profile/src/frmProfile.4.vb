@@ -573,9 +573,9 @@ Partial Public Class frmProfile
         End Select
 
         ' After the refresh, which also stores ids 100 to 199 in Prof100, the calculated profile
-        ' is kept as the last H/I choice in Prof110.
+        ' is kept as the last H/I choice in Prof110; a group heading keeps the last choice.
         UpdateProf(GlobalProfile.Prof)
-        GlobalProfile.Prof110 = GlobalProfile.Prof
+        If e.Node.Parent IsNot Nothing Then GlobalProfile.Prof110 = GlobalProfile.Prof
 
     End Sub
 
@@ -591,7 +591,7 @@ Partial Public Class frmProfile
                 GlobalProfile.Prof = GlobalProfile.ProfData132(e.Node.Text)
         End Select
         UpdateProf(GlobalProfile.Prof)
-        GlobalProfile.Prof130 = GlobalProfile.Prof
+        If e.Node.Parent IsNot Nothing Then GlobalProfile.Prof130 = GlobalProfile.Prof
     End Sub
 
     ''' <summary>
@@ -611,7 +611,7 @@ Partial Public Class frmProfile
 
         End Select
         UpdateProf(GlobalProfile.Prof)
-        GlobalProfile.Prof140 = GlobalProfile.Prof
+        If e.Node.Parent IsNot Nothing Then GlobalProfile.Prof140 = GlobalProfile.Prof
     End Sub
 
     ''' <summary>
