@@ -43,10 +43,8 @@ Public Class frmWeldDetail
         '========================================
         Call UpdateCalcWeld()
         '
-        Me.lblweldA_fuk.Text = "fuk = " & Format(GlobalWeld.weldD1.fuk, "#0")
-        ' These lines replace the fuk label text that WriteInput has just written, without the MPa
-        ' suffix; the material handlers write it again with the suffix.
-        Me.lblweldb_fuk.Text = "fuk = " & Format(GlobalWeld.weldD2.fuk, "#0")
+        Me.lblweldA_fuk.Text = "fuk = " & Format(GlobalWeld.weldD1.fuk, "#0") & " MPa"
+        Me.lblweldb_fuk.Text = "fuk = " & Format(GlobalWeld.weldD2.fuk, "#0") & " MPa"
         '
         If GlobalMain.Main.Demo Then
             ' In demo mode the material combos are disabled, so their SelectionChangeCommitted
