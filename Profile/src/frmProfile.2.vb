@@ -204,15 +204,10 @@ ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
                     Case 130 To 139 '#### Ufield Channel Section ####'
                         tabDatab.SelectedIndex = 1
-                        Dim FoundNode As TreeNode
-                        ' Nodes.Find matches the node Name key in all child levels and takes the
-                        ' first hit; with no hit, a message is shown and the selection is kept.
-                        Dim FoundNodes As TreeNode() = treeUprof.Nodes.Find(prof.Name, True)
-                        If FoundNodes.Length = 0 Then
+                        If SearchTheTreeView(treeUprof, prof.Name) Is Nothing Then
                             MessageBox.Show("No Match Found")
                         Else
-                            FoundNode = FoundNodes(0)
-                            treeUprof.SelectedNode = FoundNode
+                            treeUprof.SelectedNode = SearchTheTreeView(treeUprof, prof.Name)
                         End If
                         Me.ActiveControl = treeUprof
                     Case 140 To 149 '############   RHS Section ################'
