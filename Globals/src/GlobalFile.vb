@@ -17,8 +17,7 @@ Public Module GlobalFile
 
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
-        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
-        Try
+        Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
 
             bformatter.Serialize(fstream, Main)
             bformatter.Serialize(fstream, SetupWeld)
@@ -31,17 +30,14 @@ Public Module GlobalFile
             bformatter.Serialize(fstream, weldJoint)
 
 
-        Finally
-            fstream.Close()
-        End Try
+        End Using
 
     End Sub
     Public Sub SaveFileWeld(ByVal Filename As String)
 
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
-        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
-        Try
+        Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.OpenOrCreate)
             Main.FileName = Filename
 
             bformatter.Serialize(fstream, Main)
@@ -59,9 +55,7 @@ Public Module GlobalFile
             bformatter.Serialize(fstream, ProfWeld)
             bformatter.Serialize(fstream, ProfListSteel)
 
-        Finally
-            fstream.Close()
-        End Try
+        End Using
 
     End Sub
     Public Sub OpenFileWeld(ByVal Filename As String)
@@ -69,8 +63,7 @@ Public Module GlobalFile
 
         Dim bformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
-        Dim fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
-        Try
+        Using fstream As New System.IO.FileStream(Filename, System.IO.FileMode.Open)
 
             ' The data folder and the trial switch are this run's own, not the saving machine's.
             Dim running As sMain = Main
@@ -93,9 +86,7 @@ Public Module GlobalFile
             ProfWeld = CType(bformatter.Deserialize(fstream), sProf)
             ProfListSteel = CType(bformatter.Deserialize(fstream), List(Of sProf))
 
-        Finally
-            fstream.Close()
-        End Try
+        End Using
 
         Main.FileName = Filename
 
