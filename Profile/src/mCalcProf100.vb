@@ -482,13 +482,10 @@ Module mCalcProf100
             rect.y = -prof.b1 / 2
             prof.RectN.Add(rect)
             prof.RectEff.Add(rect)
-            effect = CType(CalcEff(prof), GlobalProfile.sProfEff)
-            prof.Axeff = effect.AxEff
-        Else
-            ' With Ac = 0 CalcEff still runs in this stage, on the flange holes alone.
-            effect = CType(CalcEff(prof), GlobalProfile.sProfEff)
-            prof.Axeff = effect.AxEff
         End If
+        ' With Ac = 0 CalcEff still runs in this stage, on the flange holes alone.
+        effect = CType(CalcEff(prof), GlobalProfile.sProfEff)
+        prof.Axeff = effect.AxEff
         ' The compression holes are placed symmetrically, so the effective centroid for N is fixed
         ' at mid-height.
         prof.ezeffN = prof.h / 2
