@@ -35,6 +35,16 @@ Public Module basUtilities
         Return bm
     End Function
 
+    ''' <summary>
+    ''' Empties the picture box and disposes the image it showed, so that a redraw handing it a new
+    ''' bitmap does not leave the old one behind.
+    ''' </summary>
+    Public Sub ReleaseImage(ByVal pic As PictureBox)
+        Dim oldImage As Image = pic.Image
+        pic.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+    End Sub
+
     Public Function CaptureFromScreen(ByVal bounds As Rectangle) As Bitmap
 
         ' Uses the default pixel format, unlike the control capture above.

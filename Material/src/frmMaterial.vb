@@ -125,10 +125,8 @@ Public Class frmMaterial
         Dim steel As New DrawMaterial(bmp, GlobalWritePrint.FontSize, g)
         steel.DrawMaterialSteel()
 
-        Dim oldImage As Image = pic1.Image
-        pic1.Image = Nothing
+        ReleaseImage(pic1)
         pic1.Image = bmp
-        If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
 
 

@@ -265,10 +265,8 @@ Partial Public Class frmProfile
         Call DrawProfile(prof, b1, FontSize, grA)
         ' The Graphics is disposed once drawing ends; the bitmap stays in use as Pic1's image.
         grA.Dispose()
-        Dim oldImage As Image = Pic1.Image
-        Pic1.Image = Nothing
+        ReleaseImage(Pic1)
         Pic1.Image = b1
-        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 

@@ -180,10 +180,8 @@ Public Class frmSetupWeld
         ' The Graphics is released once drawing ends, while the bitmap stays alive as the picture
         ' box image.
         g_tmp.Dispose()
-        Dim oldImage As Image = picGroove.Image
-        picGroove.Image = Nothing
+        ReleaseImage(picGroove)
         picGroove.Image = bmp_tmp
-        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         'draw weld gap
         Dim bmp_tmp2 As Bitmap = New Bitmap(picGap.Width, picGap.Height)
@@ -197,10 +195,8 @@ Public Class frmSetupWeld
         Dim DrawWeldPad2 As cDrawWeld = New cDrawWeld(bmp_tmp2, FontSize, g_tmp2)
         DrawWeldPad2.DrawWeldGap()
         g_tmp2.Dispose()
-        Dim oldImage2 As Image = picGap.Image
-        picGap.Image = Nothing
+        ReleaseImage(picGap)
         picGap.Image = bmp_tmp2
-        If oldImage2 IsNot Nothing Then oldImage2.Dispose()
 
     End Sub
     

@@ -113,10 +113,8 @@ Public Class frmMainWeld
 
         ' The Graphics is disposed once the sketch is drawn.
         dc.Dispose()
-        Dim oldImage As Image = Pic1.Image
-        Pic1.Image = Nothing
+        ReleaseImage(Pic1)
         Pic1.Image = newBitmap
-        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
     Sub WriteInput()

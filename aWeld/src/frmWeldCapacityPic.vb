@@ -47,10 +47,8 @@ Public Class frmWeldCapacityPic
         cDrawWeld.DrawWeldCapacity(GlobalWeld.weldC1)
 
         gr_area.Dispose()
-        Dim oldImage As Image = Pic1.Image
-        Pic1.Image = Nothing
+        ReleaseImage(Pic1)
         Pic1.Image = bitmap_area
-        If oldImage IsNot Nothing Then oldImage.Dispose()
 
 
         Pic2.Dock = DockStyle.Fill
@@ -75,10 +73,8 @@ Public Class frmWeldCapacityPic
         End If
 
         gr_area1.Dispose()
-        Dim oldImage1 As Image = Pic2.Image
-        Pic2.Image = Nothing
+        ReleaseImage(Pic2)
         Pic2.Image = bitmap_area1
-        If oldImage1 IsNot Nothing Then oldImage1.Dispose()
     End Sub
 
     Private Sub SplitContainer1_Panel2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Panel2.Paint

@@ -51,10 +51,8 @@ Public Class frmWeldDetailPic
         '
         gr.Dispose()
 
-        Dim oldImage As Image = Pic1.Image
-        Pic1.Image = Nothing
+        ReleaseImage(Pic1)
         Pic1.Image = bmp
-        If oldImage IsNot Nothing Then oldImage.Dispose()
         '
         'SecondPage
         Pic2.Dock = DockStyle.Fill
@@ -83,10 +81,8 @@ Public Class frmWeldDetailPic
         '
         gr2.Dispose()
         '
-        Dim oldImage2 As Image = Pic2.Image
-        Pic2.Image = Nothing
+        ReleaseImage(Pic2)
         Pic2.Image = bmp2
-        If oldImage2 IsNot Nothing Then oldImage2.Dispose()
 
     End Sub
 

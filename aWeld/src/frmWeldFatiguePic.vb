@@ -66,9 +66,7 @@ Public Class frmWeldFatiguePic
         cDrawWeld2.DrawWeldFatigue(GlobalWeld.weldDF)
         ' The Graphics is released once drawing ends, and the bitmap stays in use as Pic2's image.
         gr_area1.Dispose()
-        Dim oldImage2 As Image = Pic2.Image
-        Pic2.Image = Nothing
-        If oldImage2 IsNot Nothing Then oldImage2.Dispose()
+        ReleaseImage(Pic2)
         Pic2.Image = bitmap_area1
 
         Pic1.Dock = DockStyle.Fill
@@ -95,9 +93,7 @@ Public Class frmWeldFatiguePic
         cDrawWeld3.DrawWeldDetail(GlobalWeld.weldDF, 0.0!)
 
         gr_area.Dispose()
-        Dim oldImage1 As Image = Pic1.Image
-        Pic1.Image = Nothing
-        If oldImage1 IsNot Nothing Then oldImage1.Dispose()
+        ReleaseImage(Pic1)
         Pic1.Image = bitmap_area
 
 

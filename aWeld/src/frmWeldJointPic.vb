@@ -51,9 +51,7 @@ Public Class frmWeldJointPic
         '
         gr.Dispose()
 
-        Dim oldImage As Image = pic1.Image
-        pic1.Image = Nothing
-        If oldImage IsNot Nothing Then oldImage.Dispose()
+        ReleaseImage(pic1)
         pic1.Image = bmp
     End Sub
 
