@@ -1325,7 +1325,7 @@ Public Module GlobalProfile
                     Prof.Id = sText(1)
                     Prof.respCopehole = False
 
-                    d = CSng(sText(3))
+                    d = convertDecimal(sText(3))
                     t = convertDecimal(sText(4))
                     ' Inner diameter from the wall. For d 100 and t 5: di = 90, Ax ≈ 1492, Iy ≈
                     ' 1.69e6, Wel ≈ 33,760, Wpl ≈ 45,170 and f ≈ 0.314.
@@ -1414,7 +1414,7 @@ Public Module GlobalProfile
                     Prof.Id = sText(1)
                     Prof.respCopehole = False
 
-                    d = CSng(sText(3))
+                    d = convertDecimal(sText(3))
                     t = convertDecimal(sText(4))
                     di = d - 2 * t
                     Prof.Name = Prof.Name & " " & Format(d, "#0.0") & "x" & Format(t, "#0.0")

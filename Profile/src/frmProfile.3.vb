@@ -667,10 +667,10 @@ Partial Public Class frmProfile
             ProfListSteel.Insert(0, Prof)
             lboxProfList.Items.Clear()
             lboxProfList.Items.AddRange(ProfListSteel.Select(Function(c) c.Name).ToArray)
+            ' Prof becomes the first list entry, the section just added; after a duplicate the
+            ' edited section stays as it is.
+            Prof = ProfListSteel.Item(0)
         End If
-        ' Prof becomes the first list entry in both branches. After an insert that is the section
-        ' just added; after a duplicate it is whatever section was already at the front.
-        Prof = ProfListSteel.Item(0)
     End Sub
 
 End Class

@@ -218,12 +218,12 @@ Partial Public Class frmProfile
             Case e.Node.Text.Contains("UPE ")
                 GlobalProfile.Prof = GlobalProfile.ProfData131(e.Node.Text)
             Case e.Node.Text.Contains("UPN ")
-                GlobalProfile.Prof = GlobalProfile.ProfData131(e.Node.Text)
+                GlobalProfile.Prof = GlobalProfile.ProfData132(e.Node.Text)
             Case e.Node.Text.Contains("SHS-H")
                 GlobalProfile.Prof = GlobalProfile.ProfData141(e.Node.Text)
 
             Case e.Node.Text.Contains("RHS-H")
-                GlobalProfile.Prof = GlobalProfile.ProfData141(e.Node.Text)
+                GlobalProfile.Prof = GlobalProfile.ProfData142(e.Node.Text)
 
         End Select
         ' The H-group slot is set here before UpdateProf. UpdateProf also stores ids 100 to 199

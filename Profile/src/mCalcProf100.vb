@@ -180,8 +180,7 @@ Module mCalcProf100
         '--- Class profil
         If prof.ScWy < 2 And prof.ScF1y < 2 Then
             ' A combined class is the worse of its two parts, because each branch needs both parts
-            ' below the next class: a class 1 web with a class 3 flange gives 3. ScMz reads
-            ' ScF1z as it stands on prof; this method does not assign it.
+            ' below the next class: a class 1 web with a class 3 flange gives 3.
             prof.ScMypos = 1
         ElseIf prof.ScWy < 3 And prof.ScF1y < 3 Then
             prof.ScMypos = 2
@@ -202,6 +201,8 @@ Module mCalcProf100
             prof.ScN = 4
         End If
 
+        ' About z the webs are the compressed flanges, so ScF1z takes the web's class ScW.
+        prof.ScF1z = prof.ScW
         If prof.ScF1z < 2 And prof.ScWz < 2 Then
             prof.ScMz = 1
         ElseIf prof.ScF1z < 3 And prof.ScWz < 3 Then
@@ -293,6 +294,8 @@ Module mCalcProf100
             ' Class 4 section, effective
             prof.ScN = 4
         End If
+        ' About z the webs are the compressed flanges, so ScF1z takes the web's class ScW.
+        prof.ScF1z = prof.ScW
         If prof.ScF1z < 2 And prof.ScWz < 2 Then
             prof.ScMz = 1
         ElseIf prof.ScF1z < 3 And prof.ScWz < 3 Then

@@ -126,6 +126,7 @@ Public Module mCalcProfile
 
             Case 201, 202
                 prof.respEff = 12
+                prof.tmax = CSng(Math.Max(Math.Max(prof.tf1, prof.tf2), prof.tw))
                 prof = mMaterial.CalcMaterialProf1(prof)
 
                 Call CalcProf202(prof)
@@ -140,6 +141,7 @@ Public Module mCalcProfile
 
             Case 210
                 prof.respEff = 12
+                prof.tmax = CSng(Math.Max(Math.Max(prof.tf1, prof.tf2), prof.tw))
                 prof = mMaterial.CalcMaterialProf1(prof)
 
                 Call CalcProf210(prof)
@@ -153,6 +155,7 @@ Public Module mCalcProfile
 
             Case 220, 221
                 prof.respEff = 12
+                prof.tmax = CSng(Math.Max(Math.Max(prof.tf1, prof.tf2), prof.tw))
                 prof = mMaterial.CalcMaterialProf1(prof)
 
                 Call CalcProf220(prof)

@@ -202,6 +202,7 @@ Public Class frmMainWeld
             txt.Focus()
             Exit Sub
         End Try
+        GlobalWeld.weldD2.s = x01
 
         UpdateCalcWeld()
     End Sub
@@ -223,6 +224,7 @@ Public Class frmMainWeld
             txt.Focus()
             Exit Sub
         End Try
+        GlobalWeld.weldD2.z = x01
 
         UpdateCalcWeld()
     End Sub

@@ -32,11 +32,11 @@ Public Class frmWeldJoint
         ' Add any initialization after the InitializeComponent() call.
         GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(0)
 
-        ' The joint is calculated once before the controls are filled. writeInput can still change
-        ' weldJ1.type for profile id 302 after this call.
-        Call UpdateCalcWeld()
-
+        ' The controls are filled before the joint is calculated, so a weld 1 type that writeInput
+        ' changes for profile id 302 is the one calculated.
         Call writeInput()
+
+        Call UpdateCalcWeld()
 
 
         ' Cleared only after writeInput has finished. From here on, every value change in a
@@ -97,7 +97,7 @@ Public Class frmWeldJoint
         ' types 1 and 3 remain. Any other id from 100 to 320 hides the box, and ids outside every
         ' case leave its visibility unchanged.
         Select Case GlobalProfile.ProfWeld.id
-            Case 101, 102, 103, 104, 105, 131, 132, 161, 162, 201, 202, 210, 221, 301
+            Case 101, 102, 103, 104, 105, 131, 132, 161, 162, 201, 202, 210, 220, 221, 301
                 If GlobalWeld.weldJ1.type < 2 Then chkEndWeld.Visible = True Else chkEndWeld.Visible = False
             Case 302
                 chkEndWeld.Visible = False
@@ -283,8 +283,8 @@ Public Class frmWeldJoint
         If Initializing Then Exit Sub
 
         GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(cboProfile.SelectedIndex)
-        Call UpdateCalcWeld()
         Call writeInput()
+        Call UpdateCalcWeld()
         lblweld_fuk.Text = "fuk = " & Format(GlobalProfile.ProfWeld.fuk, "#0")
         lblt1.Text = "Ref thickness: " & Format(GlobalProfile.ProfWeld.tf1, "#0.0") & " mm"
         lblt2.Text = "Ref thickness: " & Format(GlobalProfile.ProfWeld.tw, "#0.0") & " mm"
@@ -560,7 +560,7 @@ Public Class frmWeldJoint
 
     ''' <summary>
     ''' Saves Prof and the contents of the section list before opening the profile dialog. OK makes
-    ''' the first section the weld profile, clears ResultsOK, recalculates and reloads the panel.
+    ''' the first section the weld profile, clears ResultsOK, reloads the panel and recalculates.
     ''' Cancel puts back the saved Prof and list entries. Any other dialog result leaves both as the
     ''' dialog set them.
     ''' </summary>
@@ -577,8 +577,8 @@ Public Class frmWeldJoint
         If dlg = DialogResult.OK Then
             ResultsOK = False
             GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(0)
-            Call UpdateCalcWeld()
             Call writeInput()
+            Call UpdateCalcWeld()
         ElseIf dlg = DialogResult.Cancel Then
             GlobalProfile.Prof = GlobalProfile.ProfBu
             GlobalProfile.ProfListSteel.Clear()

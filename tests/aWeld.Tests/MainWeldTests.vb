@@ -17,6 +17,11 @@ Public Class MainWeldTests
             Assert.Equal(100.0F, GlobalWeld.weldD1.Sig)
             Assert.Equal(50.0F, GlobalWeld.weldD1.Tau)
             Assert.NotEqual(uf, GlobalWeld.weldD1.UF_EC41a)
+            ' weld 2's s and z go to the second weld's record
+            Enter(f, "txt201", "6")
+            Enter(f, "txt202", "3")
+            Assert.Equal(6.0F, GlobalWeld.weldD2.s)
+            Assert.Equal(3.0F, GlobalWeld.weldD2.z)
         End Using
     End Sub
 

@@ -43,6 +43,7 @@ Public Class ProfileTests
         Assert.InRange(p.Wply, p.Wely1, 1.5F * p.Wely1)
         Assert.InRange(p.Ix, p.Iy, 2 * p.Iy)
         Assert.Equal(1, p.ScMz)                                 ' a stocky hollow section is class 1 about z
+        Assert.Equal(4, Calculated(GlobalProfile.ProfData142("RHSh 400x200x8")).ScMz)   ' its 400 mm walls are slender
         Assert.Equal(GlobalProfile.Prof.propRecord.Count, Ctl(Of ListView)(f, "lvwProfProp").Items.Count)
         Assert.Equal(node.Text, Ctl(Of TextBox)(f, "txtProfName").Text)
         Assert.NotNull(Ctl(Of PictureBox)(f, "Pic1").Image)
@@ -66,6 +67,10 @@ Public Class ProfileTests
         ' the label box beside the drawing writes the height as its box shows it
         Dim label = GetType(Helpers.mDrawProfile).GetMethod("LabelLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {p})
         Assert.Contains("h = " & Ctl(Of TextBox)(f, "txt201").Text & " mm", CType(label, List(Of String)))
+        ' a thicker flange takes the strength of its own thickness band at once
+        Enter(f, "txt204", "50")
+        Assert.Equal(50.0F, GlobalProfile.Prof.tmax)
+        Assert.Equal(Calculated(GlobalProfile.Prof).fyk, GlobalProfile.Prof.fyk)
         f.Close()
     End Sub
 
@@ -112,6 +117,29 @@ Public Class ProfileTests
         IO.File.Delete(path)
         IO.File.Delete(path & ".old")
         f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The tube tables read under a culture whose decimal mark is a comma, as the program may
+    ''' start on such a machine: a diameter such as 21.3 keeps its decimals, as the thickness does.
+    ''' Windows keeps the thread's culture and Application.CurrentCulture one; Mono keeps two.
+    ''' </summary>
+    <Fact>
+    Public Sub TubeTable_ReadUnderACommaCulture_KeepsTheDiameter()
+        StartOnce()
+        Dim culture = Application.CurrentCulture, threadCulture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Application.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Threading.Thread.CurrentThread.CurrentCulture = Application.CurrentCulture
+            GlobalProfile.ProfData151.Clear()
+            GlobalProfile.ReadProfTubeH()
+            Assert.Equal(21.3F, GlobalProfile.ProfData151.Values(0).d)
+        Finally
+            Application.CurrentCulture = culture
+            Threading.Thread.CurrentThread.CurrentCulture = threadCulture
+            GlobalProfile.ProfData151.Clear()
+            GlobalProfile.ReadProfTubeH()
+        End Try
     End Sub
 
     <Fact>

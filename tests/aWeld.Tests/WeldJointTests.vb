@@ -75,6 +75,49 @@ Public Class WeldJointTests
         End With
     End Sub
 
+    ''' <summary>
+    ''' A section chosen in the joint's combo, as the section dialog hands it on: the box girder
+    ''' 220 offers end welds to fillet welds, as the weld type choice does; the square bar 302
+    ''' turns weld 1's double part-pen weld into a single one, and the picture shows that type.
+    ''' </summary>
+    <Theory>
+    <InlineData(220)>
+    <InlineData(302)>
+    Public Sub Joint_SectionChosen_TakesItsWeldTypeRules(id As Integer)
+        Using window = Open("joint")
+            Dim form = Hosted(Of frmWeldJoint)(window)
+            Dim p = If(id = 220, GlobalProfile200.Prof220, mGlobalProfile300.Prof302)
+            Profile.mCalcProfile.CalcProfile(p)
+            If id = 302 Then GlobalWeld.weldJ1.type = 2
+            GlobalProfile.ProfListSteel.Insert(0, p)
+            Try
+                form.writeInput()
+                Dim combo = Ctl(Of ComboBox)(form, "cboProfile")
+                combo.SelectedIndex = 0
+                Fire(form, "cboProfile_SelectionChangeCommitted", combo)
+                If id = 220 Then
+                    Assert.True(Ctl(Of CheckBox)(form, "chkEndWeld").Visible)
+                Else
+                    Assert.Equal(3, GlobalWeld.weldJ1.type)
+                    Dim pic = Hosted(Of frmWeldJointPic)(window)
+                    Dim shown = Png(Picture(pic, "pic1"))
+                    pic.DrawPic()
+                    Assert.Equal(Png(Picture(pic, "pic1")), shown)
+                End If
+            Finally
+                GlobalProfile.ProfListSteel.RemoveAt(0)
+                GlobalProfile.ProfWeld = GlobalProfile.ProfListSteel(0)
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Png(image As Image) As Byte()
+        Using stream As New IO.MemoryStream
+            image.Save(stream, Imaging.ImageFormat.Png)
+            Return stream.ToArray()
+        End Using
+    End Function
+
     Private Shared Function Result() As String
         mCalcWeldJoint.calcWeldJoint()
         With GlobalProfile.ProfWeld
